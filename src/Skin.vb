@@ -649,3 +649,13 @@ Public Class Skin
     End Function
 End Class
 End Namespace
+
+Namespace SkinMaker.SkinXML
+''' <summary>
+''' The two animation types that frmPreview.setSkin tells apart: no animation and the loop.
+''' </summary>
+Public Enum AnimeCondition As Integer
+    DactivityAnime = SCHEDULED_TIME.none
+    LoopAnime = SCHEDULED_TIME.repeat
+End Enum
+End Namespace

@@ -258,6 +258,8 @@ Public Class frmAnimation
         frmAnimationPreview.setInterval(50)
         ' As owner, this form keeps the preview in front of it and closes it along with itself.
         frmAnimationPreview.Owner = Me
+        frmAnimationPreviewOption.Show()
+        frmAnimationPreviewOption.Owner = Me
     End Sub
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click

@@ -202,7 +202,7 @@ Public Class frmConvertImage
 
         For Each fileName In filePath
             fileExtSplit = fileName.Split(".")
-            fileSplit = fileName.Split("\")
+            fileSplit = fileName.Split("\"c, "/"c)
             fileExt = fileExtSplit(fileExtSplit.Length - 1)
             imageName = fileSplit(fileSplit.Length - 1)
 

@@ -70,6 +70,16 @@ Public Class frmPreview
         AddHandler trcWeek.Scroll, AddressOf trcHour_Scroll
     End Sub
 
+    ''' <summary>
+    ''' Sets the preview time to what the bars show. A day past the month's end runs into the next
+    ''' month, and the weekday bar moves the day within the same week.
+    ''' </summary>
+    Private Sub trcHour_Scroll(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim intWeekMove As Integer = trcWeek.Value - datTime.DayOfWeek
+        datTime = New DateTime(datTime.Year, trcMonth.Value, 1, trcHour.Value, trcMinute.Value, trcSecond.Value).AddDays(trcDay.Value - 1 + intWeekMove)
+        TimeDraw()
+    End Sub
+
     '初期化
     '-----------------------------------------------------------------------
     Private Sub frmPreview_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load

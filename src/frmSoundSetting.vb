@@ -75,7 +75,7 @@ Public Class frmSoundSetting
 
         For Each strd As String In s
             strExt = strd.Split(".")
-            strFile = strd.Split("\")
+            strFile = strd.Split("\"c, "/"c)
             strType = strExt(strExt.Length - 1)
             strName = strFile(strFile.Length - 1)
 

@@ -141,7 +141,7 @@ Public Class frmText
         tmpSkinText = hasText(lstTextID.Items(lstTextID.SelectedIndex))
         '表示
         ' フォントの呼び出し
-        tmpFont = New Font(tmpSkinText.FontName, tmpSkinText.FontSize, CInt(IIf(tmpSkinText.FontItalic, FontStyle.Italic, 0)) Or CInt(IIf(tmpSkinText.FontBold, FontStyle.Bold, 0)))
+        tmpFont = New Font(tmpSkinText.FontName, tmpSkinText.FontSize, CType(CInt(IIf(tmpSkinText.FontItalic, FontStyle.Italic, 0)) Or CInt(IIf(tmpSkinText.FontBold, FontStyle.Bold, 0)), FontStyle))
         tmpColor = tmpSkinText.FontColor
         ' From here on saveSetting writes to this entry, so oldName must be set only after the new
         ' entry has been loaded.

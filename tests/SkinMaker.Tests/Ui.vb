@@ -1,0 +1,89 @@
+Imports System.Reflection
+
+Namespace SkinMaker.Tests
+''' <summary>
+''' Runs a test body on a thread of its own, where the program's default form instances (SkinSetting,
+''' frmPreview ...) are new, in an empty work folder; answers the modal dialogs that open, in order,
+''' as a user would.
+''' </summary>
+Public Module Ui
+    Private answers As New Queue(Of Action(Of Form))
+    Private answered As New List(Of Form)
+    Private unexpected As String
+    ''' <summary>The text of every message box and the type of every other dialog, as they opened.</summary>
+    Public Seen As New List(Of String)
+
+    ''' <summary>Runs body in folder (a new one when none is given) and returns the folder.</summary>
+    Public Function Run(ByVal body As Action, Optional ByVal folder As String = Nothing) As String
+        If folder Is Nothing Then folder = IO.Path.Combine(IO.Path.GetTempPath(), "skintest-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Environment.CurrentDirectory = folder
+        answers.Clear() : answered.Clear() : Seen.Clear() : unexpected = Nothing
+        Dim failure As Exception = Nothing
+        Dim t As New Threading.Thread(Sub()
+                                          Dim tmr As New Timer With {.Interval = 50}
+                                          AddHandler tmr.Tick, AddressOf AnswerNext
+                                          tmr.Start()
+                                          Try
+                                              body()
+                                              Assert.Null(unexpected)
+                                              Assert.Equal(0, answers.Count)
+                                          Catch ex As Exception
+                                              failure = ex
+                                          End Try
+                                          tmr.Stop()
+                                          For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                              f.Dispose()
+                                          Next
+                                      End Sub)
+        t.SetApartmentState(Threading.ApartmentState.STA)
+        t.Start()
+        Assert.True(t.Join(TimeSpan.FromMinutes(2)), "the test did not end")
+        If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
+        Return folder
+    End Function
+
+    ''' <summary>The next modal dialog is closed with this result (a message box's button).</summary>
+    Public Sub Answer(ByVal result As DialogResult)
+        answers.Enqueue(Sub(f) f.DialogResult = result)
+    End Sub
+
+    ''' <summary>The next modal dialog, of type T, is handled by this action.</summary>
+    Public Sub Answer(Of T As Form)(ByVal handle As Action(Of T))
+        answers.Enqueue(Sub(f) handle(DirectCast(f, T)))
+    End Sub
+
+    Private Sub AnswerNext(ByVal sender As Object, ByVal e As EventArgs)
+        Dim modal As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
+        If modal Is Nothing OrElse answered.Contains(modal) Then Exit Sub
+        answered.Add(modal)
+        Dim text As FieldInfo = modal.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Seen.Add(If(text Is Nothing, modal.GetType().Name, CStr(text.GetValue(modal))))
+        If answers.Count = 0 Then
+            unexpected = Seen.Last()
+            modal.DialogResult = DialogResult.Cancel
+            Exit Sub
+        End If
+        answers.Dequeue()(modal)
+    End Sub
+
+    ''' <summary>Drops the files on the control, as the user drops them from a file manager.</summary>
+    Public Sub Drop(ByVal target As Control, ByVal ParamArray paths() As String)
+        Dim data As New DataObject(DataFormats.FileDrop, paths)
+        Dim args As New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
+        GetType(Control).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {args})
+    End Sub
+
+    ''' <summary>Writes a small PNG of one colour and returns its full path.</summary>
+    Public Function MakePng(ByVal name As String, ByVal width As Integer, ByVal height As Integer, ByVal colour As Color) As String
+        Dim bmp As New Bitmap(width, height)
+        Using g As Graphics = Graphics.FromImage(bmp)
+            g.Clear(colour)
+        End Using
+        Dim path As String = IO.Path.Combine(Environment.CurrentDirectory, name & ".png")
+        bmp.Save(path, Imaging.ImageFormat.Png)
+        bmp.Dispose()
+        Return path
+    End Function
+End Module
+End Namespace
