@@ -9,6 +9,100 @@ namespace SkinMaker
 {
     public partial class Form1 : Form
     {
+        // Canvas positions of the controls, taken by build().
+        int playxin, playyin, pausexin, pauseyin, stopxin, stopyin, nextxin, nextyin, prevxin, prevyin,
+            minxin, minyin, maxxin, maxyin, closexin, closeyin, volxin, volyin, seekimagexin, seekimageyin,
+            openfilexin, openfileyin, songnamexin, songnameyin, visxin, visyin, timexin, timeyin,
+            playlistxin, playlistyin, videoxin, videoyin, eqxin, eqyin;
+        // 1 when the control has its image (the texts: their colour) and is written to the skin.
+        int playc, pausec, stopc, nextc, prevc, minc, maxc, closec, openfilec, playlistc, videoc, eqc,
+            songnamec, timec, volumec, seekc, visc, vervol;
+        internal string skinfolder, filename, author;
+        // Playlist background, text, playing item and playing item's background.
+        Color c1 = Color.Black, c2 = Color.White, c3 = Color.Yellow, c4 = Color.DimGray;
+
+        public Form1()
+        {
+            InitializeComponent();
+        }
+
+        void PickImage(object sender, EventArgs e)
+        {
+            using (OpenFileDialog dlg = new OpenFileDialog())
+            {
+                dlg.Filter = "Images|*.bmp;*.png;*.jpg;*.gif";
+                if (dlg.ShowDialog() == DialogResult.OK)
+                    SetImage((PictureBox)sender, Image.FromFile(dlg.FileName));
+            }
+        }
+
+        /// <summary>
+        /// Puts the image in the box. A control's main image marks the control to be written.
+        /// </summary>
+        internal void SetImage(PictureBox box, Image image)
+        {
+            box.Image = image;
+            switch (box.Name)
+            {
+                case "playimage": playc = 1; break;
+                case "pauseimage": pausec = 1; break;
+                case "stopimage": stopc = 1; break;
+                case "nextimage": nextc = 1; break;
+                case "previmage": prevc = 1; break;
+                case "minimage": minc = 1; break;
+                case "maximage": maxc = 1; break;
+                case "closeimage": closec = 1; break;
+                case "openfileimage": openfilec = 1; break;
+                case "playlistimage": playlistc = 1; break;
+                case "videoimage": videoc = 1; break;
+                case "eqimage": eqc = 1; break;
+                case "volimage": volumec = 1; break;
+                case "seekimage1": seekc = 1; break;
+                case "visimage": visc = 1; break;
+            }
+        }
+
+        void lblsongname_Click(object sender, EventArgs e)
+        {
+            if (cd.ShowDialog() != DialogResult.OK) return;
+            lblsongname.ForeColor = cd.Color;
+            songnamec = 1;
+        }
+
+        void lbltime_Click(object sender, EventArgs e)
+        {
+            if (cd2.ShowDialog() != DialogResult.OK) return;
+            lbltime.ForeColor = cd2.Color;
+            timec = 1;
+        }
+
+        void vervolcheck_CheckedChanged(object sender, EventArgs e)
+        {
+            vervol = vervolcheck.Checked ? 1 : 0;
+        }
+
+        void btnbuild_Click(object sender, EventArgs e)
+        {
+            filename = txtfilename.Text;
+            author = txtauthor.Text;
+            using (FolderBrowserDialog dlg = new FolderBrowserDialog())
+            {
+                if (dlg.ShowDialog() != DialogResult.OK) return;
+                skinfolder = dlg.SelectedPath;
+            }
+            build();
+        }
+
+        /// <summary>
+        /// Empties the skin folder, making it when missing.
+        /// </summary>
+        void CleanFolder()
+        {
+            Directory.CreateDirectory(skinfolder);
+            foreach (string file in Directory.GetFiles(skinfolder))
+                File.Delete(file);
+        }
+
         /// <summary>
         /// Writes the skin definition (.wms) and saves every image it names into skinfolder. Each
         /// control is written only when its flag (playc, pausec and so on) equals 1, and each image
@@ -86,104 +180,103 @@ namespace SkinMaker
                 {
                     if (playcb2.Checked)
                     {
-                        sw.WriteLine("<Button id=\"Button0\" visible=\"true\" transparencyColor=\"#FF00FF\" left=\"" + playxin + "\" top=\"" + playyin + "\" upToolTip=\"Play\" cursor=\"hand\" image=\"play.bmp\"hoverImage=\"playmoverimage.bmp\" downImage=\"plaympressedimage.bmp\" onClick=\"jscript:player.controls.play();\"/>");
+                        sw.WriteLine("<Button id=\"Button0\" visible=\"true\" transparencyColor=\"#FF00FF\" left=\"" + playxin + "\" top=\"" + playyin + "\" upToolTip=\"Play\" cursor=\"hand\" image=\"play.bmp\" hoverImage=\"playmoverimage.bmp\" downImage=\"plaympressedimage.bmp\" onClick=\"jscript:player.controls.play();\"/>");
                         sw.WriteLine("<Button id=\"Button1\" visible=\"wmpenabled:player.controls.pause\" transparencyColor=\"#FF00FF\" left=\"" + playxin + "\" top=\"" + playyin + "\" upToolTip=\"Pause\" cursor=\"hand\" image=\"pause.bmp\" hoverImage=\"pausemoverimage.bmp\" downImage=\"pausempressedimage.bmp\" onClick=\"jscript:player.controls.pause();\" enabled=\"wmpenabled:player.controls.pause\"/>");
-                        playpauseimage.Image.Save(skinfolder + "\\pause.bmp");
-                        playpausemoverimage.Image.Save(skinfolder + "\\pausemoverimage.bmp");
-                        playpausempressedimage.Image.Save(skinfolder + "\\pausempressedimage.bmp");
+                        playpauseimage.Image.Save(Path.Combine(skinfolder, "pause.bmp"));
+                        playpausemoverimage.Image.Save(Path.Combine(skinfolder, "pausemoverimage.bmp"));
+                        playpausempressedimage.Image.Save(Path.Combine(skinfolder, "pausempressedimage.bmp"));
                     }
                     else
                     {
-                        sw.WriteLine("<Button id=\"Button0\" visible=\"true\" transparencyColor=\"#FF00FF\" left=\"" + playxin + "\" top=\"" + playyin + "\" upToolTip=\"Play\" cursor=\"hand\" image=\"play.bmp\" hoverImage=\"playmoverimage.bmp\" downImage=\"plaympressedimage.bmp\"onClick=\"jscript:player.controls.play();\"/>");
+                        sw.WriteLine("<Button id=\"Button0\" visible=\"true\" transparencyColor=\"#FF00FF\" left=\"" + playxin + "\" top=\"" + playyin + "\" upToolTip=\"Play\" cursor=\"hand\" image=\"play.bmp\" hoverImage=\"playmoverimage.bmp\" downImage=\"plaympressedimage.bmp\" onClick=\"jscript:player.controls.play();\"/>");
                     }
-                    playimage.Image.Save(skinfolder + "\\play.bmp");
-                    playmoverimage.Image.Save(skinfolder + "\\playmoverimage.bmp");
-                    plaympressedimage.Image.Save(skinfolder + "\\plaympressedimage.bmp");
+                    playimage.Image.Save(Path.Combine(skinfolder, "play.bmp"));
+                    playmoverimage.Image.Save(Path.Combine(skinfolder, "playmoverimage.bmp"));
+                    plaympressedimage.Image.Save(Path.Combine(skinfolder, "plaympressedimage.bmp"));
                 }
                 // If pausec is also 1, this writes a second Button1 element and saves pause.bmp
                 // again, overwriting the play/pause images saved above.
                 if (pausec == 1)
                 {
-                    sw.WriteLine("<Button id=\"Button1\" visible=\"true\" transparencyColor=\"#FF00FF\" left=\"" + pausexin + "\" top=\"" + pauseyin + "\" upToolTip=\"Pause\" cursor=\"hand\" image=\"pause.bmp\" hoverImage=\"pause.bmp\" hoverImage=\"pausemoverimage.bmp\" downImage=\"pausempressedimage.bmp\"onClick=\"jscript:player.controls.pause();\" enabled=\"wmpenabled:player.controls.pause\"/>");
-                    pauseimage.Image.Save(skinfolder + "\\pause.bmp");
-                    pausemoverimage.Image.Save(skinfolder + "\\pausemoverimage.bmp");
-                    pausempressedimage.Image.Save(skinfolder + "\\pausempressedimage.bmp");
+                    sw.WriteLine("<Button id=\"Button1\" visible=\"true\" transparencyColor=\"#FF00FF\" left=\"" + pausexin + "\" top=\"" + pauseyin + "\" upToolTip=\"Pause\" cursor=\"hand\" image=\"pause.bmp\" hoverImage=\"pausemoverimage.bmp\" downImage=\"pausempressedimage.bmp\" onClick=\"jscript:player.controls.pause();\" enabled=\"wmpenabled:player.controls.pause\"/>");
+                    pauseimage.Image.Save(Path.Combine(skinfolder, "pause.bmp"));
+                    pausemoverimage.Image.Save(Path.Combine(skinfolder, "pausemoverimage.bmp"));
+                    pausempressedimage.Image.Save(Path.Combine(skinfolder, "pausempressedimage.bmp"));
                 }
                 if (stopc == 1)
                 {
-                    sw.WriteLine("<Button id=\"Button2\" visible=\"true\" transparencyColor=\"#FF00FF\" left=\"" + stopxin + "\" top=\"" + stopyin + "\" upToolTip=\"Stop\" cursor=\"hand\" image=\"stop.bmp\" hoverImage=\"stop.bmp\" hoverImage=\"pause.bmp\" hoverImage=\"stopmoverimage.bmp\" downImage=\"stopmpressedimage.bmp\" onClick=\"jscript:player.controls.stop();\"/>");
-                    stopimage.Image.Save(skinfolder + "\\stop.bmp");
-                    stopmoverimage.Image.Save(skinfolder + "\\stopmoverimage.bmp");
-                    stopmpressedimage.Image.Save(skinfolder + "\\stopmpressedimage.bmp");
+                    sw.WriteLine("<Button id=\"Button2\" visible=\"true\" transparencyColor=\"#FF00FF\" left=\"" + stopxin + "\" top=\"" + stopyin + "\" upToolTip=\"Stop\" cursor=\"hand\" image=\"stop.bmp\" hoverImage=\"stopmoverimage.bmp\" downImage=\"stopmpressedimage.bmp\" onClick=\"jscript:player.controls.stop();\"/>");
+                    stopimage.Image.Save(Path.Combine(skinfolder, "stop.bmp"));
+                    stopmoverimage.Image.Save(Path.Combine(skinfolder, "stopmoverimage.bmp"));
+                    stopmpressedimage.Image.Save(Path.Combine(skinfolder, "stopmpressedimage.bmp"));
                 }
                 if (nextc == 1)
                 {
                     sw.WriteLine("<Button id=\"Button3\" visible=\"true\" transparencyColor=\"#FF00FF\" left=\"" + nextxin + "\" top=\"" + nextyin + "\" upToolTip=\"Next\" cursor=\"hand\" image=\"next.bmp\" hoverImage=\"nextmoverimage.bmp\" downImage=\"nextmpressedimage.bmp\" onClick=\"jscript:player.controls.next();\"/>");
-                    nextimage.Image.Save(skinfolder + "\\next.bmp");
-                    nextmoverimage.Image.Save(skinfolder + "\\nextmoverimage.bmp");
-                    nextmpressedimage.Image.Save(skinfolder + "\\nextmpressedimage.bmp");
+                    nextimage.Image.Save(Path.Combine(skinfolder, "next.bmp"));
+                    nextmoverimage.Image.Save(Path.Combine(skinfolder, "nextmoverimage.bmp"));
+                    nextmpressedimage.Image.Save(Path.Combine(skinfolder, "nextmpressedimage.bmp"));
                 }
                 if (prevc == 1)
                 {
-                    sw.WriteLine("<Button id=\"Button4\" visible=\"true\" transparencyColor=\"#FF00FF\" left=\"" + prevxin + "\" top=\"" + prevyin + "\" upToolTip=\"Previous\" cursor=\"hand\" image=\"prev.bmp\"hoverImage=\"prevmoverimage.bmp\" downImage=\"prevmpressedimage.bmp\" onClick=\"jscript:player.controls.previous();\"/>");
-                    previmage.Image.Save(skinfolder + "\\prev.bmp");
-                    prevmoverimage.Image.Save(skinfolder + "\\prevmoverimage.bmp");
-                    prevmpressedimage.Image.Save(skinfolder + "\\prevmpressedimage.bmp");
+                    sw.WriteLine("<Button id=\"Button4\" visible=\"true\" transparencyColor=\"#FF00FF\" left=\"" + prevxin + "\" top=\"" + prevyin + "\" upToolTip=\"Previous\" cursor=\"hand\" image=\"prev.bmp\" hoverImage=\"prevmoverimage.bmp\" downImage=\"prevmpressedimage.bmp\" onClick=\"jscript:player.controls.previous();\"/>");
+                    previmage.Image.Save(Path.Combine(skinfolder, "prev.bmp"));
+                    prevmoverimage.Image.Save(Path.Combine(skinfolder, "prevmoverimage.bmp"));
+                    prevmpressedimage.Image.Save(Path.Combine(skinfolder, "prevmpressedimage.bmp"));
                 }
                 if (minc == 1)
                 {
                     sw.WriteLine("<Button id=\"Button5\" visible=\"true\" transparencyColor=\"#FF00FF\" left=\"" + minxin + "\" top=\"" + minyin + "\" upToolTip=\"Minimize\" cursor=\"hand\" image=\"min.bmp\" hoverImage=\"minmoverimage.bmp\" downImage=\"minmpressedimage.bmp\" onClick=\"jscript:view.minimize();\"/>");
-                    minimage.Image.Save(skinfolder + "\\min.bmp");
-                    minmoverimage.Image.Save(skinfolder + "\\minmoverimage.bmp");
-                    minmpressedimage.Image.Save(skinfolder + "\\minmpressedimage.bmp");
+                    minimage.Image.Save(Path.Combine(skinfolder, "min.bmp"));
+                    minmoverimage.Image.Save(Path.Combine(skinfolder, "minmoverimage.bmp"));
+                    minmpressedimage.Image.Save(Path.Combine(skinfolder, "minmpressedimage.bmp"));
                 }
                 if (maxc == 1)
                 {
                     sw.WriteLine("<Button id=\"Button6\" visible=\"true\" transparencyColor=\"#FF00FF\" left=\"" + maxxin + "\" top=\"" + maxyin + "\" upToolTip=\"Restore\" cursor=\"hand\" image=\"max.bmp\" hoverImage=\"maxmoverimage.bmp\" downImage=\"maxmpressedimage.bmp\" onClick=\"jscript:view.returnToMediaCenter();\"/>");
-                    maximage.Image.Save(skinfolder + "\\max.bmp");
-                    maxmoverimage.Image.Save(skinfolder + "\\maxmoverimage.bmp");
-                    maxmpressedimage.Image.Save(skinfolder + "\\maxmpressedimage.bmp");
+                    maximage.Image.Save(Path.Combine(skinfolder, "max.bmp"));
+                    maxmoverimage.Image.Save(Path.Combine(skinfolder, "maxmoverimage.bmp"));
+                    maxmpressedimage.Image.Save(Path.Combine(skinfolder, "maxmpressedimage.bmp"));
                 }
                 if (closec == 1)
                 {
                     sw.WriteLine("<Button id=\"Button7\" visible=\"true\" transparencyColor=\"#FF00FF\" left=\"" + closexin + "\" top=\"" + closeyin + "\" upToolTip=\"Close\" cursor=\"hand\" image=\"close.bmp\" hoverImage=\"closemoverimage.bmp\" downImage=\"closempressedimage.bmp\" onClick=\"jscript:view.close();\"/>");
-                    closeimage.Image.Save(skinfolder + "\\close.bmp");
-                    closemoverimage.Image.Save(skinfolder + "\\closemoverimage.bmp");
-                    closempressedimage.Image.Save(skinfolder + "\\closempressedimage.bmp");
+                    closeimage.Image.Save(Path.Combine(skinfolder, "close.bmp"));
+                    closemoverimage.Image.Save(Path.Combine(skinfolder, "closemoverimage.bmp"));
+                    closempressedimage.Image.Save(Path.Combine(skinfolder, "closempressedimage.bmp"));
                 }
                 if (openfilec == 1)
                 {
                     sw.WriteLine("<Button id=\"Button8\" visible=\"true\" transparencyColor=\"#FF00FF\" left=\"" + openfilexin + "\" top=\"" + openfileyin + "\" upToolTip=\"Open File\" cursor=\"hand\" image=\"openfile.bmp\" hoverImage=\"openfilemoverimage.bmp\" downImage=\"openfilempressedimage.bmp\" onClick=\"jscript:openFile();\"/>");
-                    openfileimage.Image.Save(skinfolder + "\\openfile.bmp");
-                    openfilemoverimage.Image.Save(skinfolder + "\\openfilemoverimage.bmp");
-                    openfilempressedimage.Image.Save(skinfolder + "\\openfilempressedimage.bmp");
+                    openfileimage.Image.Save(Path.Combine(skinfolder, "openfile.bmp"));
+                    openfilemoverimage.Image.Save(Path.Combine(skinfolder, "openfilemoverimage.bmp"));
+                    openfilempressedimage.Image.Save(Path.Combine(skinfolder, "openfilempressedimage.bmp"));
                 }
                 // The playlist button opens plWindow, which is written further down only under the
                 // same playlistc flag.
                 if (playlistc == 1)
                 {
-                    sw.WriteLine("<Button id=\"Button9\" visible=\"True\" transparencyColor=\"#FF00FF\" left=\"" + playlistxin + "\" top=\"" + playlistyin + "\" upToolTip=\"Playlist\" cursor=\"hand\" image=\"pl.bmp\"hoverImage=\"plmoverimage.bmp\" downImage=\"plmpressedimage.bmp\"  onClick=\"openView('plWindow','plViewer');\" onMouseOver=\"updateToolTip('plViewer','openPl','Pl')\"/>");
-                    playlistimage.Image.Save(skinfolder + "\\pl.bmp");
-                    playlistmoverimage.Image.Save(skinfolder + "\\plmoverimage.bmp");
-                    playlistmpressedimage.Image.Save(skinfolder + "\\plmpressedimage.bmp");
+                    sw.WriteLine("<Button id=\"Button9\" visible=\"True\" transparencyColor=\"#FF00FF\" left=\"" + playlistxin + "\" top=\"" + playlistyin + "\" upToolTip=\"Playlist\" cursor=\"hand\" image=\"pl.bmp\" hoverImage=\"plmoverimage.bmp\" downImage=\"plmpressedimage.bmp\"  onClick=\"openView('plWindow','plViewer');\" onMouseOver=\"updateToolTip('plViewer','openPl','Pl')\"/>");
+                    playlistimage.Image.Save(Path.Combine(skinfolder, "pl.bmp"));
+                    playlistmoverimage.Image.Save(Path.Combine(skinfolder, "plmoverimage.bmp"));
+                    playlistmpressedimage.Image.Save(Path.Combine(skinfolder, "plmpressedimage.bmp"));
                 }
                 // The video button opens vidWindow, which is written only under the same videoc
                 // flag.
                 if (videoc == 1)
                 {
                     sw.WriteLine("<Button id=\"Button10\" visible=\"True\" transparencyColor=\"#FF00FF\" left=\"" + videoxin + "\" top=\"" + videoyin + "\" upToolTip=\"Video\" cursor=\"hand\" image=\"videoimage.bmp\" hoverImage=\"videomoverimage.bmp\" downImage=\"videompressedimage.bmp\" onClick=\"openView('vidWindow','vidViewer');\" onMouseOver=\"updateToolTip('vidViewer','openvid','vid')\"/>");
-                    videoimage.Image.Save(skinfolder + "\\videoimage.bmp");
-                    videomoverimage.Image.Save(skinfolder + "\\videomoverimage.bmp");
-                    videompressedimage.Image.Save(skinfolder + "\\videompressedimage.bmp");
+                    videoimage.Image.Save(Path.Combine(skinfolder, "videoimage.bmp"));
+                    videomoverimage.Image.Save(Path.Combine(skinfolder, "videomoverimage.bmp"));
+                    videompressedimage.Image.Save(Path.Combine(skinfolder, "videompressedimage.bmp"));
                 }
-                // The equalizer button opens 'eqWindow', while the view written further down has
-                // the id "eqwindow". The two spellings differ only in letter case.
+                // The equalizer button opens 'eqWindow', the view written further down.
                 if (eqc == 1)
                 {
-                    sw.WriteLine("<Button id=\"Button11\" visible=\"True\" transparencyColor=\"#FF00FF\" left=\"" + eqxin + "\" top=\"" + eqyin + "\" upToolTip=\"Equalizer\" cursor=\"hand\" image=\"eqimage.bmp\"hoverImage=\"eqmoverimage.bmp\" downImage=\"eqmpressedimage.bmp\"  onClick=\"openView('eqWindow','eqViewer');\"/>");
-                    eqimage.Image.Save(skinfolder + "\\eqimage.bmp");
-                    btneqmoverimage.Image.Save(skinfolder + "\\eqmoverimage.bmp");
-                    btneqmpressedimage.Image.Save(skinfolder + "\\eqmpressedimage.bmp");
+                    sw.WriteLine("<Button id=\"Button11\" visible=\"True\" transparencyColor=\"#FF00FF\" left=\"" + eqxin + "\" top=\"" + eqyin + "\" upToolTip=\"Equalizer\" cursor=\"hand\" image=\"eqimage.bmp\" hoverImage=\"eqmoverimage.bmp\" downImage=\"eqmpressedimage.bmp\"  onClick=\"openView('eqWindow','eqViewer');\"/>");
+                    eqimage.Image.Save(Path.Combine(skinfolder, "eqimage.bmp"));
+                    btneqmoverimage.Image.Save(Path.Combine(skinfolder, "eqmoverimage.bmp"));
+                    btneqmpressedimage.Image.Save(Path.Combine(skinfolder, "eqmpressedimage.bmp"));
                 }
                 if (songnamec == 1)
                 {
@@ -191,7 +284,7 @@ namespace SkinMaker
                     // culture that uses a comma decimal separator would write e.g. "8,25". The
                     // colour comes from Color.Name, which is a known name like "Red" or an ARGB
                     // hex string without '#'.
-                    sw.WriteLine("<Text id=\"Text0\" visible=\"True\" left=\"" + songnamexin + "\" top=\"" + songnameyin + "\" fontFace=\"" + lblsongname.Font.Name + "\" fontSize=\"" + lblsongname.Font.Size + "\" width=\"" + lblsongname.Width + "\" height=\"" + lblsongname.Height + "\" justification=\"center\" wordWrap=\"0\" scrolling =\"true\" scrollingDelay=\"0\" scrollingAmount=\"2\" foregroundColor=\"" + cd.Color.Name + "\" hoverForegroundColor=\"" + cd.Color.Name + "\" value=\"wmpprop:player.currentMedia.name\" value_onchange=\"scrolling=false;moveTo(left,top,5000);\" onendmove=\"scrolling=textWidth&amp;gt;width;\"/>");
+                    sw.WriteLine("<Text id=\"Text0\" visible=\"True\" left=\"" + songnamexin + "\" top=\"" + songnameyin + "\" fontFace=\"" + lblsongname.Font.Name + "\" fontSize=\"" + lblsongname.Font.Size + "\" width=\"" + lblsongname.Width + "\" height=\"" + lblsongname.Height + "\" justification=\"center\" wordWrap=\"0\" scrolling =\"true\" scrollingDelay=\"0\" scrollingAmount=\"2\" foregroundColor=\"" + cd.Color.Name + "\" hoverForegroundColor=\"" + cd.Color.Name + "\" value=\"wmpprop:player.currentMedia.name\" value_onchange=\"scrolling=false;moveTo(left,top,5000);\" onendmove=\"scrolling=textWidth&gt;width;\"/>");
                 }
                 if (timec == 1)
                 {
@@ -205,17 +298,17 @@ namespace SkinMaker
                     // same three images.
                     if (vervol == 1)
                     {
-                        sw.WriteLine("<Slider id=\"Slider0\" left=\"" + volxin + "\" top=\"" + volyin + "\" bordersize=\"10\" toolTip=\"Volume\" cursor=\"hand\" direction=\"vertical\"transparencyColor=\"#FF00FF\" slide=\"false\" backgroundImage=\"volume.bmp\" backgroundHoverImage=\"volume.bmp\" thumbImage=\"volthumb1.bmp\" thumbHoverImage=\"volthumb2.bmp\" value=\"wmpprop:player.settings.volume\" value_onchange=\"jscript:player.settings.volume=value;\" min=\"0\" max=\"100\"/>");
-                        volimage.Image.Save(skinfolder + "\\volume.bmp");
-                        volthumb1.Image.Save(skinfolder + "\\volthumb1.bmp");
-                        volthumb2.Image.Save(skinfolder + "\\volthumb2.bmp");
+                        sw.WriteLine("<Slider id=\"Slider0\" left=\"" + volxin + "\" top=\"" + volyin + "\" bordersize=\"10\" toolTip=\"Volume\" cursor=\"hand\" direction=\"vertical\" transparencyColor=\"#FF00FF\" slide=\"false\" backgroundImage=\"volume.bmp\" backgroundHoverImage=\"volume.bmp\" thumbImage=\"volthumb1.bmp\" thumbHoverImage=\"volthumb2.bmp\" value=\"wmpprop:player.settings.volume\" value_onchange=\"jscript:player.settings.volume=value;\" min=\"0\" max=\"100\"/>");
+                        volimage.Image.Save(Path.Combine(skinfolder, "volume.bmp"));
+                        volthumb1.Image.Save(Path.Combine(skinfolder, "volthumb1.bmp"));
+                        volthumb2.Image.Save(Path.Combine(skinfolder, "volthumb2.bmp"));
                     }
                     else
                     {
                         sw.WriteLine("<Slider id=\"Slider0\" left=\"" + volxin + "\" top=\"" + volyin + "\" bordersize=\"10\" toolTip=\"Volume\" cursor=\"hand\" transparencyColor=\"#FF00FF\" slide=\"false\" backgroundImage=\"volume.bmp\" backgroundHoverImage=\"volume.bmp\" thumbImage=\"volthumb1.bmp\" thumbHoverImage=\"volthumb2.bmp\" value=\"wmpprop:player.settings.volume\" value_onchange=\"jscript:player.settings.volume=value;\" min=\"0\" max=\"100\"/>");
-                        volimage.Image.Save(skinfolder + "\\volume.bmp");
-                        volthumb1.Image.Save(skinfolder + "\\volthumb1.bmp");
-                        volthumb2.Image.Save(skinfolder + "\\volthumb2.bmp");
+                        volimage.Image.Save(Path.Combine(skinfolder, "volume.bmp"));
+                        volthumb1.Image.Save(Path.Combine(skinfolder, "volthumb1.bmp"));
+                        volthumb2.Image.Save(Path.Combine(skinfolder, "volthumb2.bmp"));
                     }
                 }
                 if (seekc == 1)
@@ -226,14 +319,14 @@ namespace SkinMaker
                     if (verticleseek.Checked)
                     {
                         sw.WriteLine("<Slider id=\"Slider1\" visible=\"True\" left=\"" + seekimagexin + "\" top=\"" + seekimageyin + "\" toolTip=\"Position\" cursor=\"hand\" direction=\"vertical\" transparencyColor=\"#FF00FF\" slide=\"false\" backgroundImage=\"seek1.bmp\" backgroundHoverImage=\"seek1.bmp\" foregroundHoverImage=\"seek2.bmp\" foregroundImage=\"seek2.bmp\" disabledImage=\"seek1.bmp\" thumbImage=\"sliderthumb.bmp\" thumbHoverImage=\"sliderthumb.bmp\" thumbDownImage=\"sliderthumb.bmp\" thumbDisabledImage=\"sliderthumb.bmp\" value=\"wmpprop:player.controls.currentPosition\" onDragEnd=\"jscript:player.controls.currentPosition=value;\" min=\"0\" max=\"wmpprop:player.currentMedia.duration\"/>");
-                        seekimage1.Image.Save(skinfolder + "\\seek1.bmp");
-                        seekimage2.Image.Save(skinfolder + "\\seek2.bmp");
+                        seekimage1.Image.Save(Path.Combine(skinfolder, "seek1.bmp"));
+                        seekimage2.Image.Save(Path.Combine(skinfolder, "seek2.bmp"));
                     }
                     else
                     {
                         sw.WriteLine("<Slider id=\"Slider1\" visible=\"True\" left=\"" + seekimagexin + "\" top=\"" + seekimageyin + "\" toolTip=\"Position\" cursor=\"hand\" transparencyColor=\"#FF00FF\" slide=\"false\" backgroundImage=\"seek1.bmp\" backgroundHoverImage=\"seek1.bmp\" foregroundHoverImage=\"seek2.bmp\" foregroundImage=\"seek2.bmp\" disabledImage=\"seek1.bmp\" thumbImage=\"sliderthumb.bmp\" thumbHoverImage=\"sliderthumb.bmp\" thumbDownImage=\"sliderthumb.bmp\" thumbDisabledImage=\"sliderthumb.bmp\" value=\"wmpprop:player.controls.currentPosition\" onDragEnd=\"jscript:player.controls.currentPosition=value;\" min=\"0\" max=\"wmpprop:player.currentMedia.duration\"/>");
-                        seekimage1.Image.Save(skinfolder + "\\seek1.bmp");
-                        seekimage2.Image.Save(skinfolder + "\\seek2.bmp");
+                        seekimage1.Image.Save(Path.Combine(skinfolder, "seek1.bmp"));
+                        seekimage2.Image.Save(Path.Combine(skinfolder, "seek2.bmp"));
                     }
                 }
 
@@ -241,9 +334,9 @@ namespace SkinMaker
                 if (visc == 1)
                 {
                     sw.WriteLine("<Subview id=\"SubView0\" left=\"" + visxin + "\" top=\"" + visyin + "\" visible=\"True\" horizontalAlignment=\"right\" verticalAlignment=\"bottom\" transparencyColor=\"#FF00FF\" onMouseDown=\"jscript:SubView0.;\" backgroundImage=\"subview0.bmp\" backgroundTiled=\"True\">");
-                    sw.WriteLine("<EFFECTS id=\"ctrlVis\"visible=\"true\"top=\"0\"left=\"0\" width=\"" + visimage.Width + "\" height=\"" + visimage.Height + "\"windowed=\"false\"allowall=\"true\"currentEffectType=\"wmpprop:mediacenter.effectType\"currentPreset=\"wmpprop:mediacenter.effectPreset\"onClick=\"if (event.shiftKey) { if (event.ctrlKey) ctrlVis.previousEffect(); else ctrlVis.Previous();} else { if (event.ctrlKey) ctrlVis.nextEffect(); else ctrlVis.Next(); }mediacenter.effectType=currentEffectType; mediacenter.effectPreset=currentPreset\"/>");
+                    sw.WriteLine("<EFFECTS id=\"ctrlVis\" visible=\"true\" top=\"0\" left=\"0\" width=\"" + visimage.Width + "\" height=\"" + visimage.Height + "\" windowed=\"false\" allowall=\"true\" currentEffectType=\"wmpprop:mediacenter.effectType\" currentPreset=\"wmpprop:mediacenter.effectPreset\" onClick=\"if (event.shiftKey) { if (event.ctrlKey) ctrlVis.previousEffect(); else ctrlVis.Previous();} else { if (event.ctrlKey) ctrlVis.nextEffect(); else ctrlVis.Next(); }mediacenter.effectType=currentEffectType; mediacenter.effectPreset=currentPreset\"/>");
                     sw.WriteLine("</Subview>");
-                    visimage.Image.Save(skinfolder + "\\subview0.bmp");
+                    visimage.Image.Save(Path.Combine(skinfolder, "subview0.bmp"));
                 }
                 // The main view closes here. The playlist, video and equalizer views follow as
                 // sibling views inside the Theme.
@@ -258,7 +351,7 @@ namespace SkinMaker
                     sw.WriteLine("<playlist id=\"pl\" width=\"" + actualplaylist.Width + "\" height=\"" + actualplaylist.Height + "\" backgroundColor=\"" + c1.Name + "\" foregroundcolor=\"" + c2.Name + "\" itemPlayingColor=\"" + c3.Name + "\" itemPlayingBackgroundColor=\"" + c4.Name + "\" disabledItemColor=\"#FFFFFF\"  columns=\"name=Name;artist=Artist;album=Album;duration=Time;\" playlistItemsVisible=\"true\" dropDownVisible=\"true\" allowItemEditing=\"true\" columnsVisible=\"true\" allowColumnSorting=\"true\"/>");
                     sw.WriteLine("</subview>");
                     sw.WriteLine("</View>");
-                    playlist.Image.Save(skinfolder + "\\playlist.bmp");
+                    playlist.Image.Save(Path.Combine(skinfolder, "playlist.bmp"));
                 }
                 if (videoc == 1)
                 {
@@ -269,7 +362,7 @@ namespace SkinMaker
                     sw.WriteLine("<WMPVIDEO id=\"VideoWin\" zIndex=\"1\" top=\"0\" left=\"0\" width=\"" + actualvideo.Width + "\" height=\"" + actualvideo.Height + "\" backgroundColor=\"#000000\" fullScreen=\"false\" stretchToFit=\"true\" shrinkToFit=\"true\" onvideostart=\"SnapToVideo();\"/>");
                     sw.WriteLine("</subview>");
                     sw.WriteLine("</View>");
-                    video.Image.Save(skinfolder + "\\video.bmp");
+                    video.Image.Save(Path.Combine(skinfolder, "video.bmp"));
                 }
                 if (eqc == 1)
                 {
@@ -299,7 +392,7 @@ namespace SkinMaker
                     int eq10y = eq9.Location.Y;
                     int eq11x = eq10.Location.X - 1;
                     int eq11y = eq10.Location.Y;
-                    sw.WriteLine("<View id=\"eqwindow\" Title=\"EQ\" backgroundColor=\"none\" titleBar=\"False\" width=\"" + eqmain.Width + "\" height=\"" + eqmain.Height + "\" backgroundImage=\"eqmain.bmp\" transparencyColor=\"#FF00FF\" clippingColor=\"#FF00FF\" resizable=\"false\" scriptFile=\"actions.js\" onClose=\"JScript:OnViewClose('eqWindow');\" onLoad=\"JScript:OnViewLoad('eqWindow');\">");
+                    sw.WriteLine("<View id=\"eqWindow\" Title=\"EQ\" backgroundColor=\"none\" titleBar=\"False\" width=\"" + eqmain.Width + "\" height=\"" + eqmain.Height + "\" backgroundImage=\"eqmain.bmp\" transparencyColor=\"#FF00FF\" clippingColor=\"#FF00FF\" resizable=\"false\" scriptFile=\"actions.js\" onClose=\"JScript:OnViewClose('eqWindow');\" onLoad=\"JScript:OnViewLoad('eqWindow');\">");
                     // The equalizer element keeps a fixed COM class id. It is the object that the
                     // sliders' eq.gainLevelN and eq.bypass bindings refer to.
                     sw.WriteLine("<EQUALIZERSETTINGS id=\"eq\" tabStop=\"false\" classid=\"clsid:93EB32F5-87B1-45ad-ACC6-0F2483DB83BB\" bypass_onchange=\"UpdateEQMode();\" splineTension=\"0\" enableSplineTension=\"true\"/>");
@@ -317,13 +410,13 @@ namespace SkinMaker
                     sw.WriteLine("<slider left=\"" + eq9x + "\" top=\"" + eq9y + "\" id=\"eq8\" thumbDownImage=\"eqt1.bmp\"\tthumbImage=\"eqt2.bmp\"\tbackgroundimage=\"eqbar.bmp\"\tbordersize=\"7\" min=\"-14\" max=\"14\"\tdirection=\"vertical\" visible=\"true\"\tenabled=\"wmpprop:!eq.bypass\" value=\"wmpprop:eq.gainLevel8\" value_onchange=\"toolTip = Math.round(value); if (!event.shiftKey) eq.gainLevel8 = value;\"\tondragend=\"DoShiftSensitiveEQ(event,8,value);\" toolTip=\"jscript:Math.round(value)\"/>");
                     sw.WriteLine("<slider left=\"" + eq10x + "\" top=\"" + eq10y + "\" id=\"eq9\" thumbDownImage=\"eqt1.bmp\"\tthumbImage=\"eqt2.bmp\"\tbackgroundimage=\"eqbar.bmp\"\tbordersize=\"7\" min=\"-14\" max=\"14\"\tdirection=\"vertical\" visible=\"true\"\tenabled=\"wmpprop:!eq.bypass\" value=\"wmpprop:eq.gainLevel9\" value_onchange=\"toolTip = Math.round(value); if (!event.shiftKey) eq.gainLevel9 = value;\"\tondragend=\"DoShiftSensitiveEQ(event,9,value);\" toolTip=\"jscript:Math.round(value)\"/>");
                     sw.WriteLine("<slider left=\"" + eq11x + "\" top=\"" + eq11y + "\" id=\"eq10\" thumbDownImage=\"eqt1.bmp\"\tthumbImage=\"eqt2.bmp\"\tbackgroundimage=\"eqbar.bmp\"\tbordersize=\"7\" min=\"-14\" max=\"14\"\tdirection=\"vertical\" visible=\"true\"\tenabled=\"wmpprop:!eq.bypass\" value=\"wmpprop:eq.gainLevel10\" value_onchange=\"toolTip = Math.round(value); if (!event.shiftKey) eq.gainLevel10 = value;\"\tondragend=\"DoShiftSensitiveEQ(event,10,value);\" toolTip=\"jscript:Math.round(value)\"/>");
-                    eqmain.Image.Save(skinfolder + "\\eqmain.bmp");
+                    eqmain.Image.Save(Path.Combine(skinfolder, "eqmain.bmp"));
                     // One bar image, taken from eq1, serves as the background for all ten sliders.
-                    eq1.Image.Save(skinfolder + "\\eqbar.bmp");
-                    thumb1.Image.Save(skinfolder + "\\eqt1.bmp");
-                    thumb2.Image.Save(skinfolder + "\\eqt2.bmp");
-                    eqon.Image.Save(skinfolder + "\\eqon.bmp");
-                    eqoff.Image.Save(skinfolder + "\\eqoff.bmp");
+                    eq1.Image.Save(Path.Combine(skinfolder, "eqbar.bmp"));
+                    thumb1.Image.Save(Path.Combine(skinfolder, "eqt1.bmp"));
+                    thumb2.Image.Save(Path.Combine(skinfolder, "eqt2.bmp"));
+                    eqon.Image.Save(Path.Combine(skinfolder, "eqon.bmp"));
+                    eqoff.Image.Save(Path.Combine(skinfolder, "eqoff.bmp"));
                     sw.WriteLine("</View>");
                 }
                 sw.WriteLine("</Theme>");
@@ -341,7 +434,7 @@ namespace SkinMaker
                 progressbar.Value = 60;
                 // main.bmp is saved last, after the definition file is closed, although the
                 // mainWindow view points at it from the start of the file.
-                mainimage.Image.Save(skinfolder + "\\main.bmp");
+                mainimage.Image.Save(Path.Combine(skinfolder, "main.bmp"));
             }
             catch
             {
