@@ -240,7 +240,7 @@ Partial Public Class SkinSetting
                     objImg = CType(insObject.Obj.Clone, Bitmap)
                     ' Saved as PNG under the bare Id, with no extension added, which is the path
                     ' InitAllObject reads.
-                    objImg.Save("WorkExport\Img\" & insObject.Id, ImageFormat.Png)
+                    objImg.Save(Path.Combine("WorkExport", "Img", insObject.Id), ImageFormat.Png)
                     objImg.Dispose()
                 End If
             End If
@@ -589,7 +589,7 @@ insSkin.LayerTimeEndWeek = -1 And insSkin.LayerTimeEnd = -1 And insSkin.LayerTim
             ' Drawing into a fresh bitmap and disposing the one loaded from the file releases the
             ' file, which GDI+ keeps locked while that bitmap lives. Without the copy, the
             ' Directory.Delete of WorkExport at the end of export can fail.
-            bmpOrg = New Bitmap("WorkExport\Img\" & strFileId)
+            bmpOrg = New Bitmap(Path.Combine("WorkExport", "Img", strFileId))
             Dim bmpMirror As Bitmap
             bmpMirror = New Bitmap(bmpOrg.Width, bmpOrg.Height)
             Dim dibGrp As Graphics

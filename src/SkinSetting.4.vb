@@ -322,7 +322,7 @@ Partial Public Class SkinSetting
             If strObj <> "" Then
                 aobTemp = DirectCast(SkinImg.Item(strObj), AllObject)
                 bimTemp = DirectCast(aobTemp.Obj, Bitmap)
-                bimTemp.Save(strBase.SkinName & "\" & aobTemp.Id & ".png", Imaging.ImageFormat.Png)
+                bimTemp.Save(IO.Path.Combine(strBase.SkinName, aobTemp.Id & ".png"), Imaging.ImageFormat.Png)
             End If
         Next
 

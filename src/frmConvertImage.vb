@@ -325,7 +325,7 @@ Public Class frmConvertImage
             objImg = CType(hasObjImage(objKey), AllObject)
             objBmp = CType(objImg.Obj, Bitmap)
             ' Every image is written as PNG named after its Id, whatever its source format was.
-            objBmp.Save("Export\" & objImg.Id & ".png", System.Drawing.Imaging.ImageFormat.Png)
+            objBmp.Save(IO.Path.Combine("Export", objImg.Id & ".png"), System.Drawing.Imaging.ImageFormat.Png)
         Next
     End Sub
 End Class

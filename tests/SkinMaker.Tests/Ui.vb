@@ -10,6 +10,7 @@ Public Module Ui
     Private answers As New Queue(Of Action(Of Form))
     Private answered As New List(Of Form)
     Private unexpected As String
+    Private failed As Exception
     ''' <summary>The text of every message box and the type of every other dialog, as they opened.</summary>
     Public Seen As New List(Of String)
 
@@ -18,7 +19,7 @@ Public Module Ui
         If folder Is Nothing Then folder = IO.Path.Combine(IO.Path.GetTempPath(), "skintest-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(folder)
         Environment.CurrentDirectory = folder
-        answers.Clear() : answered.Clear() : Seen.Clear() : unexpected = Nothing
+        answers.Clear() : answered.Clear() : Seen.Clear() : unexpected = Nothing : failed = Nothing
         Dim failure As Exception = Nothing
         Dim t As New Threading.Thread(Sub()
                                           Dim tmr As New Timer With {.Interval = 50}
@@ -31,6 +32,8 @@ Public Module Ui
                                           Catch ex As Exception
                                               failure = ex
                                           End Try
+                                          ' A failure inside a dialog comes first: it explains the rest.
+                                          If failed IsNot Nothing Then failure = failed
                                           tmr.Stop()
                                           For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                               f.Dispose()
@@ -64,7 +67,16 @@ Public Module Ui
             modal.DialogResult = DialogResult.Cancel
             Exit Sub
         End If
-        answers.Dequeue()(modal)
+        ' Run after this Tick returns, so that dialogs the answer opens are answered in turn.
+        Dim handle As Action(Of Form) = answers.Dequeue()
+        modal.BeginInvoke(New MethodInvoker(Sub()
+                                                Try
+                                                    handle(modal)
+                                                Catch ex As Exception
+                                                    If failed Is Nothing Then failed = ex
+                                                    modal.DialogResult = DialogResult.Cancel
+                                                End Try
+                                            End Sub))
     End Sub
 
     ''' <summary>Drops the files on the control, as the user drops them from a file manager.</summary>
@@ -72,6 +84,29 @@ Public Module Ui
         Dim data As New DataObject(DataFormats.FileDrop, paths)
         Dim args As New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
         GetType(Control).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {args})
+    End Sub
+
+    ''' <summary>
+    ''' Starts SkinSetting on a Work.dat that holds these images (20 x 40 pixels), as the image
+    ''' dialog saves them.
+    ''' </summary>
+    Public Sub StartWith(ByVal ParamArray images() As String)
+        Dim table As New Hashtable
+        For Each name As String In images
+            table.Add(name, New AllObject With {.Obj = New Bitmap(20, 40), .Id = name, .AliasName = name, .Name = name})
+        Next
+        Call New AllObject().AllObjectSave("Work", table, True, True)
+        SkinSetting.Show()
+    End Sub
+
+    ''' <summary>Adds a layer through the add button and the name dialog, and selects it.</summary>
+    Public Sub AddLayer(ByVal name As String)
+        Answer(Of frmName)(Sub(f)
+                               f.txtLayerName.Text = name
+                               f.OK_Button.PerformClick()
+                           End Sub)
+        SkinSetting.btnAddLayer.PerformClick()
+        SkinSetting.lstLayer.SelectedItem = name
     End Sub
 
     ''' <summary>Writes a small PNG of one colour and returns its full path.</summary>
