@@ -22,10 +22,10 @@ Public Class frmBase
         Next
         lblMaxWidth.Text = MaxWid.ToString & "Pixel"
         lblMaxHeight.Text = MaxHei.ToString & "Pixel"
-        ' A blank size box takes the largest loaded image size, which stays 0 when no image with a
+        ' An unset size (0) takes the largest loaded image size, which stays 0 when no image with a
         ' non-empty key is loaded.
-        If txtSkinImageSizeHeight.Text = "" Then txtSkinImageSizeHeight.Text = MaxHei
-        If txtSkinImageSizeWidth.Text = "" Then txtSkinImageSizeWidth.Text = MaxWid
+        If strBase.SkinImageSizeHeight = 0 Then txtSkinImageSizeHeight.Text = MaxHei
+        If strBase.SkinImageSizeWidth = 0 Then txtSkinImageSizeWidth.Text = MaxWid
         BasicToolTip.Active = SkinSetting.mnuToolTip.Checked
     End Sub
     Private Sub btnSubmit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSubmit.Click

@@ -87,13 +87,15 @@ Public Module Ui
     End Sub
 
     ''' <summary>
-    ''' Starts SkinSetting on a Work.dat that holds these images (20 x 40 pixels), as the image
-    ''' dialog saves them.
+    ''' Starts SkinSetting on a Work.dat that holds these images (20 x 40 pixels of teal), as the
+    ''' image dialog saves them.
     ''' </summary>
     Public Sub StartWith(ByVal ParamArray images() As String)
         Dim table As New Hashtable
         For Each name As String In images
-            table.Add(name, New AllObject With {.Obj = New Bitmap(20, 40), .Id = name, .AliasName = name, .Name = name})
+            Dim bmp As New Bitmap(20, 40)
+            Graphics.FromImage(bmp).Clear(Color.Teal)
+            table.Add(name, New AllObject With {.Obj = bmp, .Id = name, .AliasName = name, .Name = name})
         Next
         Call New AllObject().AllObjectSave("Work", table, True, True)
         SkinSetting.Show()
@@ -108,6 +110,17 @@ Public Module Ui
         SkinSetting.btnAddLayer.PerformClick()
         SkinSetting.lstLayer.SelectedItem = name
     End Sub
+
+    ''' <summary>Raises the owner-drawn list's DrawItem for one row, on a white bitmap.</summary>
+    Public Function DrawRow(ByVal list As ListBox, ByVal index As Integer) As Bitmap
+        Dim bmp As New Bitmap(list.Width, list.ItemHeight)
+        Using g As Graphics = Graphics.FromImage(bmp)
+            g.Clear(Color.White)
+            Dim args As New DrawItemEventArgs(g, list.Font, New Rectangle(0, 0, bmp.Width, bmp.Height), index, DrawItemState.None, Color.Black, Color.White)
+            GetType(ListBox).GetMethod("OnDrawItem", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, {args})
+        End Using
+        Return bmp
+    End Function
 
     ''' <summary>Writes a small PNG of one colour and returns its full path.</summary>
     Public Function MakePng(ByVal name As String, ByVal width As Integer, ByVal height As Integer, ByVal colour As Color) As String

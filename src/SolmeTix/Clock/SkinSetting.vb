@@ -308,7 +308,7 @@ Partial Public Class SkinSetting
 
     Private Sub btnDeleteLayer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteLayer.Click
         DelLayer()
-        lstLayer.SelectedIndex = 0
+        If lstLayer.Items.Count > 0 Then lstLayer.SelectedIndex = 0
     End Sub
 
     Private Sub chkSynchronize_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkSynchronize.CheckedChanged
