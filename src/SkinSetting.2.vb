@@ -197,12 +197,16 @@ Partial Public Class SkinSetting
         ' With no selection the new layer goes to the top. Otherwise it is inserted at the
         ' selected index, above the selected layer.
         If intLocation = -1 Then intLocation = 0
+        Dim objSelected As Object = lstLayer.SelectedItem
         lstLayer.Items.Insert(intLocation, strName)
         Dim tmpSkin = New SkinStructure
         tmpSkin.LayerID = strName
         ' Hashtable.Add throws on a key that already exists, so strName must not name an existing
         ' layer.
         hasSkin.Add(strName, tmpSkin)
+        ' The selected layer stays selected; a list that keeps the index instead would show the new
+        ' layer selected while the controls still edit the old one.
+        lstLayer.SelectedItem = objSelected
     End Sub
 
     Private Sub mnuChn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMainLayerChange.Click, mnuChn.Click

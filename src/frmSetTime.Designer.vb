@@ -148,7 +148,6 @@ Partial Class frmSetTime
         'btnOK
         '
         Me.btnOK.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.btnOK.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.btnOK.Location = New System.Drawing.Point(165, 171)
         Me.btnOK.Name = "btnOK"
         Me.btnOK.Size = New System.Drawing.Size(75, 20)

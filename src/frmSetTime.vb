@@ -8,19 +8,6 @@ Public Class frmSetTime
     Public strScheduleHour As String
     Public strScheduleMinute As String
 
-    ''' <summary>
-    ''' The OK button's DialogResult closes the dialog once Click returns, so a failed check clears
-    ''' this to keep the dialog open.
-    ''' </summary>
-    Dim flgWinClose = True
-
-    Private Sub frmSetTime_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Blocks only the close that follows a failed OK check.
-        e.Cancel = Not flgWinClose
-        ' Reset straight away so Cancel or the title-bar close still works after a rejected OK.
-        flgWinClose = True
-    End Sub
-
     Private Sub frmSetTime_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' スケジュール設定の読み込み
@@ -91,13 +78,11 @@ Public Class frmSetTime
                     MsgBox("範囲外数値が入力されています" & vbCrLf & _
                            "有効数値範囲 [1-12]")
                     txtMonth.Focus()
-                    flgWinClose = False
                     Exit Sub
                 End If
             Else
                 MsgBox("数値以外が入力されています")
                 txtMonth.Focus()
-                flgWinClose = False
                 Exit Sub
             End If
         End If
@@ -116,13 +101,11 @@ Public Class frmSetTime
                     MsgBox("範囲外数値が入力されています" & vbCrLf & _
                            "有効数値範囲 [1-31]")
                     txtDay.Focus()
-                    flgWinClose = False
                     Exit Sub
                 End If
             Else
                 MsgBox("数値以外が入力されています")
                 txtDay.Focus()
-                flgWinClose = False
                 Exit Sub
             End If
         End If
@@ -138,7 +121,6 @@ Public Class frmSetTime
             Else
                 MsgBox("曜日が選択されていません")
                 cboWeek.Focus()
-                flgWinClose = False
                 Exit Sub
             End If
         End If
@@ -156,13 +138,11 @@ Public Class frmSetTime
                     MsgBox("範囲外数値が入力されています" & vbCrLf & _
                            "有効数値範囲 [0-23]")
                     txtHour.Focus()
-                    flgWinClose = False
                     Exit Sub
                 End If
             Else
                 MsgBox("数値以外が入力されています")
                 txtHour.Focus()
-                flgWinClose = False
                 Exit Sub
             End If
         End If
@@ -179,16 +159,17 @@ Public Class frmSetTime
                     MsgBox("範囲外数値が入力されています" & vbCrLf & _
                            "有効数値範囲 [0-59]")
                     txtMinute.Focus()
-                    flgWinClose = False
                     Exit Sub
                 End If
             Else
                 MsgBox("数値以外が入力されています")
                 txtMinute.Focus()
-                flgWinClose = False
                 Exit Sub
             End If
         End If
+
+        ' The dialog closes only here, once every part has passed; a failed check leaves it open.
+        Me.DialogResult = DialogResult.OK
 
 
     End Sub

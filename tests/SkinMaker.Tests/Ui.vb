@@ -67,16 +67,26 @@ Public Module Ui
             modal.DialogResult = DialogResult.Cancel
             Exit Sub
         End If
-        ' Run after this Tick returns, so that dialogs the answer opens are answered in turn.
         Dim handle As Action(Of Form) = answers.Dequeue()
-        modal.BeginInvoke(New MethodInvoker(Sub()
-                                                Try
-                                                    handle(modal)
-                                                Catch ex As Exception
-                                                    If failed Is Nothing Then failed = ex
-                                                    modal.DialogResult = DialogResult.Cancel
-                                                End Try
-                                            End Sub))
+        Steps(modal, Sub() handle(modal))
+    End Sub
+
+    ''' <summary>
+    ''' Runs the steps in the dialog one after another, as separate clicks: each after the dialog has
+    ''' handled the one before, and after this Tick, so that dialogs a step opens are answered.
+    ''' </summary>
+    Public Sub Steps(ByVal dialog As Form, ByVal ParamArray actions() As Action)
+        If actions.Length = 0 Then Exit Sub
+        dialog.BeginInvoke(New MethodInvoker(Sub()
+                                                 Try
+                                                     actions(0)()
+                                                 Catch ex As Exception
+                                                     If failed Is Nothing Then failed = ex
+                                                     dialog.DialogResult = DialogResult.Cancel
+                                                     Exit Sub
+                                                 End Try
+                                                 Steps(dialog, actions.Skip(1).ToArray())
+                                             End Sub))
     End Sub
 
     ''' <summary>Drops the files on the control, as the user drops them from a file manager.</summary>
@@ -109,6 +119,19 @@ Public Module Ui
                            End Sub)
         SkinSetting.btnAddLayer.PerformClick()
         SkinSetting.lstLayer.SelectedItem = name
+    End Sub
+
+    ''' <summary>Clicks the control as the user does (a check box toggles).</summary>
+    Public Sub Click(ByVal target As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' Writes Work.xml with these definitions and no layer, as ファイル > 設定保存 writes it.
+    ''' </summary>
+    Public Sub WriteWork(ByVal base As SkinBase, ByVal animations() As SkinAnimation, ByVal digitals() As SkinDigital, ByVal texts() As SkinText, ByVal randoms() As SkinRandom)
+        Dim work As New Skin With {.Base = base, .Skins = {}, .Animation = animations, .Digital = digitals, .Text = texts, .Random = randoms}
+        work.SettingWrite("Work.xml")
     End Sub
 
     ''' <summary>Raises the owner-drawn list's DrawItem for one row, on a white bitmap.</summary>
