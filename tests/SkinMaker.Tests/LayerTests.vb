@@ -5,20 +5,13 @@ Public Class LayerTests
         Return SkinSetting.lstLayer.Items.Cast(Of String).ToArray()
     End Function
 
-    Private Shared Sub AnswerName(ByVal name As String)
-        Ui.Answer(Of frmName)(Sub(f)
-                                  f.txtLayerName.Text = name
-                                  f.OK_Button.PerformClick()
-                              End Sub)
-    End Sub
-
     <Fact>
     Public Sub LayersAreAddedRenamedCopiedMovedAndDeleted()
         Ui.Run(Sub()
                    Ui.StartWith("dial")
                    Ui.AddLayer("a")
                    SkinSetting.cboImageID.SelectedItem = "dial"
-                   AnswerName("b")
+                   Ui.AnswerName("b")
                    SkinSetting.mnuMainLayerAdd.PerformClick()
                    Assert.Equal({"b", "a"}, Names())
 
@@ -35,7 +28,7 @@ Public Class LayerTests
 
                    SkinSetting.lstLayer.SelectedItem = "a"
                    SkinSetting.mnuLayerCopy.PerformClick()
-                   AnswerName("a2")
+                   Ui.AnswerName("a2")
                    SkinSetting.mnuMainLayerPaste.PerformClick()
                    Assert.Equal({"b2", "a2", "a"}, Names())
                    Dim pasted As SkinStructure = SkinSetting.hasSkin("a2")
@@ -67,7 +60,7 @@ Public Class LayerTests
                    Ui.StartWith("dial")
                    Ui.AddLayer("a")
                    For Each name As String In {"a", ""}
-                       AnswerName(name)
+                       Ui.AnswerName(name)
                        Ui.Answer(DialogResult.OK)
                        SkinSetting.btnAddLayer.PerformClick()
                    Next

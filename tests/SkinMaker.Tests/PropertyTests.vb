@@ -4,7 +4,7 @@ Public Class PropertyTests
     <Fact>
     Public Sub PropertiesAreStoredPerLayerAndRecordedInHistory()
         Ui.Run(Sub()
-                   Ui.WriteWork(New SkinBase, {New SkinAnimation With {.AnimationName = "spin", .AnimationImageID = {"dial"}}},
+                   Ui.WriteWork(New SkinBase With {.SkinImageSizeWidth = 120, .SkinImageSizeHeight = 120}, {New SkinAnimation With {.AnimationName = "spin", .AnimationImageID = {"dial"}}},
                                 {New SkinDigital With {.DigitalName = "clock"}}, {New SkinText With {.TextName = "hello"}},
                                 {New SkinRandom With {.RandomName = "dice", .RandomImageID = {"dial"}}})
                    Dim sounds As New Hashtable

@@ -113,12 +113,31 @@ Public Module Ui
 
     ''' <summary>Adds a layer through the add button and the name dialog, and selects it.</summary>
     Public Sub AddLayer(ByVal name As String)
+        AnswerName(name)
+        SkinSetting.btnAddLayer.PerformClick()
+        SkinSetting.lstLayer.SelectedItem = name
+    End Sub
+
+    ''' <summary>The common dialog (colour, font ...) that this modal form belongs to.</summary>
+    Public Function DialogOf(Of T As CommonDialog)(ByVal modal As Form) As T
+        Return DirectCast(modal.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(modal), T)
+    End Function
+
+    ''' <summary>Names the next thing in the name dialog.</summary>
+    Public Sub AnswerName(ByVal name As String)
         Answer(Of frmName)(Sub(f)
                                f.txtLayerName.Text = name
                                f.OK_Button.PerformClick()
                            End Sub)
-        SkinSetting.btnAddLayer.PerformClick()
-        SkinSetting.lstLayer.SelectedItem = name
+    End Sub
+
+    ''' <summary>Lets the program's timers run for a while.</summary>
+    Public Sub Wait(ByVal milliseconds As Integer)
+        Dim until As Date = Date.Now.AddMilliseconds(milliseconds)
+        Do While Date.Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
     End Sub
 
     ''' <summary>Clicks the control as the user does (a check box toggles).</summary>
