@@ -89,11 +89,18 @@ Public Module Ui
                                              End Sub))
     End Sub
 
+    ''' <summary>Raises one of the control's events through its On... method, as Windows Forms does.</summary>
+    Public Sub Raise(ByVal target As Control, ByVal method As String, ByVal args As EventArgs)
+        Dim t As Type = target.GetType()
+        Do While t.GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.DeclaredOnly) Is Nothing
+            t = t.BaseType
+        Loop
+        t.GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.DeclaredOnly).Invoke(target, {args})
+    End Sub
+
     ''' <summary>Drops the files on the control, as the user drops them from a file manager.</summary>
     Public Sub Drop(ByVal target As Control, ByVal ParamArray paths() As String)
-        Dim data As New DataObject(DataFormats.FileDrop, paths)
-        Dim args As New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
-        GetType(Control).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {args})
+        Raise(target, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, paths), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
     End Sub
 
     ''' <summary>
@@ -142,7 +149,7 @@ Public Module Ui
 
     ''' <summary>Clicks the control as the user does (a check box toggles).</summary>
     Public Sub Click(ByVal target As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {EventArgs.Empty})
+        Raise(target, "OnClick", EventArgs.Empty)
     End Sub
 
     ''' <summary>
@@ -159,7 +166,7 @@ Public Module Ui
         Using g As Graphics = Graphics.FromImage(bmp)
             g.Clear(Color.White)
             Dim args As New DrawItemEventArgs(g, list.Font, New Rectangle(0, 0, bmp.Width, bmp.Height), index, DrawItemState.None, Color.Black, Color.White)
-            GetType(ListBox).GetMethod("OnDrawItem", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, {args})
+            Raise(list, "OnDrawItem", args)
         End Using
         Return bmp
     End Function
