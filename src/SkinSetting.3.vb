@@ -225,8 +225,8 @@ Partial Public Class SkinSetting
         '作業用ディレクトリの設定
         If System.IO.Directory.Exists("WorkExport") Then Directory.Delete("WorkExport", True)
         System.IO.Directory.CreateDirectory("WorkExport")
-        System.IO.Directory.CreateDirectory("WorkExport\Img")
-        System.IO.Directory.CreateDirectory("WorkExport\Snd")
+        System.IO.Directory.CreateDirectory(Path.Combine("WorkExport", "Img"))
+        System.IO.Directory.CreateDirectory(Path.Combine("WorkExport", "Snd"))
 
         '------------------------
         '元にするオブジェクトの設定
@@ -583,7 +583,7 @@ insSkin.LayerTimeEndWeek = -1 And insSkin.LayerTimeEnd = -1 And insSkin.LayerTim
 
         ' An empty ID returns a blank object with no Id set.
         If strFileId = "" Then Return insAllObject
-        If File.Exists("WorkExport\Img\" & strFileId) Then
+        If File.Exists(Path.Combine("WorkExport", "Img", strFileId)) Then
 
             Dim bmpOrg As Bitmap
             ' Drawing into a fresh bitmap and disposing the one loaded from the file releases the
@@ -623,7 +623,7 @@ insSkin.LayerTimeEndWeek = -1 And insSkin.LayerTimeEnd = -1 And insSkin.LayerTim
         Dim insAllObject As New AllObject
         If strFileId = "" Then Return insAllObject
 
-        If File.Exists("WorkExport\Snd\" & strFileId) Then
+        If File.Exists(Path.Combine("WorkExport", "Snd", strFileId)) Then
 
             Dim fsRead As System.IO.FileStream
             fsRead = New System.IO.FileStream("WorkExport\Snd\" & strFileId, System.IO.FileMode.Open, System.IO.FileAccess.Read)
