@@ -182,7 +182,8 @@ namespace SkinMaker
             box.Location = new System.Drawing.Point(x, y);
             box.Size = new System.Drawing.Size(width, height);
             box.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle;
-            box.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom;
+            // A view's canvas shows its image at its own size, so that places on it are the image's pixels.
+            box.SizeMode = parent is System.Windows.Forms.TabPage ? System.Windows.Forms.PictureBoxSizeMode.Normal : System.Windows.Forms.PictureBoxSizeMode.Zoom;
             box.Click += new System.EventHandler(this.PickImage);
             this.tips.SetToolTip(box, name);
             parent.Controls.Add(box);
