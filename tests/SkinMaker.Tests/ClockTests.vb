@@ -64,15 +64,17 @@ Public Class ClockTests
     Public Sub DigitalReadOutsShowDateTimeAndWeekdayInTheThreeZeroFormats()
         Dim symbols As String = "0123456789:/MTWRFSU"
         Dim images As New Hashtable
+        Dim symbolOf As New Dictionary(Of Integer, Char)
         For i As Integer = 0 To symbols.Length - 1
-            images.Add("i" & i, Part(Color.FromArgb(255, 40 + i * 10, 255 - i * 10, (i * 70) Mod 256), 2, 1))
+            Dim colour As Color = Color.FromArgb(255, 40 + i * 10, 255 - i * 10, (i * 70) Mod 256)
+            images.Add("i" & i, Part(colour, 2, 1))
+            symbolOf.Add(colour.ToArgb(), symbols(i))
         Next
         Dim row = Function(bmp As Bitmap, from As Integer, count As Integer) As String
                       Dim text As String = ""
                       For x As Integer = from To from + count - 1
-                          Dim c As Color = bmp.GetPixel(x, 0)
-                          text &= If(c.A < 128, " ", symbols(Enumerable.Range(0, symbols.Length).OrderBy(
-                              Function(i) Math.Abs(CType(images("i" & i), AllObject).Obj.GetPixel(0, 0).R - CInt(c.R)) + Math.Abs(CType(images("i" & i), AllObject).Obj.GetPixel(0, 0).G - CInt(c.G))).First()))
+                          Dim argb As Integer = bmp.GetPixel(x, 0).ToArgb()
+                          text &= If(symbolOf.ContainsKey(argb), symbolOf(argb), " "c)
                       Next
                       Return text
                   End Function
