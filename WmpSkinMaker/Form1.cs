@@ -59,6 +59,8 @@ namespace SkinMaker
                 case "volimage": volumec = 1; break;
                 case "seekimage1": seekc = 1; break;
                 case "visimage": visc = 1; break;
+                // The playlist, video and equalizer views take their background image's size.
+                case "playlist": case "video": case "eqmain": box.Size = image.Size; break;
             }
         }
 
@@ -282,15 +284,14 @@ namespace SkinMaker
                 {
                     // Font size is a float, so its text form follows the current culture, and a
                     // culture that uses a comma decimal separator would write e.g. "8,25". The
-                    // colour comes from Color.Name, which is a known name like "Red" or an ARGB
-                    // hex string without '#'.
-                    sw.WriteLine("<Text id=\"Text0\" visible=\"True\" left=\"" + songnamexin + "\" top=\"" + songnameyin + "\" fontFace=\"" + lblsongname.Font.Name + "\" fontSize=\"" + lblsongname.Font.Size + "\" width=\"" + lblsongname.Width + "\" height=\"" + lblsongname.Height + "\" justification=\"center\" wordWrap=\"0\" scrolling =\"true\" scrollingDelay=\"0\" scrollingAmount=\"2\" foregroundColor=\"" + cd.Color.Name + "\" hoverForegroundColor=\"" + cd.Color.Name + "\" value=\"wmpprop:player.currentMedia.name\" value_onchange=\"scrolling=false;moveTo(left,top,5000);\" onendmove=\"scrolling=textWidth&gt;width;\"/>");
+                    // colour is written as the player reads it: a known name like "Red" or #RRGGBB.
+                    sw.WriteLine("<Text id=\"Text0\" visible=\"True\" left=\"" + songnamexin + "\" top=\"" + songnameyin + "\" fontFace=\"" + lblsongname.Font.Name + "\" fontSize=\"" + lblsongname.Font.Size + "\" width=\"" + lblsongname.Width + "\" height=\"" + lblsongname.Height + "\" justification=\"center\" wordWrap=\"0\" scrolling =\"true\" scrollingDelay=\"0\" scrollingAmount=\"2\" foregroundColor=\"" + ColorTranslator.ToHtml(cd.Color) + "\" hoverForegroundColor=\"" + ColorTranslator.ToHtml(cd.Color) + "\" value=\"wmpprop:player.currentMedia.name\" value_onchange=\"scrolling=false;moveTo(left,top,5000);\" onendmove=\"scrolling=textWidth&gt;width;\"/>");
                 }
                 if (timec == 1)
                 {
-                    // The time text takes the same Font.Size and Color.Name formatting as the song
+                    // The time text takes the same Font.Size and colour formatting as the song
                     // name, using lbltime and cd2.
-                    sw.WriteLine("<Text id=\"Text1\" visible=\"True\" left=\"" + timexin + "\" top=\"" + timeyin + "\" width=\"" + lbltime.Size.Width + "\" height=\"" + lbltime.Size.Height + "\" fontFace=\"" + lbltime.Font.Name + "\" fontSize=\"" + lbltime.Font.Size + "\" wordWrap=\"0\" justification=\"center\" foregroundColor=\"" + cd2.Color.Name + "\" hoverForegroundColor=\"" + cd2.Color.Name + "\" value=\"wmpprop:player.controls.currentPositionString\"/>");
+                    sw.WriteLine("<Text id=\"Text1\" visible=\"True\" left=\"" + timexin + "\" top=\"" + timeyin + "\" width=\"" + lbltime.Size.Width + "\" height=\"" + lbltime.Size.Height + "\" fontFace=\"" + lbltime.Font.Name + "\" fontSize=\"" + lbltime.Font.Size + "\" wordWrap=\"0\" justification=\"center\" foregroundColor=\"" + ColorTranslator.ToHtml(cd2.Color) + "\" hoverForegroundColor=\"" + ColorTranslator.ToHtml(cd2.Color) + "\" value=\"wmpprop:player.controls.currentPositionString\"/>");
                 }
                 if (volumec == 1)
                 {

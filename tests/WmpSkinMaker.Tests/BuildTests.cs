@@ -2,6 +2,7 @@ using System;
 using System.Drawing;
 using System.IO;
 using System.Linq;
+using System.Reflection;
 using System.Threading;
 using System.Windows.Forms;
 using System.Xml;
@@ -24,8 +25,11 @@ namespace SkinMaker.Tests
                 {
                     var form = new Form1();
                     foreach (PictureBox box in new[] { form.mainimage, form.playimage, form.playmoverimage, form.plaympressedimage,
-                        form.pauseimage, form.pausemoverimage, form.pausempressedimage, form.volimage, form.volthumb1, form.volthumb2 })
+                        form.pauseimage, form.pausemoverimage, form.pausempressedimage, form.volimage, form.volthumb1, form.volthumb2,
+                        form.playlistimage, form.playlistmoverimage, form.playlistmpressedimage })
                         form.SetImage(box, new Bitmap(4, 4));
+                    form.SetImage(form.playlist, new Bitmap(380, 280));
+                    form.cd2.Color = Color.FromArgb(18, 52, 86);
                     form.filename = "Test";
                     form.author = "Me";
                     form.skinfolder = folder;
@@ -37,6 +41,8 @@ namespace SkinMaker.Tests
                         if (box != null) box.DialogResult = DialogResult.OK;
                     };
                     answer.Start();
+                    // A click on the time text picks its colour.
+                    typeof(Control).GetMethod("OnClick", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(form.lbltime, new object[] { EventArgs.Empty });
                     form.build();
                     answer.Stop();
                 }
@@ -52,13 +58,18 @@ namespace SkinMaker.Tests
             string[] named = wms.SelectNodes("//@*").Cast<XmlAttribute>()
                 .Where(a => a.Value.EndsWith(".bmp")).Select(a => a.Value).Distinct().OrderBy(n => n).ToArray();
             string[] written = Directory.GetFiles(folder, "*.bmp").Select(Path.GetFileName).OrderBy(n => n).ToArray();
-            Assert.Equal(new[] { "main.bmp", "pause.bmp", "pausemoverimage.bmp", "pausempressedimage.bmp", "play.bmp",
-                "playmoverimage.bmp", "plaympressedimage.bmp", "sliderthumb.bmp", "volthumb1.bmp", "volthumb2.bmp", "volume.bmp" }, written);
+            Assert.Equal(new[] { "main.bmp", "pause.bmp", "pausemoverimage.bmp", "pausempressedimage.bmp", "pl.bmp", "play.bmp",
+                "playlist.bmp", "playmoverimage.bmp", "plaympressedimage.bmp", "plmoverimage.bmp", "plmpressedimage.bmp",
+                "sliderthumb.bmp", "volthumb1.bmp", "volthumb2.bmp", "volume.bmp" }, written);
             Assert.Equal(written.Where(n => n != "sliderthumb.bmp"), named);
             Assert.True(File.Exists(Path.Combine(folder, "actions.js")));
             XmlElement play = (XmlElement)wms.SelectSingleNode("//Button[@id='Button0']");
             Assert.Equal("9", play.GetAttribute("left"));
             Assert.Equal("10", play.GetAttribute("top"));
+            // A view takes its background image's size; a chosen colour is written as #RRGGBB.
+            XmlElement playlistView = (XmlElement)wms.SelectSingleNode("//View[@id='plWindow']");
+            Assert.Equal("380x280", playlistView.GetAttribute("width") + "x" + playlistView.GetAttribute("height"));
+            Assert.Equal("#123456", ((XmlElement)wms.SelectSingleNode("//Text[@id='Text1']")).GetAttribute("foregroundColor"));
         }
     }
 }
