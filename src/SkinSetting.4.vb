@@ -190,10 +190,12 @@ Partial Public Class SkinSetting
         Dim strAnimeID As String
         Dim strDigitalID As String
         Dim strTextID As String
+        Dim strRandomID As String
         Dim sstSkins(hasSkin.Keys.Count - 1) As SkinStructure
         Dim saiAnimes(hasAnime.Keys.Count - 1) As SkinAnimation
         Dim satDigitals(hasDigital.Keys.Count - 1) As SkinDigital
         Dim stTexts(hasText.Keys.Count - 1) As SkinText
+        Dim srRandoms(hasRandom.Keys.Count - 1) As SkinRandom
 
         iCount = 0
         ' The layer list and hasSkin must hold the same layers; the array is sized from hasSkin
@@ -222,12 +224,19 @@ Partial Public Class SkinSetting
             iCount += 1
         Next
 
+        iCount = 0
+        For Each strRandomID In hasRandom.Keys
+            srRandoms(iCount) = DirectCast(hasRandom.Item(strRandomID), SkinRandom)
+            iCount += 1
+        Next
+
         xslSkin = New Skin
         xslSkin.Base = strBase
         xslSkin.Skins = sstSkins
         xslSkin.Animation = saiAnimes
         xslSkin.Digital = satDigitals
         xslSkin.Text = stTexts
+        xslSkin.Random = srRandoms
 
         ' The relative path puts the backup in the current working directory, and each tick
         ' overwrites it.

@@ -113,6 +113,7 @@ Partial Public Class SkinSetting
 			If SkinImg.ContainsKey("Dummy") Then
 				MsgBox("スキンにパーツ画像が見つかりませんでした。" & vbNewLine & "システムを終了します。", MsgBoxStyle.Critical)
 				System.Windows.Forms.Application.[Exit]()
+				End
 			End If
 		End If
 		' Autosave starts only after the parts have been loaded.

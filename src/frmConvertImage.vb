@@ -215,6 +215,7 @@ Public Class frmConvertImage
                 Case Else
                     un_type = True
                     type = ""
+                    Continue For
             End Select
 
             'ファイルの処理

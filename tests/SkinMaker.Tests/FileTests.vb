@@ -15,9 +15,12 @@ Public Class FileTests
     Public Sub AutosaveWritesBackupAndClosingAsksToSave()
         Ui.Run(Sub()
                    StartSkin("Sky")
+                   SkinSetting.hasRandom.Add("dice", New SkinRandom With {.RandomName = "dice"})
                    SkinSetting.tmrAutoSave.Interval = 100
                    Ui.Wait(400)
-                   Assert.Equal("face", New Skin().SettingRead("Backup.xml").Skins.Single().LayerID)
+                   Dim backup As Skin = New Skin().SettingRead("Backup.xml")
+                   Assert.Equal("face", backup.Skins.Single().LayerID)
+                   Assert.Equal("dice", backup.Random.Single().RandomName)
                    Ui.Answer(DialogResult.Cancel)
                    SkinSetting.Close()
                    Assert.True(SkinSetting.Visible)

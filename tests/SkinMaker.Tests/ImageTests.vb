@@ -6,11 +6,11 @@ Public Class ImageTests
         Ui.Run(Sub()
                    Ui.StartWith("dial")
                    Dim hand As String = Ui.MakePng("hand", 10, 50, Color.Blue)
-                   Dim notes As String = IO.Path.Combine(Environment.CurrentDirectory, "notes.txt")
+                   Dim notes As String = IO.Path.Combine(Environment.CurrentDirectory, "notes")
                    IO.File.WriteAllText(notes, "x")
                    Ui.Answer(Of frmConvertImage)(Sub(f)
                                                      Ui.Answer(DialogResult.OK)
-                                                     Ui.Drop(f.lstFileImage, hand, notes)
+                                                     Ui.Drop(f.lstFileImage, notes, hand)
                                                      f.lstFileImage.SelectedItem = "hand"
                                                      Assert.Equal("10Pixel", f.lblWidth.Text)
                                                      Assert.Equal("50Pixel", f.lblHeight.Text)

@@ -23,6 +23,8 @@ Public Class StartTests
                                           SkinSetting.cboImageID.SelectedItem = "dial"
                                           SkinSetting.mnuMainFileSave.PerformClick()
                                           Assert.False(SkinSetting.flgChange)
+                                          SkinSetting.txtX.Text = "5"
+                                          Assert.True(SkinSetting.flgChange)
                                       End Sub)
         Assert.True(IO.File.Exists(IO.Path.Combine(folder, "Work.xml")))
         Ui.Run(Sub()

@@ -106,7 +106,7 @@ Partial Public Class SkinSetting
 
     Private Sub AllChanged()
         If TemporaryReadLock = False Then
-
+            flgChange = True
             LayerChangeStack.Add(TemporaryLayer())
 
 
