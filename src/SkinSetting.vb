@@ -113,6 +113,7 @@ Partial Public Class SkinSetting
 			If SkinImg.ContainsKey("Dummy") Then
 				MsgBox("スキンにパーツ画像が見つかりませんでした。" & vbNewLine & "システムを終了します。", MsgBoxStyle.Critical)
 				System.Windows.Forms.Application.[Exit]()
+				' Under Mono, Exit disposes this form while it is still being created; End stops the program here.
 				End
 			End If
 		End If
