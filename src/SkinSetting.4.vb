@@ -250,6 +250,11 @@ Partial Public Class SkinSetting
         mnuPreview.Checked = Not (mnuPreview.Checked)
         If mnuPreview.Checked Then
             frmPreview.Show()
+            ' A new preview takes the selected layer and its lock, as the first one did.
+            If lstLayer.SelectedIndex <> -1 Then
+                frmPreview.TemporaryLayer = TemporaryLayer()
+                frmPreview.LayerLock = chkMoveLock.Checked
+            End If
         Else
             frmPreview.Close()
         End If
@@ -384,6 +389,7 @@ Partial Public Class SkinSetting
         ' values.
         CreateLayerTimeEnd()
         CreateLayerTimeStart()
+        AllChanged()
     End Sub
 
     Private Sub btnTimeEnd_Click( _
@@ -412,6 +418,7 @@ Partial Public Class SkinSetting
 
         CreateLayerTimeEnd()
         CreateLayerTimeStart()
+        AllChanged()
     End Sub
 
     Private Sub CreateLayerTimeStart()

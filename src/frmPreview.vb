@@ -387,6 +387,8 @@ Public Class frmPreview
     Private Sub ObjectMove(ByVal KeyCode As Keys)
         '画像が空なら終了
         If IsNothing(bmpBase) Then Exit Sub
+        ' A locked layer stays where it is.
+        If LayerLock Then Exit Sub
 
         Dim frmTxt As TextBox
 
@@ -515,6 +517,7 @@ Public Class frmPreview
         Else
             '位置移動システムオフならば、ドラッグ座標に従い選択されている
             'レイヤーの移動をする
+            If LayerLock Then Exit Sub
             If flgMouseDown Then
                 ' A move without the left button held ends the layer drag, and MouseUp then writes
                 ' nothing back.
@@ -730,7 +733,7 @@ Public Class frmPreview
             Return _LayerLock
         End Get
         Set(ByVal value As Boolean)
-            ' Only the cursor and tooltip change here.
+            ' The cursor and tooltip change here; the layer drag and ObjectMove read the lock.
             _LayerLock = value
             If value Then
                 picPreview.Cursor = Cursors.No

@@ -28,6 +28,7 @@ Public Class PeriodTests
                    SkinSetting.btnTimeEnd.PerformClick()
                    Assert.Equal("12/24 (月) 18:30", SkinSetting.lblLayerTimeStart.Text)
                    Assert.Equal("**/** (***) 6:**", SkinSetting.lblLayerTimeEnd.Text)
+                   Assert.Equal({18, 6}, {frmPreview.TemporaryLayer.LayerTimeStart, frmPreview.TemporaryLayer.LayerTimeEnd})
                    SkinSetting.saveSetting()
                    Dim face As SkinStructure = SkinSetting.hasSkin("face")
                    Assert.Equal({12, 24, 1, 18, 30, -1, -1, -1, 6, -1},

@@ -21,6 +21,13 @@ Public Class PreviewTests
                    Ui.Raise(frmPreview.picPreview, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 135, 100, 0))
                    Ui.Raise(frmPreview.picPreview, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 135, 100, 0))
                    Assert.Equal({"21", "1"}, {SkinSetting.txtX.Text, SkinSetting.txtY.Text})
+                   ' A move-locked layer stays.
+                   Ui.Click(SkinSetting.chkMoveLock)
+                   frmPreview.btnRight.PerformClick()
+                   Ui.Raise(frmPreview.picPreview, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 100, 100, 0))
+                   Ui.Raise(frmPreview.picPreview, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 135, 100, 0))
+                   Ui.Raise(frmPreview.picPreview, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 135, 100, 0))
+                   Assert.Equal({"21", "1"}, {SkinSetting.txtX.Text, SkinSetting.txtY.Text})
 
                    frmPreview.trcHour.Value = 5
                    Ui.Raise(frmPreview.trcHour, "OnScroll", EventArgs.Empty)
