@@ -151,6 +151,10 @@ Public Class frmAnimation
         ' Runs while oldName still names the previous animation, so that animation's frame list is
         ' saved before the list is refilled.
         saveSetting()
+        ' From here the rows, drawn while the list is refilled, show this animation; the frames
+        ' selected were the previous animation's.
+        oldName = lstAnimationID.Items(lstAnimationID.SelectedIndex)
+        lstAnimationImage.ClearSelected()
 
         Dim setAnime As SkinAnimation = hasAnime(lstAnimationID.Items(lstAnimationID.SelectedIndex))
         setAnimationImageList(setAnime.AnimationImageID)
@@ -164,9 +168,6 @@ Public Class frmAnimation
                 lstAnimationImage.Items.Add(aryAnimationID(intIdx))
             Next
         End If
-
-        ' Updated last, after the list holds this animation's frames.
-        oldName = lstAnimationID.Items(lstAnimationID.SelectedIndex)
     End Sub
 
     ''' <summary>
@@ -213,6 +214,10 @@ Public Class frmAnimation
     Private Sub frmAnimation_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
         ' Runs however the dialog closed, and hands the table back to SkinSetting.
         SkinSetting.hasAnime = hasAnime
+        ' Mono only hides the owned preview windows, so they are closed here and the next opening
+        ' gets new ones.
+        frmAnimationPreview.Close()
+        frmAnimationPreviewOption.Close()
     End Sub
 
     Private Sub frmAnimation_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -254,6 +259,12 @@ Public Class frmAnimation
         AddHandler lstImage.DrawItem, AddressOf lst_DrawItem
         AddHandler lstAnimationImage.DrawItem, AddressOf lst_DrawItem
 
+        ' Under Mono the modal loop disables the forms shown while the dialog loads, so the preview
+        ' windows are shown once the loop runs.
+        BeginInvoke(New MethodInvoker(AddressOf ShowPreview))
+    End Sub
+
+    Private Sub ShowPreview()
         frmAnimationPreview.Show()
         frmAnimationPreview.setInterval(50)
         ' As owner, this form keeps the preview in front of it and closes it along with itself.

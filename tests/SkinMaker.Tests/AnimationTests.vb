@@ -31,20 +31,31 @@ Public Class AnimationTests
                                                               End Sub,
                                                               Sub()
                                                                   Assert.True(frmAnimationPreviewOption.Visible)
+                                                                  frmAnimationPreviewOption.trcPreviewSpeed.Value = 10
+                                                                  Ui.Raise(frmAnimationPreviewOption.trcPreviewSpeed, "OnScroll", EventArgs.Empty)
                                                                   Ui.Wait(300)
                                                                   Assert.NotNull(frmAnimationPreview.picAnimationImage.Image)
+                                                                  Assert.Equal(100, frmAnimationPreview.tmrAnimation.Interval)
                                                                   Ui.AnswerName("wave2")
                                                                   f.mnuChn.PerformClick()
                                                                   Ui.AnswerName("spare")
                                                                   f.btnAddLayer.PerformClick()
+                                                                  AddFrame(f, "f2")
                                                               End Sub,
                                                               Sub()
+                                                                  ' From the second of two frames to an animation of one frame.
+                                                                  f.lstAnimationID.SelectedItem = "wave2"
+                                                                  f.lstAnimationImage.SelectedIndex = 1
+                                                                  f.lstAnimationID.SelectedItem = "spare"
+                                                                  Assert.Equal({"f2"}, f.lstAnimationImage.Items.Cast(Of String).ToArray())
                                                                   Ui.Answer(DialogResult.Yes)
                                                                   f.btnDeleteLayer.PerformClick()
                                                               End Sub,
+                                                              Sub() f.lstAnimationID.SelectedItem = "wave2",
                                                               Sub() f.OK_Button.PerformClick())
                                               End Sub)
                    SkinSetting.mnuMainDefineAnime.PerformClick()
+                   Assert.False(frmAnimationPreviewOption.Visible)
                    Assert.Equal({"wave2"}, SkinSetting.hasAnime.Keys.Cast(Of String).ToArray())
                    Dim wave As SkinAnimation = SkinSetting.hasAnime("wave2")
                    Assert.Equal({"f1", "f3"}, wave.AnimationImageID)
