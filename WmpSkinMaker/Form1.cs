@@ -1,6 +1,7 @@
 using System;
 using System.Drawing;
 using System.IO;
+using System.Security;
 using System.Windows.Forms;
 using ICSharpCode.SharpZipLib.Zip;
 using System.Threading;
@@ -113,6 +114,8 @@ namespace SkinMaker
         /// </summary>
         public void build()
         {
+            FileStream fs = null;
+            StreamWriter sw = null;
             try
             {
                 // This message box is modal, so the build only starts after the user dismisses it.
@@ -160,19 +163,19 @@ namespace SkinMaker
                 eqxin = eqimage.Location.X - 1;
                 eqyin = eqimage.Location.Y;
                 progressbar.Value = 20;
-                // Both support files are copied from a fixed install path, overwriting any
+                // Both support files are copied from the program's own folder, overwriting any
                 // existing copies. If either file is absent, the exception skips the rest of the
                 // build.
-                File.Copy("C:\\program files\\priderel\\skin maker\\actions.js", skinfolder + "\\actions.js", true);
-                File.Copy("C:\\program files\\priderel\\skin maker\\sliderthumb.bmp", skinfolder + "\\sliderthumb.bmp", true);
+                File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "actions.js"), skinfolder + "\\actions.js", true);
+                File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "sliderthumb.bmp"), skinfolder + "\\sliderthumb.bmp", true);
                 // FileMode.Create truncates an existing definition of the same name, so a rebuild
                 // replaces it completely.
-                FileStream fs = new FileStream(skinfolder + "\\" + filename + ".wms", FileMode.Create, FileAccess.Write);
-                StreamWriter sw = new StreamWriter((Stream)fs);
+                fs = new FileStream(skinfolder + "\\" + filename + ".wms", FileMode.Create, FileAccess.Write);
+                sw = new StreamWriter((Stream)fs);
                 sw.Flush();
-                // filename and author are inserted into the XML attribute as they are. A double
-                // quote or an ampersand in either value would break the attribute.
-                sw.WriteLine("<Theme id=\"Summary\" title=\"" + filename + "\" author=\"" + author + "\" Copyright=\"This skin is created using WMP Skin Maker\">");
+                // filename and author are escaped, so a double quote or an ampersand stays inside
+                // the XML attribute.
+                sw.WriteLine("<Theme id=\"Summary\" title=\"" + SecurityElement.Escape(filename) + "\" author=\"" + SecurityElement.Escape(author) + "\" Copyright=\"This skin is created using WMP Skin Maker\">");
                 sw.WriteLine("<View id=\"mainWindow\" backgroundImage=\"main.bmp\" titleBar=\"False\" transparencyColor=\"#FF00FF\" clippingColor=\"#FF00FF\" scriptFile=\"actions.js\" onLoad=\"onLoad();\">");
                 sw.WriteLine("<player PlayState_onchange=\"checkPlayerState()\" OpenState_onchange=\"checkPlayerState()\" status_onChange=\"updateMetadata('status');\" currentPlaylist_onChange=\"updateMetadata('playlist')\" />");
                 // When play is enabled and playcb2 is checked, Play and Pause share one position,
@@ -349,7 +352,7 @@ namespace SkinMaker
                     // without the one-pixel X shift. c1 to c4 give the colours for the background,
                     // the text, the playing item and the playing item's background.
                     sw.WriteLine("<subview id=\"pl_bg\" zIndex=\"4\" top=\"" + actualplaylist.Location.Y + "\" left=\"" + actualplaylist.Location.X + "\" width=\"" + actualplaylist.Width + "\" height=\"" + actualplaylist.Height + "\" backgroundColor=\"" + c1.Name + "\">");
-                    sw.WriteLine("<playlist id=\"pl\" width=\"" + actualplaylist.Width + "\" height=\"" + actualplaylist.Height + "\" backgroundColor=\"" + c1.Name + "\" foregroundcolor=\"" + c2.Name + "\" itemPlayingColor=\"" + c3.Name + "\" itemPlayingBackgroundColor=\"" + c4.Name + "\" disabledItemColor=\"#FFFFFF\"  columns=\"name=Name;artist=Artist;album=Album;duration=Time;\" playlistItemsVisible=\"true\" dropDownVisible=\"true\" allowItemEditing=\"true\" columnsVisible=\"true\" allowColumnSorting=\"true\"/>");
+                    sw.WriteLine("<playlist id=\"pl\" width=\"" + actualplaylist.Width + "\" height=\"" + actualplaylist.Height + "\" backgroundColor=\"" + ColorTranslator.ToHtml(c1) + "\" foregroundcolor=\"" + ColorTranslator.ToHtml(c2) + "\" itemPlayingColor=\"" + ColorTranslator.ToHtml(c3) + "\" itemPlayingBackgroundColor=\"" + ColorTranslator.ToHtml(c4) + "\" disabledItemColor=\"#FFFFFF\"  columns=\"name=Name;artist=Artist;album=Album;duration=Time;\" playlistItemsVisible=\"true\" dropDownVisible=\"true\" allowItemEditing=\"true\" columnsVisible=\"true\" allowColumnSorting=\"true\"/>");
                     sw.WriteLine("</subview>");
                     sw.WriteLine("</View>");
                     playlist.Image.Save(Path.Combine(skinfolder, "playlist.bmp"));
@@ -423,8 +426,8 @@ namespace SkinMaker
                 sw.WriteLine("</Theme>");
                 progressbar.Value = 40;
                 // Closing the writer flushes the buffered text to the file. Nothing is written to
-                // disk until this point. If an exception is thrown before it, the writer and
-                // stream stay open and the .wms may be empty or incomplete.
+                // disk until this point. If an exception is thrown before it, finally closes both,
+                // and the .wms holds what was written up to the failure.
                 sw.Close();
                 fs.Close();
                 progressbar.Value = 50;
@@ -440,6 +443,11 @@ namespace SkinMaker
             catch
             {
                 MessageBox.Show("Please select all images which you are using SKIN IS INCOMPLETE and WILL NOT WORK");
+            }
+            finally
+            {
+                if (sw != null) sw.Close();
+                if (fs != null) fs.Close();
             }
         }
     }
