@@ -70,48 +70,51 @@ Class GzipCompression
 
         binOutput.Seek(_OFFSET_, SeekOrigin.Begin)
 
-        For i = 0 To cnt - 1
-            message &= "Count:" & i.ToString & vbCrLf
-            message &= "FileName:" & allNames(i) & vbCrLf
+        ' A file that fails to read still leaves the archive closed.
+        Try
+            For i = 0 To cnt - 1
+                message &= "Count:" & i.ToString & vbCrLf
+                message &= "FileName:" & allNames(i) & vbCrLf
 
-            input = New FileStream(filePaths(i), FileMode.Open)
-            filesize = CInt(input.Length)
-            ' The array has filesize+1 slots, and only the first filesize bytes are read and
-            ' compressed. CInt throws for a file of 2 GB or more.
-            Dim data(filesize) As Byte
-            Dim bytes As Integer = input.Read(data, 0, filesize)
-            input.Close()
+                input = New FileStream(filePaths(i), FileMode.Open)
+                filesize = CInt(input.Length)
+                ' The array has filesize+1 slots, and only the first filesize bytes are read and
+                ' compressed. CInt throws for a file of 2 GB or more.
+                Dim data(filesize) As Byte
+                Dim bytes As Integer = input.Read(data, 0, filesize)
+                input.Close()
 
-            ' On a short read the partly written archive is left on disk and Nothing is returned.
-            If bytes <> filesize Then
-                binOutput.Close()
-                output.Close()
-                MsgBox("読み込みに失敗しました")
+                ' On a short read the partly written archive is left on disk and Nothing is returned.
+                If bytes <> filesize Then
+                    binOutput.Close()
+                    output.Close()
+                    MsgBox("読み込みに失敗しました")
 
-                Return Nothing
-            End If
+                    Return Nothing
+                End If
 
-            origin = New MemoryStream(filesize)
-            ' leaveOpen is True so origin can still be read after Close, which writes the gzip
-            ' trailer. origin.Length is final only after that Close.
-            Dim decompress As New GZipStream(origin, CompressionMode.Compress, True)
-            decompress.Write(data, 0, filesize)
-            decompress.Close()
+                origin = New MemoryStream(filesize)
+                ' leaveOpen is True so origin can still be read after Close, which writes the gzip
+                ' trailer. origin.Length is final only after that Close.
+                Dim decompress As New GZipStream(origin, CompressionMode.Compress, True)
+                decompress.Write(data, 0, filesize)
+                decompress.Close()
 
-            ' BinaryWriter puts the name's length before it, which ReadString in Decompress
-            ' depends on.
-            binOutput.Write(allNames(i))
-            binOutput.Write(filesize)
-            binOutput.Write(CInt(origin.Length))
-            binOutput.Write(origin.ToArray)
-            message &= "OriginalSize:" & filesize.ToString & vbCrLf
-            message &= "CompressionSize:" & CInt(origin.Length).ToString & vbCrLf
+                ' BinaryWriter puts the name's length before it, which ReadString in Decompress
+                ' depends on.
+                binOutput.Write(allNames(i))
+                binOutput.Write(filesize)
+                binOutput.Write(CInt(origin.Length))
+                binOutput.Write(origin.ToArray)
+                message &= "OriginalSize:" & filesize.ToString & vbCrLf
+                message &= "CompressionSize:" & CInt(origin.Length).ToString & vbCrLf
 
-            origin.Close()
-        Next
-
-        binOutput.Close()
-        output.Close()
+                origin.Close()
+            Next
+        Finally
+            binOutput.Close()
+            output.Close()
+        End Try
 
         Return message
     End Function
@@ -188,41 +191,45 @@ Class GzipCompression
         Dim i, j, k As Integer
         Dim entryBase As String = System.IO.Path.GetFullPath(newPath & "\")
 
-        For i = 0 To fileCount - 1
-            ' The name, both sizes and the data are all read before the range check, so a skipped
-            ' entry still leaves the reader at the start of the next entry.
-            entryName = System.IO.Path.GetFullPath(newPath & "\" & bin.ReadString)
-            ' The original size is not used; the compressed size alone sets how many bytes are
-            ' read.
-            k = bin.ReadInt32
-            filesize = bin.ReadInt32
-            Dim data(filesize) As Byte
-            data = bin.ReadBytes(filesize)
+        ' A truncated or corrupt archive still leaves both files closed.
+        Try
+            For i = 0 To fileCount - 1
+                ' The name, both sizes and the data are all read before the range check, so a skipped
+                ' entry still leaves the reader at the start of the next entry.
+                entryName = System.IO.Path.GetFullPath(newPath & "\" & bin.ReadString)
+                ' The original size is not used; the compressed size alone sets how many bytes are
+                ' read.
+                k = bin.ReadInt32
+                filesize = bin.ReadInt32
+                Dim data(filesize) As Byte
+                data = bin.ReadBytes(filesize)
 
-            ' A resolved name that leaves entryBase, for example through "..\", or that equals it,
-            ' is not written.
-            If entryName.Length <= entryBase.Length OrElse _
-               Not entryName.StartsWith(entryBase, StringComparison.OrdinalIgnoreCase) Then
-                Continue For
-            End If
+                ' A resolved name that leaves entryBase, for example through "..\", or that equals it,
+                ' is not written.
+                If entryName.Length <= entryBase.Length OrElse _
+                   Not entryName.StartsWith(entryBase, StringComparison.OrdinalIgnoreCase) Then
+                    Continue For
+                End If
 
-            original = New MemoryStream(data)
-            ' An existing file with the same name is overwritten.
-            output = New FileStream(entryName, FileMode.Create)
-            Dim decompress As New GZipStream(original, CompressionMode.Decompress)
-            Do
-                j = decompress.ReadByte
-                If j = -1 Then Exit Do
+                original = New MemoryStream(data)
+                ' An existing file with the same name is overwritten.
+                output = New FileStream(entryName, FileMode.Create)
+                Dim decompress As New GZipStream(original, CompressionMode.Decompress)
+                Do
+                    j = decompress.ReadByte
+                    If j = -1 Then Exit Do
 
-                output.WriteByte(CType(j, Byte))
-            Loop
+                    output.WriteByte(CType(j, Byte))
+                Loop
 
-            decompress.Close()
-            output.Close()
-        Next
-
-        bin.Close()
-        input.Close()
+                decompress.Close()
+                output.Close()
+            Next
+        Finally
+            If output IsNot Nothing Then output.Close()
+            bin.Close()
+            input.Close()
+        End Try
     End Sub
 
 End Class

@@ -632,6 +632,7 @@ Public Class Skin
             ''XMLファイルを閉じる
             fs.Close()
         Catch
+            If fs IsNot Nothing Then fs.Close()
         End Try
         ' XmlSerializer builds the object through the constructor, so a file without a SkinVersion
         ' element keeps "1.0" and is treated as an old file. Comparing a Nothing version with

@@ -86,12 +86,13 @@ Partial Public Class SkinSetting
             ' The thumbnail box is centered on x = 40, right of the separator at x = 29. Example:
             ' a 100x50 image gives ratio 0.2, a 20x10 thumbnail, and x = 10 - 10 + 30 = 30.
             e.Graphics.DrawImageUnscaled(Image, 10 - LayerImage.Width * ratio / 2 + 30, e.Bounds.Y, 20, 20)
-
-            '色を破棄
-            FONT.Dispose()
-            brush.Dispose()
+            i.Dispose()
+            Image.Dispose()
         Catch ex As Exception
         End Try
+        '色を破棄
+        FONT.Dispose()
+        brush.Dispose()
 
         'アイテムの枠を描画
         e.DrawFocusRectangle()
@@ -131,11 +132,13 @@ Partial Public Class SkinSetting
             ' Same scaling as the layer list but with no icon column, so the thumbnail is centered
             ' on x = 10 and the text starts at 22.
             e.Graphics.DrawImageUnscaled(Image, 10 - LayerImage.Width * ratio / 2, e.Bounds.Y, 20, 20)
-            '色を破棄
-            FONT.Dispose()
-            brush.Dispose()
+            i.Dispose()
+            Image.Dispose()
         Catch ex As Exception
         End Try
+        '色を破棄
+        FONT.Dispose()
+        brush.Dispose()
 
         'アイテムの枠を描画
         e.DrawFocusRectangle()
@@ -257,6 +260,7 @@ Partial Public Class SkinSetting
 
     Public Sub DelLayer()
         Dim getSelected As Object = lstLayer.SelectedIndex
+        If getSelected = -1 Then Exit Sub
         If MsgBox(lstLayer.Items(getSelected) & "を消してもよろしいですか", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "確認") = vbYes Then DelLayer(getSelected)
     End Sub
 

@@ -375,6 +375,7 @@ Partial Public Class SkinSetting
 
         ' On Cancel, the stored schedule is left unchanged.
         If frmTimeDialog.DialogResult = DialogResult.Cancel Then
+            frmTimeDialog.Dispose()
             Exit Sub
         End If
 
@@ -406,6 +407,7 @@ Partial Public Class SkinSetting
         frmTimeDialog.ShowDialog()
 
         If frmTimeDialog.DialogResult = DialogResult.Cancel Then
+            frmTimeDialog.Dispose()
             Exit Sub
         End If
 

@@ -945,7 +945,7 @@ Partial Class SkinSetting
         'mnuMainDefineRandom
         '
         Me.mnuMainDefineRandom.Index = 5
-        Me.mnuMainDefineRandom.Shortcut = System.Windows.Forms.Shortcut.CtrlShiftS
+        Me.mnuMainDefineRandom.Shortcut = System.Windows.Forms.Shortcut.CtrlShiftR
         Me.mnuMainDefineRandom.Text = "ランダム画像定義"
         '
         'mnuSound

@@ -63,6 +63,19 @@ Partial Public Class SkinSetting
 		End If
 	End Sub
 	''' <summary>
+	''' In a text box, Delete and Ctrl+X, C, V and A edit the text; elsewhere they are the shortcuts of
+	''' the menu items (delete, end, copy, paste and add a layer).
+	''' </summary>
+	Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+		If TypeOf ActiveControl Is TextBoxBase Then
+			Select Case keyData
+				Case Keys.Delete, Keys.Control Or Keys.X, Keys.Control Or Keys.C, Keys.Control Or Keys.V, Keys.Control Or Keys.A
+					Return False
+			End Select
+		End If
+		Return MyBase.ProcessCmdKey(msg, keyData)
+	End Function
+	''' <summary>
 	''' Order matters here: the time values and combos come first, then the parts are loaded, the
 	''' combos filled, and the image check runs before autosave and preview start.
 	''' </summary>

@@ -71,6 +71,7 @@ Public Class frmAnimation
 
         fnm.txtLayerName.Text = lstAnimationID.Items(chgIndex)
         fnm.ShowDialog()
+        If fnm.DialogResult = Windows.Forms.DialogResult.Cancel Then Exit Sub
 
         ' Keeping the same name also counts as taken, so that rename is refused.
         If chkExisting(fnm.txtLayerName.Text) = False Then
@@ -110,11 +111,15 @@ Public Class frmAnimation
 
         intYesNo = MsgBox(lstAnimationID.Items(delIndex) & "を消してもよろしいですか", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "確認")
         If intYesNo = vbYes Then
+            ' Its frames go while the animation is still in the table, which their handlers read.
+            lstAnimationImage.Items.Clear()
             ' The key is read from the row, so the table entry is removed before the row.
             hasAnime.Remove(lstAnimationID.Items(delIndex))
             lstAnimationID.Items.RemoveAt(delIndex)
-            ' With no animation shown, saveSetting stops writing into the deleted entry.
+            ' With no animation shown, saveSetting stops writing into the deleted entry; the first
+            ' animation left, if any, is shown.
             oldName = ""
+            If lstAnimationID.Items.Count > 0 Then lstAnimationID.SelectedIndex = 0
         Else
             Exit Sub
         End If
@@ -275,7 +280,7 @@ Public Class frmAnimation
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         ' Needs an animation to be shown. New frames are appended in lstImage order.
-        If lstImage.SelectedIndex = -1 Then Exit Sub
+        If lstImage.SelectedIndex = -1 Or oldName = "" Then Exit Sub
         Dim obj As Object
 
         For Each obj In lstImage.SelectedItems
@@ -285,7 +290,7 @@ Public Class frmAnimation
             ReDim Preserve anm.AnimationImageID(lstAnimationImage.Items.Count - 1)
             anm.AnimationImageID(lstAnimationImage.Items.Count - 1) = obj
             ' New elements default to Point(0,0), so a new frame starts with no offset.
-            ReDim Preserve anm.MovePoint(lstAnimationImage.Items.Count)
+            ReDim Preserve anm.MovePoint(lstAnimationImage.Items.Count - 1)
         Next
     End Sub
 
@@ -395,12 +400,14 @@ Public Class frmAnimation
                 ' Centres the thumbnail in the 20-pixel column at 10 minus half the scaled width.
                 ' Example: a scaled width of 10 starts at x=5.
                 e.Graphics.DrawImageUnscaled(bmpNew, CInt(10 - bmpOrignal.Width * double_x / 2), e.Bounds.Y + 0, 20, 20)
-                fnt.Dispose()
-                bru.Dispose()
+                grp.Dispose()
+                bmpNew.Dispose()
 
             Catch ex As Exception
 
             End Try
+            fnt.Dispose()
+            bru.Dispose()
         End If
 
         ' フォーカスがある項目ならば、フォーカス枠を描画する
@@ -424,6 +431,7 @@ Public Class frmAnimation
     End Sub
 
     Private Sub btnAllLeft_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAllLeft.Click
+        If oldName = "" Then Exit Sub
         Dim anm As SkinAnimation = hasAnime(oldName)
         Dim movePoint() As Point = anm.MovePoint
         Dim intIndex As Integer
@@ -443,6 +451,7 @@ Public Class frmAnimation
     End Sub
 
     Private Sub btnAllRight_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAllRight.Click
+        If oldName = "" Then Exit Sub
         Dim anm As SkinAnimation = hasAnime(oldName)
         Dim movePoint() As Point = anm.MovePoint
         Dim intIndex As Integer
@@ -460,6 +469,7 @@ Public Class frmAnimation
     End Sub
 
     Private Sub btnAllUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAllUp.Click
+        If oldName = "" Then Exit Sub
         Dim anm As SkinAnimation = hasAnime(oldName)
         Dim movePoint() As Point = anm.MovePoint
         Dim intIndex As Integer
@@ -478,6 +488,7 @@ Public Class frmAnimation
     End Sub
 
     Private Sub btnAllDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAllDown.Click
+        If oldName = "" Then Exit Sub
         Dim anm As SkinAnimation = hasAnime(oldName)
         Dim movePoint() As Point = anm.MovePoint
         Dim intIndex As Integer
@@ -526,6 +537,7 @@ Public Class frmAnimation
     End Sub
 
     Private Sub txtX_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtX.TextChanged
+        If oldName = "" Then Exit Sub
         Dim anm As SkinAnimation = hasAnime(oldName)
         Dim movePoint() As Point = anm.MovePoint
         If lstAnimationImage.SelectedIndices.Count = 1 Then
@@ -539,6 +551,7 @@ Public Class frmAnimation
     End Sub
 
     Private Sub txtY_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtY.TextChanged
+        If oldName = "" Then Exit Sub
         Dim anm As SkinAnimation = hasAnime(oldName)
         Dim movePoint() As Point = anm.MovePoint
         If lstAnimationImage.SelectedIndices.Count = 1 Then

@@ -49,11 +49,17 @@ Public Class frmAnimationPreview
         Catch ex As Exception
             tmrAnimation.Interval = 1000
             intAnimationCount = 0
+            g.Dispose()
+            bm.Dispose()
             Exit Sub
         End Try
+        g.Dispose()
         ' Restores the chosen speed after a one-second pause or retry.
         tmrAnimation.Interval = intInterval
+        ' The frame replaced was drawn here too, so it is released.
+        Dim bmOld As Image = picAnimationImage.Image
         picAnimationImage.Image = bm
+        If bmOld IsNot Nothing Then bmOld.Dispose()
         ' The index only advances after a frame has been drawn.
         intAnimationCount = intAnimationCount + 1
     End Sub

@@ -29,10 +29,14 @@ Public Class frmBase
         BasicToolTip.Active = SkinSetting.mnuToolTip.Checked
     End Sub
     Private Sub btnSubmit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSubmit.Click
+        ' CInt throws on empty or non-numeric text, so with either size box not a number the
+        ' dialog stays open and nothing is changed.
+        If Not IsNumeric(txtSkinImageSizeHeight.Text) Or Not IsNumeric(txtSkinImageSizeWidth.Text) Then
+            MsgBox("数値以外が入力されています")
+            Exit Sub
+        End If
         strBase.SkinName = txtSkinName.Text
         strBase.SkinCreator = txtSkinCreator.Text
-        ' CInt throws on empty or non-numeric text, so both size boxes must hold whole numbers
-        ' before OK.
         strBase.SkinImageSizeHeight = CInt(txtSkinImageSizeHeight.Text)
         strBase.SkinImageSizeWidth = CInt(txtSkinImageSizeWidth.Text)
         strBase.SkinPass = txtSkinPassword.Text

@@ -206,9 +206,9 @@ Public Class frmConvertImage
             fileExt = fileExtSplit(fileExtSplit.Length - 1)
             imageName = fileSplit(fileSplit.Length - 1)
 
-            ' The extension match is case-sensitive, so only these exact lowercase extensions are
-            ' accepted. Any other file is skipped and counted for the warning.
-            Select Case fileExt
+            ' The extension is matched in any case. Any other file is skipped and counted for the
+            ' warning.
+            Select Case fileExt.ToLower
                 Case "bmp", "png", "jpg", "gif"     '画像ファイルの時は無条件に画像として扱う
                     type = "Image"
 

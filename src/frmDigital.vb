@@ -91,6 +91,7 @@ Public Class frmDigital
 
         frm.txtLayerName.Text = CStr(lstDigitalID.Items(CInt(oOldID)))
         frm.ShowDialog()
+        If frm.DialogResult = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
 
         '-- 重複チェックをし、ダメならば戻る
         If chkExisting(frm.txtLayerName.Text) = False Then
@@ -688,6 +689,7 @@ Public Class frmDigital
             intPos = intPos + bmpDot2.Width
         End If
 
+        g.Dispose()
         Return bmpApp
 
     End Function
@@ -792,11 +794,12 @@ Public Class frmDigital
             bmpSlash = CType(SkinImg(cboImage_SlashID.SelectedItem).Obj, Bitmap)
         End If
 
-        ' If building the preview throws, the preview falls back to this blank 1x1 bitmap.
-        Dim temp As New Bitmap(1, 1)
+        ' If building the preview throws, the preview falls back to a blank 1x1 bitmap.
+        Dim temp As Bitmap
         Try
             temp = CreateBitmap()
         Catch ex As Exception
+            temp = New Bitmap(1, 1)
         End Try
 
         ' Previews wider than 50 or taller than 600 pixels are zoomed. Smaller ones are shown at
@@ -807,7 +810,10 @@ Public Class frmDigital
             picImage.SizeMode = PictureBoxSizeMode.Normal
         End If
 
+        ' The preview replaced is this handler's own bitmap, so it is released.
+        Dim oldImage As Image = picImage.Image
         picImage.Image = temp
+        If oldImage IsNot Nothing Then oldImage.Dispose()
 
     End Sub
 

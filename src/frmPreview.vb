@@ -366,15 +366,17 @@ Public Class frmPreview
         drawingGraphicsR = Graphics.FromImage(drawingBitmapR)
 
         'まず白紙に
-        drawingGraphicsR.FillRectangle( _
-                            New SolidBrush(Color.FromArgb(intBackgroundColor)) _
-                            , 0, 0, picPreview.Width, picPreview.Height)
+        Using brsBackground As New SolidBrush(Color.FromArgb(intBackgroundColor))
+            drawingGraphicsR.FillRectangle(brsBackground, 0, 0, picPreview.Width, picPreview.Height)
+        End Using
 
         '上に描画
+        drawingGraphicsR.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
         drawingGraphicsR.DrawImage(drawingBitmap, 0 - srcH.Value, 0 - srcV.Value, CInt(drawingBitmap.Width * dblScale), CInt(drawingBitmap.Height * dblScale))
 
-        picPreview.CreateGraphics.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
-        picPreview.CreateGraphics.DrawImage(drawingBitmapR, 0, 0)
+        Using grpPreview As Graphics = picPreview.CreateGraphics
+            grpPreview.DrawImage(drawingBitmapR, 0, 0)
+        End Using
 
         drawingBitmap.Dispose()
         drawingGraphics.Dispose()
@@ -529,11 +531,12 @@ Public Class frmPreview
                 Dim i As Integer
                 Dim j As Integer
 
-                ' Converts the mouse offset from screen pixels to skin pixels by undoing the zoom.
-                ' With a 200-pixel-wide skin shown at 350 pixels, a 35-pixel drag moves the layer
-                ' 20. The result is rounded on assignment to Integer.
+                ' Converts the mouse offset from screen pixels to skin pixels by undoing the zoom,
+                ' which scales both axes by the width. With a 200-pixel-wide skin shown at 350
+                ' pixels, a 35-pixel drag moves the layer 20. The result is rounded on assignment to
+                ' Integer.
                 i = ((e.X - pntMouse.X) * bmpBase.Width) / (intBaseSize * intZoom)
-                j = ((e.Y - pntMouse.Y) * bmpBase.Height) / (intBaseSize * intZoom)
+                j = ((e.Y - pntMouse.Y) * bmpBase.Width) / (intBaseSize * intZoom)
 
                 'ＣＴＲＬを押していたら
                 If (System.Windows.Forms.Control.ModifierKeys And Keys.Control) = Keys.Control Then
@@ -672,8 +675,8 @@ Public Class frmPreview
 
     Private Sub cboZoomOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboZoomOut.Click
         intZoom = intZoom - 1
-        ' Zoom stays at 0 or above; at 0 the skin is drawn at zero size.
-        If intZoom <= 0 Then intZoom = 0
+        ' Zoom stays at 1 or above; at 0 the skin would be drawn at zero size.
+        If intZoom <= 0 Then intZoom = 1
         WinResize()
         ImageDrawMain(datTime)
     End Sub

@@ -3,8 +3,8 @@ Namespace SkinMaker
 Public Class frmRandom
 
     ''' <summary>
-    ''' Load replaces this with SkinSetting.hasRandom, and a Hashtable is a reference type, so edits
-    ''' here change that same table. Keys are set names and each key must equal its
+    ''' Load fills this with copies of SkinSetting.hasRandom's sets, so edits reach SkinSetting only
+    ''' when the dialog closes with OK. Keys are set names and each key must equal its
     ''' SkinRandom.RandomName, because the name shown in lstRandomID is used as the key.
     ''' </summary>
     Public hasRandom As New Hashtable ' このスキン設定に存在するランダム切替設定を格納
@@ -105,6 +105,9 @@ Public Class frmRandom
 
         ' LayerName画面を起動し、ユーザーに入力させる
         frmName.ShowDialog()
+
+        ' キャンセル時は抜ける
+        If frmName.DialogResult = DialogResult.Cancel Then Exit Sub
 
         ' ユーザーが入力した文字が既存の場合
         If chkExisting(frmName.txtLayerName.Text) = False Then
@@ -305,26 +308,29 @@ Public Class frmRandom
 
     ''' <summary>
     ''' Disposed fires only when the form is disposed. Close on a form shown with ShowDialog does
-    ''' not dispose it.
+    ''' not dispose it. Cancel leaves SkinSetting's sets as they were.
     ''' </summary>
     Private Sub frmRandom_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
 
         ' hasRandomを SkinSetting に渡す
-        SkinSetting.hasRandom = Me.hasRandom
+        If Me.DialogResult = DialogResult.OK Then SkinSetting.hasRandom = Me.hasRandom
 
     End Sub
 
     ' ロード時処理
     Private Sub frmRandom_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        ' 存在する定義を取得
-        Me.hasRandom = SkinSetting.hasRandom
-
         ' リストボックスを初期化
         lstImage.Items.Clear() : Me.lstRandomID.Items.Clear()
 
         ' ランダム切替に使えるimgファイル名をリストに読み込み
         Dim keyImg As String, keyRandom As String
+
+        ' 存在する定義の写しを取得
+        Me.hasRandom = New Hashtable
+        For Each keyRandom In SkinSetting.hasRandom.Keys()
+            Me.hasRandom.Add(keyRandom, SkinSetting.hasRandom.Item(keyRandom).Clone())
+        Next
         For Each keyImg In SkinSetting.SkinImg.Keys()
             ' Later code uses these listed Ids as keys into SkinSetting.SkinImg. lstImage is
             ' sorted, so its order differs from the table's order.
@@ -451,14 +457,16 @@ Public Class frmRandom
 
             ' 描画
             e.Graphics.DrawImageUnscaled(imgView, 10 - imgParts.Width * dblView / 2, e.Bounds.Y + 0, 20, 20)
-
-            ' リソースのクリア
-            fnt.Dispose()
-            brash.Dispose()
+            grfView.Dispose()
+            imgView.Dispose()
 
         Catch ex As Exception
 
         End Try
+
+        ' リソースのクリア
+        fnt.Dispose()
+        brash.Dispose()
 
         ' フォーカスの描画
         e.DrawFocusRectangle()

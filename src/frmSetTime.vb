@@ -13,10 +13,10 @@ Public Class frmSetTime
         ' スケジュール設定の読み込み
         If strScheduleMonth = "-1" Then
             radMonth.Checked = False
-            radMinuteNothing.Checked = True
+            radMonthNothing.Checked = True
         Else
             radMonth.Checked = True
-            radMinuteNothing.Checked = False
+            radMonthNothing.Checked = False
             txtMonth.Text = strScheduleMonth
         End If
         If strScheduleDay = "-1" Then
@@ -71,9 +71,10 @@ Public Class frmSetTime
         Else
             ' 月に数値が入力された場合
             If IsNumeric(txtMonth.Text) Then
-                ' Both bounds are inclusive: 1 to 12.
-                If 1 <= CInt(txtMonth.Text) And CInt(txtMonth.Text) <= 12 Then
-                    strScheduleMonth = txtMonth.Text
+                ' Both bounds are inclusive: 1 to 12. The value is compared as typed and stored as a
+                ' whole number.
+                If 1 <= CDbl(txtMonth.Text) And CDbl(txtMonth.Text) <= 12 Then
+                    strScheduleMonth = CInt(txtMonth.Text)
                 Else
                     MsgBox("範囲外数値が入力されています" & vbCrLf & _
                            "有効数値範囲 [1-12]")
@@ -95,8 +96,8 @@ Public Class frmSetTime
             If IsNumeric(txtDay.Text) Then
                 ' Accepts 1 to 31 whatever the month, so a day such as 31 for a 30-day month is
                 ' not rejected here.
-                If 1 <= CInt(txtDay.Text) And CInt(txtDay.Text) <= 31 Then
-                    strScheduleDay = txtDay.Text
+                If 1 <= CDbl(txtDay.Text) And CDbl(txtDay.Text) <= 31 Then
+                    strScheduleDay = CInt(txtDay.Text)
                 Else
                     MsgBox("範囲外数値が入力されています" & vbCrLf & _
                            "有効数値範囲 [1-31]")
@@ -132,8 +133,8 @@ Public Class frmSetTime
             ' 時に数値が入力された場合
             If IsNumeric(txtHour.Text) Then
                 ' Hours run from 0, unlike month and day.
-                If 0 <= CInt(txtHour.Text) And CInt(txtHour.Text) <= 23 Then
-                    strScheduleHour = txtHour.Text
+                If 0 <= CDbl(txtHour.Text) And CDbl(txtHour.Text) <= 23 Then
+                    strScheduleHour = CInt(txtHour.Text)
                 Else
                     MsgBox("範囲外数値が入力されています" & vbCrLf & _
                            "有効数値範囲 [0-23]")
@@ -153,8 +154,8 @@ Public Class frmSetTime
         Else
             ' 分に数値が入力された場合
             If IsNumeric(txtMinute.Text) Then
-                If 0 <= CInt(txtMinute.Text) And CInt(txtMinute.Text) <= 59 Then
-                    strScheduleMinute = txtMinute.Text
+                If 0 <= CDbl(txtMinute.Text) And CDbl(txtMinute.Text) <= 59 Then
+                    strScheduleMinute = CInt(txtMinute.Text)
                 Else
                     MsgBox("範囲外数値が入力されています" & vbCrLf & _
                            "有効数値範囲 [0-59]")

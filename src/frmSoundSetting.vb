@@ -79,7 +79,7 @@ Public Class frmSoundSetting
             strType = strExt(strExt.Length - 1)
             strName = strFile(strFile.Length - 1)
 
-            Select Case strType '' bmp, jpg, png, wav, mid, lmdをVBの大文字小文字で判別してはいけない
+            Select Case strType.ToLower '' bmp, jpg, png, wav, mid, lmdをVBの大文字小文字で判別してはいけない
                 Case "wav"
                     type = "Sound"
                 Case Else
@@ -164,7 +164,8 @@ Public Class frmSoundSetting
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub frmSoundSetting_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        hasObjSound = SkinSetting.SkinSnd
+        ' A copy of the table, so Cancel leaves the skin's sounds as they were.
+        hasObjSound = CType(SkinSetting.SkinSnd.Clone, Hashtable)
         For Each key As Object In hasObjSound.Keys
             ' Listing by Id only finds entries later if Id equals the key, as it does for dropped
             ' files.
@@ -236,6 +237,7 @@ Public Class frmSoundSetting
     Private Sub lstPictDel()
         Dim sk As SkinStructure
         Dim key As String
+        If lstFileSound.SelectedItem Is Nothing Then Exit Sub
         ' Deletion is refused while any layer's LayerSoundID equals the selected name.
         For Each key In SkinSetting.hasSkin.Keys
             sk = SkinSetting.hasSkin(key)

@@ -48,6 +48,8 @@ Public Class frmText
         Dim strOrg As Object = lstTextID.Items(lstTextID.SelectedIndex)
         dlgName.txtLayerName.Text = lstTextID.Items.Item(indexChange)
         dlgName.ShowDialog()
+        'キャンセルなら
+        If dlgName.DialogResult = Windows.Forms.DialogResult.Cancel Then Exit Sub
         If Not chkExisting(dlgName.txtLayerName.Text) Then MsgBox("そのIDは既存です" & vbNewLine & "変更は取り消されました") : Exit Sub
         ' ハッシュテーブルの処理
         Dim tmpText As SkinText = hasText(strOrg)

@@ -36,6 +36,13 @@ Public Class AnimationTests
                                                                   Ui.Wait(300)
                                                                   Assert.NotNull(frmAnimationPreview.picAnimationImage.Image)
                                                                   Assert.Equal(100, frmAnimationPreview.tmrAnimation.Interval)
+                                                                  ' A rename cancelled in the name dialog keeps the name.
+                                                                  Ui.Answer(Of frmName)(Sub(n)
+                                                                                            n.txtLayerName.Text = "gone"
+                                                                                            n.Cancel_Button.PerformClick()
+                                                                                        End Sub)
+                                                                  f.mnuChn.PerformClick()
+                                                                  Assert.Equal("wave", f.lstAnimationID.SelectedItem)
                                                                   Ui.AnswerName("wave2")
                                                                   f.mnuChn.PerformClick()
                                                                   Ui.AnswerName("spare")
@@ -51,7 +58,11 @@ Public Class AnimationTests
                                                                   Ui.Answer(DialogResult.Yes)
                                                                   f.btnDeleteLayer.PerformClick()
                                                               End Sub,
-                                                              Sub() f.lstAnimationID.SelectedItem = "wave2",
+                                                              Sub()
+                                                                  ' The animation left is shown, with its own frames.
+                                                                  Assert.Equal("wave2", f.lstAnimationID.SelectedItem)
+                                                                  Assert.Equal({"f1", "f3"}, f.lstAnimationImage.Items.Cast(Of String).ToArray())
+                                                              End Sub,
                                                               Sub() f.OK_Button.PerformClick())
                                               End Sub)
                    SkinSetting.mnuMainDefineAnime.PerformClick()

@@ -5,6 +5,7 @@ Public Class BaseTests
     Public Sub BaseSettingsAreStoredAndUnsetSizeTakesTheLargestImage()
         Ui.Run(Sub()
                    Ui.StartWith("dial")
+                   Ui.AddLayer("face")
                    Ui.Answer(Of frmBase)(Sub(f)
                                              Assert.Equal("20", f.txtSkinImageSizeWidth.Text)
                                              Assert.Equal("40", f.txtSkinImageSizeHeight.Text)
@@ -12,6 +13,12 @@ Public Class BaseTests
                                              f.txtSkinCreator.Text = "Aoi"
                                              f.txtSkinPassword.Text = "pw"
                                              f.txtHomePageURL.Text = "http://sky.example"
+                                             ' A size that is not a number keeps the dialog open and changes nothing.
+                                             f.txtSkinImageSizeWidth.Text = ""
+                                             Ui.Answer(DialogResult.OK)
+                                             f.btnSubmit.PerformClick()
+                                             Assert.NotEqual("Sky", SkinSetting.strBase.SkinName)
+                                             f.txtSkinImageSizeWidth.Text = "20"
                                              f.btnSubmit.PerformClick()
                                          End Sub)
                    SkinSetting.mnuMainDefineBase.PerformClick()
@@ -19,6 +26,8 @@ Public Class BaseTests
                    Assert.Equal({"Sky", "Aoi", "pw", "http://sky.example"}, {base.SkinName, base.SkinCreator, base.SkinPass, base.HomePageURL})
                    Assert.Equal(New Size(20, 40), New Size(base.SkinImageSizeWidth, base.SkinImageSizeHeight))
                    Assert.True(SkinSetting.flgChange)
+                   ' The dialog leaves no layer selected and no image chosen; an edit then records nothing.
+                   SkinSetting.txtX.Text = "5"
                End Sub)
     End Sub
 End Class

@@ -32,10 +32,12 @@ Public Class ClockTests
         Dim images As New Hashtable From {{"dot", Part(Color.Red, 10, 10)}}
         Dim hours As New SkinStructure With {.LayerImageID = "dot", .LayerTimeStart = 22, .LayerTimeEnd = 2}
         Dim months As New SkinStructure With {.LayerImageID = "dot", .LayerTimeStartMonth = 11, .LayerTimeEndMonth = 2}
+        Dim days As New SkinStructure With {.LayerImageID = "dot", .LayerTimeStartDay = 25, .LayerTimeEndDay = 5}
         For Each c In {New With {.Layer = hours, .Time = #2024-06-01 23:00#, .Shown = True}, New With {.Layer = hours, .Time = #2024-06-01 01:59#, .Shown = True},
                        New With {.Layer = hours, .Time = #2024-06-01 02:00#, .Shown = False}, New With {.Layer = hours, .Time = #2024-06-01 12:00#, .Shown = False},
                        New With {.Layer = months, .Time = #2024-12-01#, .Shown = True}, New With {.Layer = months, .Time = #2024-01-31#, .Shown = True},
-                       New With {.Layer = months, .Time = #2024-02-01#, .Shown = False}, New With {.Layer = months, .Time = #2024-06-01#, .Shown = False}}
+                       New With {.Layer = months, .Time = #2024-02-01#, .Shown = False}, New With {.Layer = months, .Time = #2024-06-01#, .Shown = False},
+                       New With {.Layer = days, .Time = #2024-01-31#, .Shown = True}}
             Assert.True(c.Shown = IsRed(Draw(New Size(40, 40), c.Time, images, {c.Layer}).GetPixel(20, 5)), c.Time.ToString())
         Next
     End Sub

@@ -82,5 +82,44 @@ Public Class DefinitionTests
                    Assert.Contains("dice", SkinSetting.cboRandomID.Items.Cast(Of String))
                End Sub)
     End Sub
+
+    ''' <summary>Types another name in the rename dialog and cancels it.</summary>
+    Private Shared Sub CancelRename(ByVal rename As ToolStripItem)
+        Ui.Answer(Of frmName)(Sub(n)
+                                  n.txtLayerName.Text = "other"
+                                  n.Cancel_Button.PerformClick()
+                              End Sub)
+        rename.PerformClick()
+    End Sub
+
+    ''' <summary>A cancelled rename keeps the name; the random set dialog cancelled keeps the sets.</summary>
+    <Fact>
+    Public Sub CancelKeepsNamesAndRandomSets()
+        Ui.Run(Sub()
+                   Ui.WriteWork(New SkinBase, {}, {New SkinDigital With {.DigitalName = "clock"}}, {New SkinText With {.TextName = "hello"}}, {New SkinRandom With {.RandomName = "dice"}})
+                   Ui.StartWith("r1")
+                   Ui.Answer(Of frmDigital)(Sub(f)
+                                                CancelRename(f.mnuChn)
+                                                Assert.Equal({"clock"}, f.lstDigitalID.Items.Cast(Of String).ToArray())
+                                                f.OK_Button.PerformClick()
+                                            End Sub)
+                   SkinSetting.mnuMainDefineDigital.PerformClick()
+                   Ui.Answer(Of frmText)(Sub(f)
+                                             CancelRename(f.mnuChn)
+                                             Assert.Equal({"hello"}, f.lstTextID.Items.Cast(Of String).ToArray())
+                                             f.OK_Button.PerformClick()
+                                         End Sub)
+                   SkinSetting.mnuMainDefineText.PerformClick()
+                   Ui.Answer(Of frmRandom)(Sub(f)
+                                               CancelRename(f.mnuChn)
+                                               Assert.Equal({"dice"}, f.lstRandomID.Items.Cast(Of String).ToArray())
+                                               Ui.AnswerName("more")
+                                               f.btnAddLayer.PerformClick()
+                                               f.Cancel_Button.PerformClick()
+                                           End Sub)
+                   SkinSetting.mnuMainDefineRandom.PerformClick()
+                   Assert.Equal({"dice"}, SkinSetting.hasRandom.Keys.Cast(Of String).ToArray())
+               End Sub)
+    End Sub
 End Class
 End Namespace

@@ -5,7 +5,9 @@ Public Class ImageTests
     Public Sub DroppedImagesAreListedExportedAndSaved()
         Ui.Run(Sub()
                    Ui.StartWith("dial")
-                   Dim hand As String = Ui.MakePng("hand", 10, 50, Color.Blue)
+                   ' The extension counts in any case.
+                   Dim hand As String = IO.Path.ChangeExtension(Ui.MakePng("hand", 10, 50, Color.Blue), "PNG")
+                   IO.File.Move(IO.Path.ChangeExtension(hand, "png"), hand)
                    Dim notes As String = IO.Path.Combine(Environment.CurrentDirectory, "notes")
                    IO.File.WriteAllText(notes, "x")
                    Ui.Answer(Of frmConvertImage)(Sub(f)

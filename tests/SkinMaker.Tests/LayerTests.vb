@@ -43,6 +43,14 @@ Public Class LayerTests
                    ' The row shows the layer's image as a 10 x 20 thumbnail right of the icons.
                    Assert.Equal(Color.Teal.ToArgb(), Ui.DrawRow(SkinSetting.lstLayer, 2).GetPixel(39, 10).ToArgb())
 
+                   ' In a text box, Delete and Ctrl+X go to the text, not to the delete and end menu items.
+                   SkinSetting.ActiveControl = SkinSetting.txtX
+                   For Each key As Keys In {Keys.Delete, Keys.Control Or Keys.X}
+                       Dim msg As Message = Message.Create(SkinSetting.txtX.Handle, &H100, New IntPtr(key And Keys.KeyCode), IntPtr.Zero)
+                       Assert.False(GetType(Form).GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(SkinSetting, {msg, key}))
+                   Next
+                   Assert.Equal({"b2", "a2", "a"}, Names())
+
                    For Each name As String In {"b2", "a2", "a"}
                        Ui.Answer(DialogResult.Yes)
                        SkinSetting.lstLayer.SelectedItem = name
@@ -50,6 +58,8 @@ Public Class LayerTests
                    Next
                    Assert.Empty(Names())
                    Assert.Equal(0, SkinSetting.hasSkin.Count)
+                   ' With no layer left, delete does nothing.
+                   SkinSetting.mnuMainLayerDelete.PerformClick()
                End Sub)
     End Sub
 

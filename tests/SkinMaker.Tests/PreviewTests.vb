@@ -4,7 +4,7 @@ Public Class PreviewTests
     <Fact>
     Public Sub PreviewRunsAndMovesTheSelectedLayer()
         Ui.Run(Sub()
-                   Ui.WriteWork(New SkinBase With {.SkinImageSizeWidth = 200, .SkinImageSizeHeight = 200}, {}, {}, {}, {})
+                   Ui.WriteWork(New SkinBase With {.SkinImageSizeWidth = 200, .SkinImageSizeHeight = 100}, {}, {}, {}, {})
                    Ui.StartWith("dial")
                    Ui.AddLayer("face")
                    SkinSetting.cboImageID.SelectedItem = "dial"
@@ -16,18 +16,19 @@ Public Class PreviewTests
                    frmPreview.btnRight.PerformClick()
                    frmPreview.btnDown.PerformClick()
                    Assert.Equal({"1", "1"}, {SkinSetting.txtX.Text, SkinSetting.txtY.Text})
-                   ' A 35 pixel drag on the 350 pixel view of a 200 pixel skin moves the layer 20.
+                   ' A 35 pixel drag on the 350 pixel view of a 200 x 100 skin moves the layer 20 each
+                   ' way: the view scales both axes by the width.
                    Ui.Raise(frmPreview.picPreview, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 100, 100, 0))
-                   Ui.Raise(frmPreview.picPreview, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 135, 100, 0))
-                   Ui.Raise(frmPreview.picPreview, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 135, 100, 0))
-                   Assert.Equal({"21", "1"}, {SkinSetting.txtX.Text, SkinSetting.txtY.Text})
+                   Ui.Raise(frmPreview.picPreview, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 135, 135, 0))
+                   Ui.Raise(frmPreview.picPreview, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 135, 135, 0))
+                   Assert.Equal({"21", "21"}, {SkinSetting.txtX.Text, SkinSetting.txtY.Text})
                    ' A move-locked layer stays.
                    Ui.Click(SkinSetting.chkMoveLock)
                    frmPreview.btnRight.PerformClick()
                    Ui.Raise(frmPreview.picPreview, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 100, 100, 0))
                    Ui.Raise(frmPreview.picPreview, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 135, 100, 0))
                    Ui.Raise(frmPreview.picPreview, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 135, 100, 0))
-                   Assert.Equal({"21", "1"}, {SkinSetting.txtX.Text, SkinSetting.txtY.Text})
+                   Assert.Equal({"21", "21"}, {SkinSetting.txtX.Text, SkinSetting.txtY.Text})
 
                    frmPreview.trcHour.Value = 5
                    Ui.Raise(frmPreview.trcHour, "OnScroll", EventArgs.Empty)
@@ -39,6 +40,15 @@ Public Class PreviewTests
                    Assert.Equal(50 * 12 - frmPreview.picPreview.Width, frmPreview.srcH.Maximum)
                    frmPreview.cboZoomClear.PerformClick()
                    Assert.Equal(0, frmPreview.srcH.Maximum)
+                   ' Zoom out stops at 1, where a 5 pixel drag on the 50 pixel view moves the layer 20.
+                   Ui.Click(SkinSetting.chkMoveLock)
+                   For zoom As Integer = 1 To 7
+                       frmPreview.cboZoomOut.PerformClick()
+                   Next
+                   Ui.Raise(frmPreview.picPreview, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 100, 100, 0))
+                   Ui.Raise(frmPreview.picPreview, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 105, 100, 0))
+                   Ui.Raise(frmPreview.picPreview, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 105, 100, 0))
+                   Assert.Equal({"41", "21"}, {SkinSetting.txtX.Text, SkinSetting.txtY.Text})
                    frmPreview.btnStopStart.Checked = True
                    Assert.Equal("開始", frmPreview.btnStopStart.Text)
                    frmPreview.CheckTopmost.Checked = True

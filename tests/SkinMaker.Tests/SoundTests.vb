@@ -1,9 +1,9 @@
 Namespace SkinMaker.Tests
 ''' <summary>Job 3: the sound dialog (定義 > 音声定義).</summary>
 Public Class SoundTests
-    ''' <summary>A short silent PCM wave file.</summary>
+    ''' <summary>A short silent PCM wave file of this file name.</summary>
     Private Shared Function MakeWav(ByVal name As String) As String
-        Dim path As String = IO.Path.Combine(Environment.CurrentDirectory, name & ".wav")
+        Dim path As String = IO.Path.Combine(Environment.CurrentDirectory, name)
         Using w As New IO.BinaryWriter(IO.File.Create(path))
             w.Write("RIFF".ToCharArray()) : w.Write(36 + 800) : w.Write("WAVEfmt ".ToCharArray())
             w.Write(16) : w.Write(CShort(1)) : w.Write(CShort(1)) : w.Write(8000) : w.Write(8000) : w.Write(CShort(1)) : w.Write(CShort(8))
@@ -16,7 +16,8 @@ Public Class SoundTests
     Public Sub DroppedWavIsPlayedAndSaved()
         Ui.Run(Sub()
                    Ui.StartWith("dial")
-                   Dim bell As String = MakeWav("bell")
+                   ' The extension counts in any case.
+                   Dim bell As String = MakeWav("bell.WAV")
                    Dim text As String = Ui.MakePng("notsound", 2, 2, Color.Red)
                    Ui.Answer(Of frmSoundSetting)(Sub(f)
                                                      Ui.Answer(DialogResult.OK)
@@ -43,6 +44,14 @@ Public Class SoundTests
                    Ui.AddLayer("face")
                    SkinSetting.cboSoundID.SelectedItem = "bell"
                    SkinSetting.saveSetting()
+                   ' A delete and then Cancel keeps the sounds.
+                   Ui.Answer(Of frmSoundSetting)(Sub(f)
+                                                     f.lstFileSound.SelectedItem = "gong"
+                                                     f.btnDelete.PerformClick()
+                                                     f.Cancel_Button.PerformClick()
+                                                 End Sub)
+                   SkinSetting.mnuSound.PerformClick()
+                   Assert.True(SkinSetting.SkinSnd.ContainsKey("gong"))
                    Ui.Answer(Of frmSoundSetting)(Sub(f)
                                                      Ui.Answer(DialogResult.OK)
                                                      f.lstFileSound.SelectedItem = "bell"
@@ -52,7 +61,7 @@ Public Class SoundTests
                                                      f.OK_Button.PerformClick()
                                                  End Sub)
                    SkinSetting.mnuSound.PerformClick()
-                   Assert.Equal("レイヤー face にて音声が使用されているため削除できませんでした", Ui.Seen(2))
+                   Assert.Equal("レイヤー face にて音声が使用されているため削除できませんでした", Ui.Seen(3))
                    Assert.Equal({"bell"}, New AllObject().HashtableLoad("WorkSnd.dat").Keys.Cast(Of String).ToArray())
                End Sub)
     End Sub

@@ -80,10 +80,10 @@ Partial Public Class SkinSetting
     End Sub
 
     Private Sub chkDigitalConstraint_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkDigitalConstraint.CheckedChanged
-        If chkSynchronize.Checked Then
-            chkSynchronize.BackColor = Color.White
+        If chkDigitalConstraint.Checked Then
+            chkDigitalConstraint.BackColor = Color.White
         Else
-            chkSynchronize.BackColor = SystemColors.Control
+            chkDigitalConstraint.BackColor = SystemColors.Control
         End If
 
         AllChanged()
@@ -92,7 +92,7 @@ Partial Public Class SkinSetting
     Private Sub AllTextChangedEvent(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtX.TextChanged, txtY.TextChanged, txtTimeRoll.TextChanged, txtSlideX.TextChanged, txtSlideY.TextChanged
         AllChanged()
     End Sub
-    Private Sub AllCheckedChangedEvent(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkReverse.CheckedChanged, chkEndRefresh.CheckedChanged, chkInvisible.CheckedChanged, chkDigitalConstraint.CheckedChanged
+    Private Sub AllCheckedChangedEvent(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkReverse.CheckedChanged, chkEndRefresh.CheckedChanged, chkInvisible.CheckedChanged
         AllChanged()
 
         Dim sendcontrol As CheckBox = DirectCast(sender, CheckBox)
@@ -105,7 +105,9 @@ Partial Public Class SkinSetting
 
 
     Private Sub AllChanged()
-        If TemporaryReadLock = False Then
+        ' With no layer selected, as after a delete or a definition dialog, an edit has no layer to
+        ' record.
+        If TemporaryReadLock = False And lstLayer.SelectedIndex <> -1 Then
             flgChange = True
             LayerChangeStack.Add(TemporaryLayer())
 

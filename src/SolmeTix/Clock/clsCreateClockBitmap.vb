@@ -139,14 +139,14 @@ Public Class clsCreateClockBitmap
     End Sub
     ''' <summary>
     ''' Ending start-up sets intOldSecond to -1, so the inner Flip treats the current second as new.
-    ''' That Flip's bitmap is discarded. Afterwards getLayerChange returns True.
+    ''' That Flip's bitmap is released unused. Afterwards getLayerChange returns True.
     ''' </summary>
     Public Sub setStartUp(ByVal flgStartUpP As Boolean)
         flgStartUp = flgStartUpP
         If flgStartUpP = False Then
             intOldSecond = -1
             flgStartUpAftermath = True
-            Call Flip()
+            Flip().Dispose()
         End If
         flgLayerChange = Not flgStartUpP
     End Sub
@@ -158,7 +158,7 @@ Public Class clsCreateClockBitmap
         flgStartUp = flgStartUpP
         If flgStartUpP = False Then
             flgStartUpAftermath = True
-            Call Flip()
+            Flip().Dispose()
         End If
         flgLayerChange = Not flgStartUpP
     End Sub
@@ -327,7 +327,7 @@ Public Class clsCreateClockBitmap
             flgMonth3 = tmpSkinXml.LayerTimeStartMonth > tmpSkinXml.LayerTimeEndMonth And 0 <= intMonth And tmpSkinXml.LayerTimeEndMonth > intMonth
             flgDay0 = tmpSkinXml.LayerTimeStartDay <> -1 And tmpSkinXml.LayerTimeEndDay <> -1
             flgDay1 = tmpSkinXml.LayerTimeStartDay < tmpSkinXml.LayerTimeEndDay And tmpSkinXml.LayerTimeStartDay <= intDay And tmpSkinXml.LayerTimeEndDay > intDay
-            flgDay2 = tmpSkinXml.LayerTimeStartDay > tmpSkinXml.LayerTimeEndDay And tmpSkinXml.LayerTimeStartDay <= intDay And 31 > intDay
+            flgDay2 = tmpSkinXml.LayerTimeStartDay > tmpSkinXml.LayerTimeEndDay And tmpSkinXml.LayerTimeStartDay <= intDay And 32 > intDay
             flgDay3 = tmpSkinXml.LayerTimeStartDay > tmpSkinXml.LayerTimeEndDay And 0 <= intDay And tmpSkinXml.LayerTimeEndDay > intDay
             flgWeek0 = tmpSkinXml.LayerTimeStartWeek <> -1 And tmpSkinXml.LayerTimeEndWeek <> -1
             flgWeek1 = tmpSkinXml.LayerTimeStartWeek < tmpSkinXml.LayerTimeEndWeek And tmpSkinXml.LayerTimeStartWeek <= intWeek And tmpSkinXml.LayerTimeEndWeek > intWeek
@@ -377,7 +377,7 @@ Public Class clsCreateClockBitmap
             End If
 
             If flgDisplayImage = True Then
-                Dim bmpLayer As New Bitmap(1, 1)
+                Dim bmpLayer As Bitmap = Nothing
                 Try
                     ' These reserved IDs build the bitmap from CreateDayBitmap, CreateTimeBitmap,
                     ' CreateWeekBitmap or CreateTextBitmap instead of taking it from SkinImg.
@@ -389,26 +389,28 @@ Public Class clsCreateClockBitmap
                         End If
                         Dim bmpDate As Bitmap = CreateDayBitmap(tmpSkinXml.LayerDigitalID)
                         If IsNothing(bmpDate) = True Then Continue For
-                        ' A copy is needed because bmpLayer is flipped and disposed later.
-                        bmpLayer = CType(bmpDate.Clone, Bitmap)
+                        ' The date, time and text helpers draw a new bitmap, which becomes the
+                        ' layer itself; bmpLayer is flipped and disposed later.
+                        bmpLayer = bmpDate
                     ElseIf tmpSkinXml.LayerImageID = "時刻" Then
                         If tmpSkinXml.LayerDigitalConstraint = False And flgTimeDisplay = True Then
                             Continue For
                         End If
                         Dim bmpTime As Bitmap = CreateTimeBitmap(tmpSkinXml.LayerDigitalID)
                         If IsNothing(bmpTime) = True Then Continue For
-                        bmpLayer = CType(bmpTime.Clone, Bitmap)
+                        bmpLayer = bmpTime
                     ElseIf tmpSkinXml.LayerImageID = "曜日" Then
                         If tmpSkinXml.LayerDigitalConstraint = False And flgWeekDisplay = True Then
                             Continue For
                         End If
                         Dim bmpWeek As Bitmap = CreateWeekBitmap(tmpSkinXml.LayerDigitalID)
                         If IsNothing(bmpWeek) = True Then Continue For
+                        ' The weekday is the stored image itself, so it is copied.
                         bmpLayer = CType(bmpWeek.Clone, Bitmap)
                     ElseIf tmpSkinXml.LayerImageID = "テキスト" Then
                         Dim bmpText As Bitmap = CreateTextBitmap(tmpSkinXml.LayerTextID)
                         If IsNothing(bmpText) = True Then Continue For
-                        bmpLayer = CType(bmpText.Clone, Bitmap)
+                        bmpLayer = bmpText
                     ElseIf tmpSkinXml.LayerImageID = "グループマスター" Then
                         Continue For 'コピーターゲット
                     ElseIf tmpSkinXml.LayerImageID = "" Then
@@ -476,7 +478,10 @@ Public Class clsCreateClockBitmap
                         ' Looping animations take their frame from intAnimationListLoop, keyed by
                         ' layer position. A missing entry converts to 0, so frame 0 is shown.
                         If tmpSkinXml.LayerAnimeType = 2 Then
-                            bmpLayer = CType(SkinImg.Item(tmpSkinAni.AnimationImageID(CType(intAnimationListLoop.Item(intSkinIndex), Integer))).Obj.Clone, Bitmap)
+                            ' The frame takes the place of the image chosen above, which is released.
+                            Dim bmpFrame As Bitmap = CType(SkinImg.Item(tmpSkinAni.AnimationImageID(CType(intAnimationListLoop.Item(intSkinIndex), Integer))).Obj.Clone, Bitmap)
+                            bmpLayer.Dispose()
+                            bmpLayer = bmpFrame
                             ' MovePoint is optional, and if it fails the offset stays 0.
                             Try
                                 intAnimeX = tmpSkinAni.MovePoint(CType(intAnimationListLoop.Item(intSkinIndex), Integer)).X
@@ -487,7 +492,9 @@ Public Class clsCreateClockBitmap
                             ' Other animations take their frame from intAnimationListNormal, keyed
                             ' by LayerAnimeType. A value of -1 or past the last frame keeps the
                             ' base image.
-                            bmpLayer = CType(SkinImg.Item(tmpSkinAni.AnimationImageID(CType(intAnimationListNormal.Item(tmpSkinXml.LayerAnimeType), Integer))).Obj.Clone, Bitmap)
+                            Dim bmpFrame As Bitmap = CType(SkinImg.Item(tmpSkinAni.AnimationImageID(CType(intAnimationListNormal.Item(tmpSkinXml.LayerAnimeType), Integer))).Obj.Clone, Bitmap)
+                            bmpLayer.Dispose()
+                            bmpLayer = bmpFrame
                             Try
                                 intAnimeX = tmpSkinAni.MovePoint(CType(intAnimationListNormal.Item(tmpSkinXml.LayerAnimeType), Integer)).X
                                 intAnimeY = tmpSkinAni.MovePoint(CType(intAnimationListNormal.Item(tmpSkinXml.LayerAnimeType), Integer)).Y
@@ -541,16 +548,16 @@ Public Class clsCreateClockBitmap
                         End If
                         ' The choice is stored per LayerID, so the same image is kept until the
                         ' unit named by RandomType changes.
-                        bmpLayer = CType(SkinImg.Item(tmpSkinRan.RandomImageID(CType(hasRandomList.Item(tmpSkinXml.LayerID), Integer))).Obj.Clone, Bitmap)
+                        Dim bmpRandom As Bitmap = CType(SkinImg.Item(tmpSkinRan.RandomImageID(CType(hasRandomList.Item(tmpSkinXml.LayerID), Integer))).Obj.Clone, Bitmap)
+                        bmpLayer.Dispose()
+                        bmpLayer = bmpRandom
                     End If
                 Catch ex As Exception
                 End Try
                 ' The lime border and centre lines are drawn onto the layer itself before
                 ' rotation, so they turn with it.
                 If strAuxiliaryLineLayerID = tmpSkinXml.LayerID And flgAuxiliaryLine = True Then
-                    Dim bmpAuxiliaryLine As New Bitmap(1, 1)
-                    Dim gAuxiliaryLine As Graphics = Graphics.FromImage(bmpDist)
-                    gAuxiliaryLine = Graphics.FromImage(bmpLayer)
+                    Dim gAuxiliaryLine As Graphics = Graphics.FromImage(bmpLayer)
 
                     gAuxiliaryLine.DrawLines(Pens.Lime, New Point() {New Point(0, 0), New Point(bmpLayer.Width - 1, 0), New Point(bmpLayer.Width - 1, bmpLayer.Height - 1), New Point(0, bmpLayer.Height - 1), New Point(0, 1)})
                     gAuxiliaryLine.DrawLines(Pens.Lime, New Point() {New Point(0, CInt(bmpLayer.Height / 2)), New Point(bmpLayer.Width, CInt(bmpLayer.Height / 2))})
@@ -561,8 +568,7 @@ Public Class clsCreateClockBitmap
                 ' When clarity is on, every layer except strClarityLayerID is faded so the chosen
                 ' layer stands out.
                 If strClarityLayerID <> tmpSkinXml.LayerID And flgClarity = True Then
-                    Dim bmpClarity As New Bitmap(1, 1)
-                    Dim gClarity As Graphics = Graphics.FromImage(bmpDist)
+                    Dim gClarity As Graphics
 
                     Dim Cm As New ColorMatrix()
                     Cm.Matrix00 = 1
@@ -592,6 +598,7 @@ Public Class clsCreateClockBitmap
                     gClarity.Dispose()
                     allBmp.Dispose()
                     gAll.Dispose()
+                    ia.Dispose()
                 End If
                 Dim strLayerID As String = tmpSkinXml.LayerID
                 Dim douRad As Double = 0
@@ -670,7 +677,9 @@ Public Class clsCreateClockBitmap
                     If tmpSkinXml.LayerX < 0 Then
                         lx = 0
                     End If
-                    gDraw.DrawString(strAuxiliaryPosition, New Font("ＭＳＰゴシック", 9, FontStyle.Bold), Brushes.Black, lx, ly)
+                    Using fntAuxiliary As New Font("ＭＳＰゴシック", 9, FontStyle.Bold)
+                        gDraw.DrawString(strAuxiliaryPosition, fntAuxiliary, Brushes.Black, lx, ly)
+                    End Using
                 End If
 
                 bmpLayer.Dispose()
@@ -687,6 +696,7 @@ Public Class clsCreateClockBitmap
         intOldMinute = intMinute
         intOldSecond = intSecond
         intOldMilliseconds = intMilliseconds
+        gDraw.Dispose()
         Return bmpDist
     End Function
     ''' <summary>
@@ -823,6 +833,7 @@ Public Class clsCreateClockBitmap
 
         If tmpSkinXml.Display_Day1 = True Then intNeoWidth += bmpNum(intDay - Int(intDay / 10) * 10).Width
 
+        gDay.Dispose()
         Return bmpDay
     End Function
     Private Function CreateWeekBitmap(ByVal key As String) As Bitmap
@@ -969,6 +980,7 @@ Public Class clsCreateClockBitmap
 
         If tmpSkinXml.Display_Second1 = True Then intNeoWidth += bmpNum(intSecond - Int(intSecond / 10) * 10).Width
 
+        gTime.Dispose()
         Return bmpTime
     End Function
     Private Function CreateTextBitmap(ByVal key As String) As Bitmap
@@ -983,6 +995,7 @@ Public Class clsCreateClockBitmap
 
         gText.DrawString(tmpSkinXml.Text, fntText, fsbColor, 0, 0)
         fntText.Dispose()
+        fsbColor.Dispose()
         gText.Dispose()
         Return bmpText
     End Function
