@@ -83,13 +83,14 @@ Public Class DefinitionTests
                End Sub)
     End Sub
 
-    ''' <summary>Types another name in the rename dialog and cancels it.</summary>
-    Private Shared Sub CancelRename(ByVal rename As ToolStripItem)
+    ''' <summary>Types another name in the rename dialog, cancels it, and checks the list keeps the name.</summary>
+    Private Shared Sub CancelRename(ByVal rename As ToolStripItem, ByVal list As ListBox, ByVal name As String)
         Ui.Answer(Of frmName)(Sub(n)
                                   n.txtLayerName.Text = "other"
                                   n.Cancel_Button.PerformClick()
                               End Sub)
         rename.PerformClick()
+        Assert.Equal({name}, list.Items.Cast(Of String).ToArray())
     End Sub
 
     ''' <summary>A cancelled rename keeps the name; the random set dialog cancelled keeps the sets.</summary>
@@ -99,20 +100,17 @@ Public Class DefinitionTests
                    Ui.WriteWork(New SkinBase, {}, {New SkinDigital With {.DigitalName = "clock"}}, {New SkinText With {.TextName = "hello"}}, {New SkinRandom With {.RandomName = "dice"}})
                    Ui.StartWith("r1")
                    Ui.Answer(Of frmDigital)(Sub(f)
-                                                CancelRename(f.mnuChn)
-                                                Assert.Equal({"clock"}, f.lstDigitalID.Items.Cast(Of String).ToArray())
+                                                CancelRename(f.mnuChn, f.lstDigitalID, "clock")
                                                 f.OK_Button.PerformClick()
                                             End Sub)
                    SkinSetting.mnuMainDefineDigital.PerformClick()
                    Ui.Answer(Of frmText)(Sub(f)
-                                             CancelRename(f.mnuChn)
-                                             Assert.Equal({"hello"}, f.lstTextID.Items.Cast(Of String).ToArray())
+                                             CancelRename(f.mnuChn, f.lstTextID, "hello")
                                              f.OK_Button.PerformClick()
                                          End Sub)
                    SkinSetting.mnuMainDefineText.PerformClick()
                    Ui.Answer(Of frmRandom)(Sub(f)
-                                               CancelRename(f.mnuChn)
-                                               Assert.Equal({"dice"}, f.lstRandomID.Items.Cast(Of String).ToArray())
+                                               CancelRename(f.mnuChn, f.lstRandomID, "dice")
                                                Ui.AnswerName("more")
                                                f.btnAddLayer.PerformClick()
                                                f.Cancel_Button.PerformClick()
