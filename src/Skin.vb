@@ -2,6 +2,31 @@ Imports System.Xml.Serialization
 Imports System.IO
 
 Namespace SkinMaker
+Public Enum SCHEDULED_TIME As Integer
+    none = 0
+    repeat = 2
+
+    once_every_30_second = 1
+    once_every_1_minutes = 3
+    once_every_5_minutes = 4
+    once_every_10_minutes = 5
+    once_every_15_minutes = 6
+    once_every_30_minutes = 7
+    once_every_1_hour = 8
+    once = 9
+    once_and_start_up = 10
+End Enum
+Public Enum TIME_TIME As Integer
+    none = 0
+    month_and_synchronization = 1
+    day_and_synchronization
+    week_and_synchronization
+    hour12_and_synchronization
+    minute_and_synchronization
+    seconds_and_synchronization
+    hour24_and_synchronization
+End Enum
+
 ''' <summary>
 ''' One layer of the skin. It points to images, animations, digitals, texts, random sets and sounds
 ''' by ID strings, not by object references.

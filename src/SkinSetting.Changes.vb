@@ -1,46 +1,4 @@
-Namespace SkinMaker.SolmeTix.Clock
-Public Enum SCHEDULED_TIME As Integer
-    none = 0
-    repeat = 2
-
-    once_every_30_second = 1
-    once_every_1_minutes = 3
-    once_every_5_minutes = 4
-    once_every_10_minutes = 5
-    once_every_15_minutes = 6
-    once_every_30_minutes = 7
-    once_every_1_hour = 8
-    once = 9
-    once_and_start_up = 10
-End Enum
-End Namespace
-
 Namespace SkinMaker
-Public Enum SCHEDULED_TIME As Integer
-    none = 0
-    repeat = 2
-
-    once_every_30_second = 1
-    once_every_1_minutes = 3
-    once_every_5_minutes = 4
-    once_every_10_minutes = 5
-    once_every_15_minutes = 6
-    once_every_30_minutes = 7
-    once_every_1_hour = 8
-    once = 9
-    once_and_start_up = 10
-End Enum
-Public Enum TIME_TIME As Integer
-    none = 0
-    month_and_synchronization = 1
-    day_and_synchronization
-    week_and_synchronization
-    hour12_and_synchronization
-    minute_and_synchronization
-    seconds_and_synchronization
-    hour24_and_synchronization
-End Enum
-
 Partial Public Class SkinSetting
     Inherits System.Windows.Forms.Form
 
@@ -323,32 +281,6 @@ Partial Public Class SkinSetting
 
         AllChanged()
     End Sub
-End Class
-
-Public Class VersionConverter
-
-    Inherits System.Runtime.Serialization.SerializationBinder
-
-    Public Overrides Function BindToType(ByVal assemblyName As String, ByVal typeName As String) As System.Type
-        Dim thisAsserbly As String = System.Reflection.Assembly.GetExecutingAssembly.FullName
-        Dim thisType As String = GetType(AllObject).FullName
-
-
-        If thisAsserbly <> assemblyName Then
-
-            assemblyName = assemblyName.Replace("SkinSetting", "SkinMaker")
-            assemblyName = assemblyName.Replace("EasySkinCreator", "SkinMaker")
-
-        End If
-        If thisType <> typeName Then
-
-            typeName = typeName.Replace("SkinSetting.AllObject", "SkinMaker.AllObject")
-            typeName = typeName.Replace("EasySkinCreator.AllObject", "SkinMaker.AllObject")
-
-        End If
-        Return System.Type.GetType(String.Format("{0},{1}", typeName, assemblyName))
-
-    End Function
 End Class
 
 End Namespace

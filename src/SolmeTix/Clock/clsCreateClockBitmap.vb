@@ -6,6 +6,20 @@ Imports System.Math
 Imports System.Collections
 Imports System.Drawing.Imaging
 Namespace SkinMaker.SolmeTix.Clock
+Public Enum SCHEDULED_TIME As Integer
+    none = 0
+    repeat = 2
+
+    once_every_30_second = 1
+    once_every_1_minutes = 3
+    once_every_5_minutes = 4
+    once_every_10_minutes = 5
+    once_every_15_minutes = 6
+    once_every_30_minutes = 7
+    once_every_1_hour = 8
+    once = 9
+    once_and_start_up = 10
+End Enum
 'アニメーション処理
 Public Class clsCreateClockBitmap
     Private SkinXml() As SkinStructure = {}
