@@ -16,7 +16,7 @@ Public Enum SCHEDULED_TIME As Integer
     once = 9
     once_and_start_up = 10
 End Enum
-Public Enum TIME_TIME As Integer
+Public Enum TIME_TYPE As Integer
     none = 0
     month_and_synchronization = 1
     day_and_synchronization
@@ -665,7 +665,7 @@ Public Class Skin
         ' on layers of time type 4 or 7; files of later versions keep the stored value.
         If (strC.SkinVersion = "1.0" Or IsNothing(strC.SkinVersion)) And Not IsNothing(strC.Skins) Then
             For Cnt = 0 To (strC.Skins.Length - 1)
-                If (strC.Skins(Cnt).LayerTimeType = 4) Or (strC.Skins(Cnt).LayerTimeType = 7) Then
+                If (strC.Skins(Cnt).LayerTimeType = TIME_TYPE.hour12_and_synchronization) Or (strC.Skins(Cnt).LayerTimeType = TIME_TYPE.hour24_and_synchronization) Then
                     strC.Skins(Cnt).LayerSynchronize = True
                 End If
             Next

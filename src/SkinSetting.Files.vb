@@ -687,7 +687,7 @@ insSkin.LayerTimeEndWeek = -1 And insSkin.LayerTimeEnd = -1 And insSkin.LayerTim
             Me.chkSynchronize.Enabled = False
         Else
             ' Index 6 keeps the slide inputs but disables synchronize.
-            If Me.cboTimeType.SelectedIndex = 6 Then
+            If Me.cboTimeType.SelectedIndex = TIME_TYPE.seconds_and_synchronization Then
                 Me.chkSynchronize.Enabled = False
             Else
                 Me.chkSynchronize.Enabled = True

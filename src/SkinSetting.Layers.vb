@@ -434,7 +434,7 @@ Partial Public Class SkinSetting
             If Not tmpSkin.LayerAnimeID = "" Then
                 tmpSkin.LayerAnimeType = RepeatType2SCHEDULED_TIME(cboAnimationType)
             Else
-                tmpSkin.LayerAnimeType = 0
+                tmpSkin.LayerAnimeType = SCHEDULED_TIME.none
             End If
             tmpSkin.LayerTextID = cboTextID.Items(cboTextID.SelectedIndex)
             tmpSkin.LayerDigitalConstraint = chkDigitalConstraint.Checked
@@ -451,7 +451,7 @@ Partial Public Class SkinSetting
             If Not tmpSkin.LayerSoundID = "" Then
                 tmpSkin.LayerSoundType = RepeatType2SCHEDULED_TIME(cboSoundType)
             Else
-                tmpSkin.LayerSoundType = 0
+                tmpSkin.LayerSoundType = SCHEDULED_TIME.none
             End If
 
             tmpSkin.LayerInvisible = Not chkInvisible.Checked
@@ -535,7 +535,7 @@ Partial Public Class SkinSetting
         If Not tmpSkin.LayerAnimeID = "" Then
             tmpSkin.LayerAnimeType = RepeatType2SCHEDULED_TIME(cboAnimationType)
         Else
-            tmpSkin.LayerAnimeType = 0
+            tmpSkin.LayerAnimeType = SCHEDULED_TIME.none
         End If
         tmpSkin.LayerTextID = cboTextID.Items(cboTextID.SelectedIndex)
         tmpSkin.LayerDigitalConstraint = chkDigitalConstraint.Checked
@@ -550,7 +550,7 @@ Partial Public Class SkinSetting
         If Not tmpSkin.LayerSoundID = "" Then
             tmpSkin.LayerSoundType = RepeatType2SCHEDULED_TIME(cboSoundType)
         Else
-            tmpSkin.LayerSoundType = 0
+            tmpSkin.LayerSoundType = SCHEDULED_TIME.none
         End If
 
         tmpSkin.LayerInvisible = Not chkInvisible.Checked

@@ -558,17 +558,17 @@ Partial Public Class SkinSetting
     Private Function RepeatType2SCHEDULED_TIME(ByVal cbo As ComboBox) As Integer
         RepeatType2SCHEDULED_TIME = 0
         Select Case cbo.SelectedItem
-            Case "繰り返し" : Return 2
-            Case "３０秒に一度" : Return 1
-            Case "１分に一度" : Return 3
-            Case "５分に一度" : Return 4
-            Case "１０分に一度" : Return 5
-            Case "１５分に一度" : Return 6
-            Case "３０分に一度" : Return 7
-            Case "１時間に一度" : Return 8
-            Case "一度だけ（開始時）" : Return 9
+            Case "繰り返し" : Return SCHEDULED_TIME.repeat
+            Case "３０秒に一度" : Return SCHEDULED_TIME.once_every_30_second
+            Case "１分に一度" : Return SCHEDULED_TIME.once_every_1_minutes
+            Case "５分に一度" : Return SCHEDULED_TIME.once_every_5_minutes
+            Case "１０分に一度" : Return SCHEDULED_TIME.once_every_10_minutes
+            Case "１５分に一度" : Return SCHEDULED_TIME.once_every_15_minutes
+            Case "３０分に一度" : Return SCHEDULED_TIME.once_every_30_minutes
+            Case "１時間に一度" : Return SCHEDULED_TIME.once_every_1_hour
+            Case "一度だけ（開始時）" : Return SCHEDULED_TIME.once
             Case "一度だけ（開始・起動時）"
-                Return 10
+                Return SCHEDULED_TIME.once_and_start_up
         End Select
     End Function
 
@@ -595,16 +595,16 @@ Partial Public Class SkinSetting
         Dim idx As Integer = 0
         SCHEDULED_TIME2RepeatTypeString = ""
         Select Case int
-            Case 2 : Return "繰り返し"
-            Case 1 : Return "３０秒に一度"
-            Case 3 : Return "１分に一度"
-            Case 4 : Return "５分に一度"
-            Case 5 : Return "１０分に一度"
-            Case 6 : Return "１５分に一度"
-            Case 7 : Return "３０分に一度"
-            Case 8 : Return "１時間に一度"
-            Case 9 : Return "一度だけ（開始時）"
-            Case 10
+            Case SCHEDULED_TIME.repeat : Return "繰り返し"
+            Case SCHEDULED_TIME.once_every_30_second : Return "３０秒に一度"
+            Case SCHEDULED_TIME.once_every_1_minutes : Return "１分に一度"
+            Case SCHEDULED_TIME.once_every_5_minutes : Return "５分に一度"
+            Case SCHEDULED_TIME.once_every_10_minutes : Return "１０分に一度"
+            Case SCHEDULED_TIME.once_every_15_minutes : Return "１５分に一度"
+            Case SCHEDULED_TIME.once_every_30_minutes : Return "３０分に一度"
+            Case SCHEDULED_TIME.once_every_1_hour : Return "１時間に一度"
+            Case SCHEDULED_TIME.once : Return "一度だけ（開始時）"
+            Case SCHEDULED_TIME.once_and_start_up
                 Return "一度だけ（開始・起動時）"
         End Select
     End Function
@@ -616,14 +616,14 @@ Partial Public Class SkinSetting
     Private Function TimeType2TIME_TYPE(ByVal cbo As ComboBox) As Integer
         TimeType2TIME_TYPE = 0
         Select Case cbo.SelectedItem
-            Case "回転しない" : Return 0
-            Case "月と同期" : Return 1
-            Case "日と同期" : Return 2
-            Case "曜日と同期" : Return 3
-            Case "時と同期(12h)" : Return 4
-            Case "分と同期" : Return 5
-            Case "秒と同期" : Return 6
-            Case "時と同期(24h)" : Return 7
+            Case "回転しない" : Return TIME_TYPE.none
+            Case "月と同期" : Return TIME_TYPE.month_and_synchronization
+            Case "日と同期" : Return TIME_TYPE.day_and_synchronization
+            Case "曜日と同期" : Return TIME_TYPE.week_and_synchronization
+            Case "時と同期(12h)" : Return TIME_TYPE.hour12_and_synchronization
+            Case "分と同期" : Return TIME_TYPE.minute_and_synchronization
+            Case "秒と同期" : Return TIME_TYPE.seconds_and_synchronization
+            Case "時と同期(24h)" : Return TIME_TYPE.hour24_and_synchronization
         End Select
     End Function
 
@@ -646,14 +646,14 @@ Partial Public Class SkinSetting
         Dim idx As Integer = 0
         TIME_TYPE2TimeTypeString = ""
         Select Case int
-            Case 0 : Return "回転しない"
-            Case 1 : Return "月と同期"
-            Case 2 : Return "日と同期"
-            Case 3 : Return "曜日と同期"
-            Case 4 : Return "時と同期(12h)"
-            Case 5 : Return "分と同期"
-            Case 6 : Return "秒と同期"
-            Case 7 : Return "時と同期(24h)"
+            Case TIME_TYPE.none : Return "回転しない"
+            Case TIME_TYPE.month_and_synchronization : Return "月と同期"
+            Case TIME_TYPE.day_and_synchronization : Return "日と同期"
+            Case TIME_TYPE.week_and_synchronization : Return "曜日と同期"
+            Case TIME_TYPE.hour12_and_synchronization : Return "時と同期(12h)"
+            Case TIME_TYPE.minute_and_synchronization : Return "分と同期"
+            Case TIME_TYPE.seconds_and_synchronization : Return "秒と同期"
+            Case TIME_TYPE.hour24_and_synchronization : Return "時と同期(24h)"
         End Select
     End Function
 

@@ -449,25 +449,25 @@ Public Class clsCreateClockBitmap
                     If (flgPlaySound = True And tmpSkinXml.LayerSoundID <> "") And flgStartUp = False And intOldSecond <> intSecond Then
                         ' Sound types: 1 plays at :00 and :30, 3 every minute, 4/5/6/7 every
                         ' 5/10/15/30 minutes, and 8 on the hour.
-                        If (intSecond = 0 Or intSecond = 30) And tmpSkinXml.LayerSoundType = 1 Then
+                        If (intSecond = 0 Or intSecond = 30) And tmpSkinXml.LayerSoundType = SCHEDULED_TIME.once_every_30_second Then
                             Call PlaySound(CType(SkinSnd.Item(tmpSkinXml.LayerSoundID).Obj, Byte()))
                         End If
-                        If intSecond = 0 And tmpSkinXml.LayerSoundType = 3 Then
+                        If intSecond = 0 And tmpSkinXml.LayerSoundType = SCHEDULED_TIME.once_every_1_minutes Then
                             Call PlaySound(CType(SkinSnd.Item(tmpSkinXml.LayerSoundID).Obj, Byte()))
                         End If
-                        If intSecond = 0 And intMinute Mod 5 = 0 And tmpSkinXml.LayerSoundType = 4 Then
+                        If intSecond = 0 And intMinute Mod 5 = 0 And tmpSkinXml.LayerSoundType = SCHEDULED_TIME.once_every_5_minutes Then
                             Call PlaySound(CType(SkinSnd.Item(tmpSkinXml.LayerSoundID).Obj, Byte()))
                         End If
-                        If intSecond = 0 And intMinute Mod 10 = 0 And tmpSkinXml.LayerSoundType = 5 Then
+                        If intSecond = 0 And intMinute Mod 10 = 0 And tmpSkinXml.LayerSoundType = SCHEDULED_TIME.once_every_10_minutes Then
                             Call PlaySound(CType(SkinSnd.Item(tmpSkinXml.LayerSoundID).Obj, Byte()))
                         End If
-                        If intSecond = 0 And intMinute Mod 15 = 0 And tmpSkinXml.LayerSoundType = 6 Then
+                        If intSecond = 0 And intMinute Mod 15 = 0 And tmpSkinXml.LayerSoundType = SCHEDULED_TIME.once_every_15_minutes Then
                             Call PlaySound(CType(SkinSnd.Item(tmpSkinXml.LayerSoundID).Obj, Byte()))
                         End If
-                        If intSecond = 0 And intMinute Mod 30 = 0 And tmpSkinXml.LayerSoundType = 7 Then
+                        If intSecond = 0 And intMinute Mod 30 = 0 And tmpSkinXml.LayerSoundType = SCHEDULED_TIME.once_every_30_minutes Then
                             Call PlaySound(CType(SkinSnd.Item(tmpSkinXml.LayerSoundID).Obj, Byte()))
                         End If
-                        If intSecond = 0 And intMinute = 0 And tmpSkinXml.LayerSoundType = 8 Then
+                        If intSecond = 0 And intMinute = 0 And tmpSkinXml.LayerSoundType = SCHEDULED_TIME.once_every_1_hour Then
                             Call PlaySound(CType(SkinSnd.Item(tmpSkinXml.LayerSoundID).Obj, Byte()))
                         End If
                         ' flgLayerChange may have been raised by an earlier layer in this same
@@ -475,9 +475,9 @@ Public Class clsCreateClockBitmap
                         ' Type 9 is silent on the frame right after start-up ends, while type 10
                         ' still plays.
                         If flgLayerChange = True Then
-                            If flgStartUpAftermath = False And tmpSkinXml.LayerSoundType = 9 Then 'レイヤー変更
+                            If flgStartUpAftermath = False And tmpSkinXml.LayerSoundType = SCHEDULED_TIME.once Then 'レイヤー変更
                                 Call PlaySound(CType(SkinSnd.Item(tmpSkinXml.LayerSoundID).Obj, Byte()))
-                            ElseIf tmpSkinXml.LayerSoundType = 10 Then 'バックグラウンド
+                            ElseIf tmpSkinXml.LayerSoundType = SCHEDULED_TIME.once_and_start_up Then 'バックグラウンド
                                 Call PlaySound(CType(SkinSnd.Item(tmpSkinXml.LayerSoundID).Obj, Byte()))
                             End If
                         End If
@@ -491,7 +491,7 @@ Public Class clsCreateClockBitmap
 
                         ' Looping animations take their frame from intAnimationListLoop, keyed by
                         ' layer position. A missing entry converts to 0, so frame 0 is shown.
-                        If tmpSkinXml.LayerAnimeType = 2 Then
+                        If tmpSkinXml.LayerAnimeType = SCHEDULED_TIME.repeat Then
                             ' The frame takes the place of the image chosen above, which is released.
                             Dim bmpFrame As Bitmap = CType(SkinImg.Item(tmpSkinAni.AnimationImageID(CType(intAnimationListLoop.Item(intSkinIndex), Integer))).Obj.Clone, Bitmap)
                             bmpLayer.Dispose()
@@ -618,36 +618,36 @@ Public Class clsCreateClockBitmap
                 Dim douRad As Double = 0
                 If tmpSkinXml.LayerSynchronize = True Then
                     Dim intType As Integer = tmpSkinXml.LayerTimeType
-                    If intType = 1 Then
+                    If intType = TIME_TYPE.month_and_synchronization Then
                         douRad = douMonthRadSyn
-                    ElseIf intType = 2 Then
+                    ElseIf intType = TIME_TYPE.day_and_synchronization Then
                         douRad = douDayRadSyn
-                    ElseIf intType = 3 Then
+                    ElseIf intType = TIME_TYPE.week_and_synchronization Then
                         douRad = douWeekRadSyn
-                    ElseIf intType = 4 Then
+                    ElseIf intType = TIME_TYPE.hour12_and_synchronization Then
                         douRad = douHourRadSyn
-                    ElseIf intType = 5 Then
+                    ElseIf intType = TIME_TYPE.minute_and_synchronization Then
                         douRad = douMinuteRadSyn
-                    ElseIf intType = 6 Then
+                    ElseIf intType = TIME_TYPE.seconds_and_synchronization Then
                         douRad = douSecondRadSyn
-                    ElseIf intType = 7 Then
+                    ElseIf intType = TIME_TYPE.hour24_and_synchronization Then
                         douRad = douHour24RadSyn
                     End If
                 Else
                     Dim LayerTimeType As Integer = tmpSkinXml.LayerTimeType
-                    If LayerTimeType = 1 Then
+                    If LayerTimeType = TIME_TYPE.month_and_synchronization Then
                         douRad = douMonthRad
-                    ElseIf LayerTimeType = 2 Then
+                    ElseIf LayerTimeType = TIME_TYPE.day_and_synchronization Then
                         douRad = douDayRad
-                    ElseIf LayerTimeType = 3 Then
+                    ElseIf LayerTimeType = TIME_TYPE.week_and_synchronization Then
                         douRad = douWeekRad
-                    ElseIf LayerTimeType = 4 Then
+                    ElseIf LayerTimeType = TIME_TYPE.hour12_and_synchronization Then
                         douRad = douHourRad
-                    ElseIf LayerTimeType = 5 Then
+                    ElseIf LayerTimeType = TIME_TYPE.minute_and_synchronization Then
                         douRad = douMinuteRad
-                    ElseIf LayerTimeType = 6 Then
+                    ElseIf LayerTimeType = TIME_TYPE.seconds_and_synchronization Then
                         douRad = douSecondRad
-                    ElseIf LayerTimeType = 7 Then
+                    ElseIf LayerTimeType = TIME_TYPE.hour24_and_synchronization Then
                         douRad = douHour24Rad
                     End If
                 End If
@@ -656,14 +656,14 @@ Public Class clsCreateClockBitmap
                     douRad = douRad * -1
                 End If
 
-                If tmpSkinXml.LayerTimeType = 0 Then
+                If tmpSkinXml.LayerTimeType = TIME_TYPE.none Then
                     ' Static layers turn only by LayerTimeRoll. LayerX offsets the image centre
                     ' from the canvas centre, while LayerY is measured from the canvas top and not
                     ' from the centre.
                     gDraw.DrawImage(bmpLayer, destinationPoints(bmpLayer, tmpSkinXml.LayerTimeRoll, intCenterX + tmpSkinXml.LayerX + intAnimeX, tmpSkinXml.LayerY + intAnimeY, 0, 0))
-                ElseIf tmpSkinXml.LayerTimeType >= 1 And tmpSkinXml.LayerTimeType <= 7 Then
+                ElseIf tmpSkinXml.LayerTimeType >= TIME_TYPE.month_and_synchronization And tmpSkinXml.LayerTimeType <= TIME_TYPE.hour24_and_synchronization Then
                     ' Type 6 is the second hand. Types outside 0..7 are never drawn.
-                    If Not (flgDisableSecondHand = True And tmpSkinXml.LayerTimeType = 6) Then
+                    If Not (flgDisableSecondHand = True And tmpSkinXml.LayerTimeType = TIME_TYPE.seconds_and_synchronization) Then
                         ' The 180° flip cancels the -180 base angle from setRad. At a zero reading
                         ' the hand appears as authored, and its bottom-centre is the pivot.
                         bmpLayer.RotateFlip(RotateFlipType.RotateNoneFlipXY)
