@@ -171,8 +171,7 @@ namespace SkinMaker
                 // FileMode.Create truncates an existing definition of the same name, so a rebuild
                 // replaces it completely.
                 fs = new FileStream(skinfolder + "\\" + filename + ".wms", FileMode.Create, FileAccess.Write);
-                sw = new StreamWriter((Stream)fs);
-                sw.Flush();
+                sw = new StreamWriter(fs);
                 // filename and author are escaped, so a double quote or an ampersand stays inside
                 // the XML attribute.
                 sw.WriteLine("<Theme id=\"Summary\" title=\"" + SecurityElement.Escape(filename) + "\" author=\"" + SecurityElement.Escape(author) + "\" Copyright=\"This skin is created using WMP Skin Maker\">");

@@ -10,13 +10,13 @@ Namespace SkinMaker
 Class GzipCompression
 
     Private _KEYWORD_ As Integer = &H6E696B73
-    Private _VERSION_ As Integer = CShort(&H100)
+    Private _VERSION_ As Integer = &H100
 
     ''' <summary>
     ''' Entries start at this byte on both write and read, so changing it makes existing archives
     ''' unreadable.
     ''' </summary>
-    Private _OFFSET_ As Integer = CShort(32)
+    Private _OFFSET_ As Integer = 32
 
     Private _EXTENSION_ As String = ".skin"
 
@@ -201,8 +201,7 @@ Class GzipCompression
                 ' read.
                 k = bin.ReadInt32
                 filesize = bin.ReadInt32
-                Dim data(filesize) As Byte
-                data = bin.ReadBytes(filesize)
+                Dim data As Byte() = bin.ReadBytes(filesize)
 
                 ' A resolved name that leaves entryBase, for example through "..\", or that equals it,
                 ' is not written.

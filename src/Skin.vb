@@ -168,7 +168,7 @@ Public Class SkinAnimation
     Private Function CopyList(ByVal strList() As String) As String()
         Dim Cnt As Integer
         Dim st As String
-        Dim str(strList.Length - 1 + 0) As String
+        Dim str(strList.Length - 1) As String
 
 
         Cnt = 0
@@ -185,7 +185,7 @@ Public Class SkinAnimation
     Private Function CopyList(ByVal strList() As Point) As Point()
         Dim Cnt As Integer
         Dim st As Point
-        Dim str(strList.Length - 1 + 0) As Point
+        Dim str(strList.Length - 1) As Point
 
 
         Cnt = 0
@@ -214,7 +214,7 @@ Public Class SkinRandom
     Private Function CopyList(ByVal strList() As String) As String()
         Dim Cnt As Integer
         Dim st As String
-        Dim str(strList.Length - 1 + 0) As String
+        Dim str(strList.Length - 1) As String
 
 
         Cnt = 0
@@ -556,7 +556,7 @@ Public Class Skin
     Private Function CopyList(ByVal strList() As SkinAnimation) As SkinAnimation()
         Dim Cnt As Integer
         Dim st As SkinAnimation
-        Dim str(strList.Length - 1 + 0) As SkinAnimation
+        Dim str(strList.Length - 1) As SkinAnimation
 
 
         Cnt = 0
@@ -570,7 +570,7 @@ Public Class Skin
     Private Function CopyList(ByVal strList() As SkinDigital) As SkinDigital()
         Dim Cnt As Integer
         Dim st As SkinDigital
-        Dim str(strList.Length - 1 + 0) As SkinDigital
+        Dim str(strList.Length - 1) As SkinDigital
 
 
         Cnt = 0
@@ -584,7 +584,7 @@ Public Class Skin
     Private Function CopyList(ByVal strList() As SkinRandom) As SkinRandom()
         Dim Cnt As Integer
         Dim st As SkinRandom
-        Dim str(strList.Length - 1 + 0) As SkinRandom
+        Dim str(strList.Length - 1) As SkinRandom
 
 
         Cnt = 0
@@ -598,7 +598,7 @@ Public Class Skin
     Private Function CopyList(ByVal strList() As SkinStructure) As SkinStructure()
         Dim Cnt As Integer
         Dim st As SkinStructure
-        Dim str(strList.Length - 1 + 0) As SkinStructure
+        Dim str(strList.Length - 1) As SkinStructure
 
 
         Cnt = 0
@@ -616,7 +616,7 @@ Public Class Skin
         End If
         Dim Cnt As Integer
         Dim st As SkinText
-        Dim str(strList.Length - 1 + 0) As SkinText
+        Dim str(strList.Length - 1) As SkinText
 
         Cnt = 0
         For Each st In strList

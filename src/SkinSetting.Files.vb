@@ -29,7 +29,6 @@ Partial Public Class SkinSetting
         '-------------------
         'Skinにレイヤーを追加
         '-------------------
-        xCount = 0
         Dim strAnime As String       'Animation
         Dim strDigital As String     'Digital
         Dim strText As String        'Text
@@ -48,28 +47,28 @@ Partial Public Class SkinSetting
         ' Hashtable enumeration order is not the insertion order, so these arrays come out in no
         ' fixed order. Reloading keys them by name again.
         For Each strAnime In expAnime.Keys
-            insAnimation(xCount) = CType(expAnime.Item(CType(strAnime, String)), SkinAnimation)
+            insAnimation(xCount) = CType(expAnime.Item(strAnime), SkinAnimation)
             xCount = xCount + 1
         Next
 
         'Digital登録
         xCount = 0
         For Each strDigital In expDigital.Keys
-            insDigital(xCount) = CType(expDigital.Item(CType(strDigital, String)), SkinDigital)
+            insDigital(xCount) = CType(expDigital.Item(strDigital), SkinDigital)
             xCount = xCount + 1
         Next
 
         'Text登録
         xCount = 0
         For Each strText In expText.Keys
-            insText(xCount) = CType(expText.Item(CType(strText, String)), SkinText)
+            insText(xCount) = CType(expText.Item(strText), SkinText)
             xCount = xCount + 1
         Next
 
         'Random登録
         xCount = 0
         For Each strRandom In expRandom.Keys
-            insRandom(xCount) = CType(expRandom.Item(CType(strRandom, String)), SkinRandom)
+            insRandom(xCount) = CType(expRandom.Item(strRandom), SkinRandom)
             xCount = xCount + 1
         Next
 
@@ -115,7 +114,6 @@ Partial Public Class SkinSetting
             '----------
             'Skin Load
             '----------
-            xCount = 0
             For xCount = insSkin.Skins.Length - 1 To 0 Step -1
                 ' A 0 to 24 hour range is the whole day, so it is loaded as -1/-1 (no time limit).
                 ' A layer saved with 0 and 24 therefore reloads as unset.
@@ -132,7 +130,6 @@ Partial Public Class SkinSetting
             Next
 
             'Animation
-            xCount = 0
             For xCount = insSkin.Animation.Length - 1 To 0 Step -1
 
                 Dim insAnimeAdd As SkinAnimation
@@ -144,10 +141,6 @@ Partial Public Class SkinSetting
                     ' point than image IDs. Example: 3 IDs give 4 points. A new Point array
                     ' element is (0, 0).
                     Dim objAnimeMove(insAnimeAdd.AnimationImageID.Length) As Point
-                    Dim objMoveCont As Point
-                    For Each objMoveCont In objAnimeMove
-                        objMoveCont = New Point(0, 0)
-                    Next
                     insAnimeAdd.MovePoint = objAnimeMove
                 End If
 
@@ -156,13 +149,11 @@ Partial Public Class SkinSetting
 
 
             'Digital
-            xCount = 0
             For xCount = insSkin.Digital.Length - 1 To 0 Step -1
                 hasDigital.Add(insSkin.Digital(xCount).DigitalName, insSkin.Digital(xCount))
             Next
 
             'Text
-            xCount = 0
 
             ' Text may be Nothing in a saved file, so it is only read when present.
             If IsNothing(insSkin.Text) = False Then
@@ -173,7 +164,6 @@ Partial Public Class SkinSetting
 
 
             'Random
-            xCount = 0
             For xCount = insSkin.Random.Length - 1 To 0 Step -1
                 hasRandom.Add(insSkin.Random(xCount).RandomName, insSkin.Random(xCount))
             Next
@@ -662,7 +652,6 @@ insSkin.LayerTimeEndWeek = -1 And insSkin.LayerTimeEnd = -1 And insSkin.LayerTim
         Dim xCount As Integer
         Dim flg As Boolean
 
-        xCount = 0
 
         flg = True
 

@@ -31,7 +31,7 @@ Partial Public Class SkinSetting
         If strText = "" Then Exit Sub
 
         FONT = DirectCast(cboImageID.Font.Clone(), Font)
-        Dim brush As Object = New SolidBrush(e.ForeColor)
+        Dim brush As New SolidBrush(e.ForeColor)
 
         '垂直方向の中央にする
         Dim space As Single = (e.Bounds.Height - e.Graphics.MeasureString(strText, FONT).Height) / 2
@@ -112,7 +112,7 @@ Partial Public Class SkinSetting
         End If
 
         FONT = DirectCast(cboImageID.Font.Clone, Font)
-        Dim brush As Object = New SolidBrush(e.ForeColor)
+        Dim brush As New SolidBrush(e.ForeColor)
 
         '垂直方向の中央にする
         Dim space As Single = (e.Bounds.Height - e.Graphics.MeasureString(strText, FONT).Height) / 2
@@ -146,7 +146,7 @@ Partial Public Class SkinSetting
     End Sub
 
     Private Sub btnUp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnUp.Click
-        Dim idx As Object = lstLayer.SelectedIndex
+        Dim idx As Integer = lstLayer.SelectedIndex
         If idx <= 0 Then Exit Sub
 
         ' Inserting a copy above shifts the original down by one, so it is removed at idx + 1.
@@ -157,7 +157,7 @@ Partial Public Class SkinSetting
     End Sub
 
     Private Sub btnDown_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDown.Click
-        Dim idx As Object = lstLayer.SelectedIndex
+        Dim idx As Integer = lstLayer.SelectedIndex
         If idx < 0 Then Exit Sub
         If idx >= lstLayer.Items.Count - 1 Then Exit Sub
 
@@ -214,7 +214,7 @@ Partial Public Class SkinSetting
 
     Private Sub mnuChn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMainLayerChange.Click, mnuChn.Click
         Dim tmpName = New frmName
-        Dim getSelected As Object = lstLayer.SelectedIndex
+        Dim getSelected As Integer = lstLayer.SelectedIndex
         If getSelected = -1 Then Exit Sub
 
         Dim tmpSelected As Object = lstLayer.Items(lstLayer.SelectedIndex)
@@ -259,7 +259,7 @@ Partial Public Class SkinSetting
     End Sub
 
     Public Sub DelLayer()
-        Dim getSelected As Object = lstLayer.SelectedIndex
+        Dim getSelected As Integer = lstLayer.SelectedIndex
         If getSelected = -1 Then Exit Sub
         If MsgBox(lstLayer.Items(getSelected) & "を消してもよろしいですか", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "確認") = vbYes Then DelLayer(getSelected)
     End Sub

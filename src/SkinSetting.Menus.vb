@@ -197,7 +197,6 @@ Partial Public Class SkinSetting
         Dim stTexts(hasText.Keys.Count - 1) As SkinText
         Dim srRandoms(hasRandom.Keys.Count - 1) As SkinRandom
 
-        iCount = 0
         ' The layer list and hasSkin must hold the same layers; the array is sized from hasSkin
         ' but filled from the list, so an extra list item overflows it. Layers are stored in
         ' reverse list order: a list of A, B, C is written as C, B, A.
@@ -489,11 +488,11 @@ Partial Public Class SkinSetting
                               ByVal sender As System.Object, _
                               ByVal e As System.EventArgs) Handles mnuLayerCopy.Click, mnuMainLayerCopy.Click
 
-        Dim objIndex As Object
+        Dim intIndex As Integer
         Dim objKey As Object
 
-        objIndex = lstLayer.SelectedIndex
-        If objIndex = -1 Then Exit Sub
+        intIndex = lstLayer.SelectedIndex
+        If intIndex = -1 Then Exit Sub
 
         objKey = lstLayer.Items(lstLayer.SelectedIndex)
         sstSaveStructure = hasSkin.Item(objKey)
@@ -514,7 +513,6 @@ Partial Public Class SkinSetting
         ' Nothing means no layer was added, so nothing is pasted.
         If IsNothing(strTemp) Then Exit Sub
 
-        sstTemp = New SkinStructure
         ' The clone is taken at paste time, not when Copy was chosen.
         sstTemp = sstSaveStructure.Clone
 
@@ -592,7 +590,6 @@ Partial Public Class SkinSetting
     ''' Must stay in step with RepeatType2SCHEDULED_TIME. Any other code gives an empty string.
     ''' </summary>
     Private Function SCHEDULED_TIME2RepeatTypeString(ByVal int As Integer) As String
-        Dim idx As Integer = 0
         SCHEDULED_TIME2RepeatTypeString = ""
         Select Case int
             Case SCHEDULED_TIME.repeat : Return "繰り返し"
@@ -643,7 +640,6 @@ Partial Public Class SkinSetting
     End Function
 
     Private Function TIME_TYPE2TimeTypeString(ByVal int As Integer) As String
-        Dim idx As Integer = 0
         TIME_TYPE2TimeTypeString = ""
         Select Case int
             Case TIME_TYPE.none : Return "回転しない"

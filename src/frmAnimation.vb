@@ -17,7 +17,6 @@ Public Class frmAnimation
     ''' </summary>
     Public oldName As String = ""
     Public oldIndex As Integer
-    Private intAnimationCount As Integer = 0
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         saveSetting()
@@ -399,7 +398,7 @@ Public Class frmAnimation
                 grp.DrawImage(bmpOrignal, 0, 0, CInt(bmpOrignal.Width * double_x), CInt(bmpOrignal.Height * double_x))
                 ' Centres the thumbnail in the 20-pixel column at 10 minus half the scaled width.
                 ' Example: a scaled width of 10 starts at x=5.
-                e.Graphics.DrawImageUnscaled(bmpNew, CInt(10 - bmpOrignal.Width * double_x / 2), e.Bounds.Y + 0, 20, 20)
+                e.Graphics.DrawImageUnscaled(bmpNew, CInt(10 - bmpOrignal.Width * double_x / 2), e.Bounds.Y, 20, 20)
                 grp.Dispose()
                 bmpNew.Dispose()
 

@@ -11,7 +11,6 @@ Public Class frmDigital
     ''' empty string means there is nothing to write back.
     ''' </summary>
     Public oldName As String = ""
-    Dim intDigitalCount As Integer = 0
 
     Dim bmpNum(10) As Bitmap
     Dim bmpWeek(7) As Bitmap

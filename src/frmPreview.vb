@@ -7,7 +7,6 @@ Namespace SkinMaker
 ''' </summary>
 Public Class frmPreview
     Dim datTime As DateTime                 '表示時刻
-    Dim intScale As Double = 6              'プレビュー初期縮尺率
 
     Dim intBaseSize As Integer = 50         '基本設定：等倍時の縮小値
     Dim intZoom As Integer                  '実際の縮小値
@@ -109,13 +108,11 @@ Public Class frmPreview
         If Me.tmrMain.Interval >= 1000 Then
             datTime = datTime.AddSeconds(1)
 
-            Dim int24Hour As Integer
             Dim intMinute As Integer
             Dim intSecond As Integer
 
             intSecond = datTime.Second
             intMinute = datTime.Minute
-            int24Hour = datTime.Hour
 
             ' Makes the once-per-second triggers fire once for each new seconds value.
             If intOldSec <> intSecond Then
@@ -642,8 +639,6 @@ Public Class frmPreview
         Dim intZoomV As Integer = 0
         Dim intZoomH As Integer = 0
 
-        intZoomV = 0
-        intZoomH = 0
         ' The scroll range is how far the zoomed square exceeds the picture box, and 0 when it
         ' fits. Zoom 9 gives 450 - 350 = 100. Lowering Maximum below the current Value pulls the
         ' Value down with it.
@@ -766,6 +761,5 @@ Public Class frmPreview
             _TemporaryLayer = value.Clone
         End Set
     End Property
-    Dim flgDummyStartUp As Boolean = True
 End Class
 End Namespace

@@ -13,7 +13,6 @@ Public Class frmRandom
     ''' controls back under this key. An empty string means there is nothing to save.
     ''' </summary>
     Public oldName As String = "" ' 変更前のランダム切替設定名を格納（切替設定選択時）
-    Private intRandomCount As Integer = 0
 
 #Region "ボタンクリック時の処理"
 
@@ -92,7 +91,7 @@ Public Class frmRandom
     Private Sub mnuChn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuChn.Click
 
         ' 定義ID名入力ウィンドウを起動し、ユーザーに入力させる
-        Dim frmName As New frmName, oldIndex As Object, oldID As Object
+        Dim frmName As New frmName, oldIndex As Integer, oldID As Object
 
         ' 選択されている項目がなければ抜ける
         oldIndex = Me.lstRandomID.SelectedIndex : If oldIndex = -1 Then Exit Sub
@@ -159,7 +158,7 @@ Public Class frmRandom
     Private Sub lstRandomDel()
 
         ' ユーザーに選択させる処理へ
-        Dim Result As MsgBoxResult, selectedIndex As Object
+        Dim Result As MsgBoxResult, selectedIndex As Integer
         selectedIndex = Me.lstRandomID.SelectedIndex 'IndexNo
 
         ' 選択されている項目がなければ抜ける
@@ -412,13 +411,13 @@ Public Class frmRandom
             strText = objLB.Text
         End If
         fnt = CType(lstRandomID.Font.Clone, Font)
-        Dim brash As Object = New SolidBrush(e.ForeColor)
+        Dim brush As New SolidBrush(e.ForeColor)
         ' Centres the text vertically. For an item height of 20 and a text height of 12, ptY is 4.
         ' X+22 leaves room for the 20 px icon.
         Dim ptY As Single = (e.Bounds.Height - e.Graphics.MeasureString(strText, fnt).Height) / 2
 
         '描画する文字列を描画（文字列、フォント、フォントカラー、開始座標）
-        e.Graphics.DrawString(strText, fnt, brash, _
+        e.Graphics.DrawString(strText, fnt, brush, _
                               e.Bounds.X + 22, e.Bounds.Y + ptY)
 
         Try
@@ -456,7 +455,7 @@ Public Class frmRandom
             grfView.DrawImage(imgParts, 0, 0, CSng(imgParts.Width * dblView), CSng(imgParts.Height * dblView))
 
             ' 描画
-            e.Graphics.DrawImageUnscaled(imgView, 10 - imgParts.Width * dblView / 2, e.Bounds.Y + 0, 20, 20)
+            e.Graphics.DrawImageUnscaled(imgView, 10 - imgParts.Width * dblView / 2, e.Bounds.Y, 20, 20)
             grfView.Dispose()
             imgView.Dispose()
 
@@ -466,7 +465,7 @@ Public Class frmRandom
 
         ' リソースのクリア
         fnt.Dispose()
-        brash.Dispose()
+        brush.Dispose()
 
         ' フォーカスの描画
         e.DrawFocusRectangle()

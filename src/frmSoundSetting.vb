@@ -59,9 +59,6 @@ Public Class frmSoundSetting
         Dim s() As String = e.Data.GetData(DataFormats.FileDrop, False)
         Dim typeErr As Boolean = False
 
-        '処理中断ファイル確認
-        typeErr = False
-
         Dim strType As String
         Dim strName As String
         Dim strExt() As String

@@ -5,7 +5,6 @@ Public Class frmText
     Dim tmpFont As Font     '変更されたフォント
     Dim tmpColor As Integer    '変更された文字色
     Public oldName As String = ""  'ラベル名変更のために記録を取る
-    Dim intTextCount As Integer = 0
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         ' Stores the fields still on screen before the dialog closes.
@@ -133,7 +132,6 @@ Public Class frmText
         If lstTextID.SelectedIndex = -1 Then Exit Sub
 
         Dim tmpSkinText As SkinText '抽出された定義内容
-        Dim tmpStyle As New FontStyle
 
         ' Saves the fields still on screen into the entry named by oldName before they are
         ' overwritten with the newly selected entry, so the order of these steps matters.
@@ -149,7 +147,6 @@ Public Class frmText
         ' entry has been loaded.
         oldName = lstTextID.Items(lstTextID.SelectedIndex)
         txtText.Text = tmpSkinText.Text
-        DisplayFontSetting()
         DisplayFontSetting()
 
     End Sub

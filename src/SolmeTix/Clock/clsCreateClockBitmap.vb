@@ -429,8 +429,6 @@ Public Class clsCreateClockBitmap
                         Continue For 'コピーターゲット
                     ElseIf tmpSkinXml.LayerImageID = "" Then
                         Continue For '片レイヤー
-                    ElseIf tmpSkinXml.LayerImageID = "" Then
-                        Continue For
                     Else
                         ' SkinImg bitmaps are copied for the same reason: RotateFlip and Dispose
                         ' must not touch the stored skin image.
@@ -502,7 +500,7 @@ Public Class clsCreateClockBitmap
                                 intAnimeY = tmpSkinAni.MovePoint(CType(intAnimationListLoop.Item(intSkinIndex), Integer)).Y
                             Catch
                             End Try
-                        ElseIf intAnimationListNormal.Item(CType(tmpSkinXml.LayerAnimeType, Object)) <> -1 AndAlso intAnimationListNormal.Item(CType(tmpSkinXml.LayerAnimeType, Object)) < tmpSkinAni.AnimationImageID.Length Then
+                        ElseIf intAnimationListNormal.Item(tmpSkinXml.LayerAnimeType) <> -1 AndAlso intAnimationListNormal.Item(tmpSkinXml.LayerAnimeType) < tmpSkinAni.AnimationImageID.Length Then
                             ' Other animations take their frame from intAnimationListNormal, keyed
                             ' by LayerAnimeType. A value of -1 or past the last frame keeps the
                             ' base image.
@@ -614,7 +612,6 @@ Public Class clsCreateClockBitmap
                     gAll.Dispose()
                     ia.Dispose()
                 End If
-                Dim strLayerID As String = tmpSkinXml.LayerID
                 Dim douRad As Double = 0
                 If tmpSkinXml.LayerSynchronize = True Then
                     Dim intType As Integer = tmpSkinXml.LayerTimeType
