@@ -370,49 +370,47 @@ namespace SkinMaker
                 if (eqc == 1)
                 {
                     // The on/off button and the ten band sliders each get the same one-pixel X
-                    // shift as the main buttons. eqN controls supply the position of the slider
-                    // that has id eq(N), for example eq1 becomes eq2x/eq2y, which is the slider
-                    // with id "eq1".
-                    int eq1x = eqon.Location.X - 1;
-                    int eq1y = eqon.Location.Y;
-                    int eq2x = eq1.Location.X - 1;
-                    int eq2y = eq1.Location.Y;
-                    int eq3x = eq2.Location.X - 1;
-                    int eq3y = eq2.Location.Y;
-                    int eq4x = eq3.Location.X - 1;
-                    int eq4y = eq3.Location.Y;
-                    int eq5x = eq4.Location.X - 1;
-                    int eq5y = eq4.Location.Y;
-                    int eq6x = eq5.Location.X - 1;
-                    int eq6y = eq5.Location.Y;
-                    int eq7x = eq6.Location.X - 1;
-                    int eq7y = eq6.Location.Y;
-                    int eq8x = eq7.Location.X - 1;
-                    int eq8y = eq7.Location.Y;
-                    int eq9x = eq8.Location.X - 1;
-                    int eq9y = eq8.Location.Y;
-                    int eq10x = eq9.Location.X - 1;
-                    int eq10y = eq9.Location.Y;
-                    int eq11x = eq10.Location.X - 1;
-                    int eq11y = eq10.Location.Y;
+                    // shift as the main buttons.
+                    int eqonx = eqon.Location.X - 1;
+                    int eqony = eqon.Location.Y;
+                    int eq1x = eq1.Location.X - 1;
+                    int eq1y = eq1.Location.Y;
+                    int eq2x = eq2.Location.X - 1;
+                    int eq2y = eq2.Location.Y;
+                    int eq3x = eq3.Location.X - 1;
+                    int eq3y = eq3.Location.Y;
+                    int eq4x = eq4.Location.X - 1;
+                    int eq4y = eq4.Location.Y;
+                    int eq5x = eq5.Location.X - 1;
+                    int eq5y = eq5.Location.Y;
+                    int eq6x = eq6.Location.X - 1;
+                    int eq6y = eq6.Location.Y;
+                    int eq7x = eq7.Location.X - 1;
+                    int eq7y = eq7.Location.Y;
+                    int eq8x = eq8.Location.X - 1;
+                    int eq8y = eq8.Location.Y;
+                    int eq9x = eq9.Location.X - 1;
+                    int eq9y = eq9.Location.Y;
+                    int eq10x = eq10.Location.X - 1;
+                    int eq10y = eq10.Location.Y;
                     sw.WriteLine("<View id=\"eqWindow\" Title=\"EQ\" backgroundColor=\"none\" titleBar=\"False\" width=\"" + eqmain.Width + "\" height=\"" + eqmain.Height + "\" backgroundImage=\"eqmain.bmp\" transparencyColor=\"#FF00FF\" clippingColor=\"#FF00FF\" resizable=\"false\" scriptFile=\"actions.js\" onClose=\"JScript:OnViewClose('eqWindow');\" onLoad=\"JScript:OnViewLoad('eqWindow');\">");
                     // The equalizer element keeps a fixed COM class id. It is the object that the
                     // sliders' eq.gainLevelN and eq.bypass bindings refer to.
                     sw.WriteLine("<EQUALIZERSETTINGS id=\"eq\" tabStop=\"false\" classid=\"clsid:93EB32F5-87B1-45ad-ACC6-0F2483DB83BB\" bypass_onchange=\"UpdateEQMode();\" splineTension=\"0\" enableSplineTension=\"true\"/>");
-                    sw.WriteLine("<BUTTON id=\"cmdEQ\" image=\"eqon.bmp\" downImage=\"eqoff.bmp\" top=\"" + eq1y + "\" left=\"" + eq1x + "\" width=\"" + eqon.Width + "\" height=\"" + eqon.Height + "\" onClick=\"eq.bypass=!eq.bypass;\" sticky=\"true\" upTooltip=\"ON/OFF\" down=\"jscript:!eq.bypass\"/>");
+                    sw.WriteLine("<BUTTON id=\"cmdEQ\" image=\"eqon.bmp\" downImage=\"eqoff.bmp\" top=\"" + eqony + "\" left=\"" + eqonx + "\" width=\"" + eqon.Width + "\" height=\"" + eqon.Height + "\" onClick=\"eq.bypass=!eq.bypass;\" sticky=\"true\" upTooltip=\"ON/OFF\" down=\"jscript:!eq.bypass\"/>");
                     // Each band runs from -14 to 14. While shift is held the gain is not applied
                     // on change, and ondragend passes the band number, from 1 to 10, to the
                     // script.
-                    sw.WriteLine("<slider left=\"" + eq2x + "\" top=\"" + eq2y + "\" id=\"eq1\" thumbDownImage=\"eqt1.bmp\"\tthumbImage=\"eqt2.bmp\"\tbackgroundimage=\"eqbar.bmp\"\tbordersize=\"7\" min=\"-14\" max=\"14\"\tdirection=\"vertical\" visible=\"true\"\tenabled=\"wmpprop:!eq.bypass\" value=\"wmpprop:eq.gainLevel1\" value_onchange=\"toolTip = Math.round(value); if (!event.shiftKey) eq.gainLevel1 = value;\"\tondragend=\"DoShiftSensitiveEQ(event,1,value);\" toolTip=\"jscript:Math.round(value)\"/>");
-                    sw.WriteLine("<slider left=\"" + eq3x + "\" top=\"" + eq3y + "\" id=\"eq2\" thumbDownImage=\"eqt1.bmp\"\tthumbImage=\"eqt2.bmp\"\tbackgroundimage=\"eqbar.bmp\"\tbordersize=\"7\" min=\"-14\" max=\"14\"\tdirection=\"vertical\" visible=\"true\"\tenabled=\"wmpprop:!eq.bypass\" value=\"wmpprop:eq.gainLevel2\" value_onchange=\"toolTip = Math.round(value); if (!event.shiftKey) eq.gainLevel2 = value;\"\tondragend=\"DoShiftSensitiveEQ(event,2,value);\" toolTip=\"jscript:Math.round(value)\"/>");
-                    sw.WriteLine("<slider left=\"" + eq4x + "\" top=\"" + eq4y + "\" id=\"eq3\" thumbDownImage=\"eqt1.bmp\"\tthumbImage=\"eqt2.bmp\"\tbackgroundimage=\"eqbar.bmp\"\tbordersize=\"7\" min=\"-14\" max=\"14\"\tdirection=\"vertical\" visible=\"true\"\tenabled=\"wmpprop:!eq.bypass\" value=\"wmpprop:eq.gainLevel3\" value_onchange=\"toolTip = Math.round(value); if (!event.shiftKey) eq.gainLevel3 = value;\"\tondragend=\"DoShiftSensitiveEQ(event,3,value);\" toolTip=\"jscript:Math.round(value)\"/>");
-                    sw.WriteLine("<slider left=\"" + eq5x + "\" top=\"" + eq5y + "\" id=\"eq4\" thumbDownImage=\"eqt1.bmp\"\tthumbImage=\"eqt2.bmp\"\tbackgroundimage=\"eqbar.bmp\"\tbordersize=\"7\" min=\"-14\" max=\"14\"\tdirection=\"vertical\" visible=\"true\"\tenabled=\"wmpprop:!eq.bypass\" value=\"wmpprop:eq.gainLevel4\" value_onchange=\"toolTip = Math.round(value); if (!event.shiftKey) eq.gainLevel4 = value;\"\tondragend=\"DoShiftSensitiveEQ(event,4,value);\" toolTip=\"jscript:Math.round(value)\"/>");
-                    sw.WriteLine("<slider left=\"" + eq6x + "\" top=\"" + eq6y + "\" id=\"eq5\" thumbDownImage=\"eqt1.bmp\"\tthumbImage=\"eqt2.bmp\"\tbackgroundimage=\"eqbar.bmp\"\tbordersize=\"7\" min=\"-14\" max=\"14\"\tdirection=\"vertical\" visible=\"true\"\tenabled=\"wmpprop:!eq.bypass\" value=\"wmpprop:eq.gainLevel5\" value_onchange=\"toolTip = Math.round(value); if (!event.shiftKey) eq.gainLevel5 = value;\"\tondragend=\"DoShiftSensitiveEQ(event,5,value);\" toolTip=\"jscript:Math.round(value)\"/>");
-                    sw.WriteLine("<slider left=\"" + eq7x + "\" top=\"" + eq7y + "\" id=\"eq6\" thumbDownImage=\"eqt1.bmp\"\tthumbImage=\"eqt2.bmp\"\tbackgroundimage=\"eqbar.bmp\"\tbordersize=\"7\" min=\"-14\" max=\"14\"\tdirection=\"vertical\" visible=\"true\"\tenabled=\"wmpprop:!eq.bypass\" value=\"wmpprop:eq.gainLevel6\" value_onchange=\"toolTip = Math.round(value); if (!event.shiftKey) eq.gainLevel6 = value;\"\tondragend=\"DoShiftSensitiveEQ(event,6,value);\" toolTip=\"jscript:Math.round(value)\"/>");
-                    sw.WriteLine("<slider left=\"" + eq8x + "\" top=\"" + eq8y + "\" id=\"eq7\" thumbDownImage=\"eqt1.bmp\"\tthumbImage=\"eqt2.bmp\"\tbackgroundimage=\"eqbar.bmp\"\tbordersize=\"7\" min=\"-14\" max=\"14\"\tdirection=\"vertical\" visible=\"true\"\tenabled=\"wmpprop:!eq.bypass\" value=\"wmpprop:eq.gainLevel7\" value_onchange=\"toolTip = Math.round(value); if (!event.shiftKey) eq.gainLevel7 = value;\"\tondragend=\"DoShiftSensitiveEQ(event,7,value);\" toolTip=\"jscript:Math.round(value)\"/>");
-                    sw.WriteLine("<slider left=\"" + eq9x + "\" top=\"" + eq9y + "\" id=\"eq8\" thumbDownImage=\"eqt1.bmp\"\tthumbImage=\"eqt2.bmp\"\tbackgroundimage=\"eqbar.bmp\"\tbordersize=\"7\" min=\"-14\" max=\"14\"\tdirection=\"vertical\" visible=\"true\"\tenabled=\"wmpprop:!eq.bypass\" value=\"wmpprop:eq.gainLevel8\" value_onchange=\"toolTip = Math.round(value); if (!event.shiftKey) eq.gainLevel8 = value;\"\tondragend=\"DoShiftSensitiveEQ(event,8,value);\" toolTip=\"jscript:Math.round(value)\"/>");
-                    sw.WriteLine("<slider left=\"" + eq10x + "\" top=\"" + eq10y + "\" id=\"eq9\" thumbDownImage=\"eqt1.bmp\"\tthumbImage=\"eqt2.bmp\"\tbackgroundimage=\"eqbar.bmp\"\tbordersize=\"7\" min=\"-14\" max=\"14\"\tdirection=\"vertical\" visible=\"true\"\tenabled=\"wmpprop:!eq.bypass\" value=\"wmpprop:eq.gainLevel9\" value_onchange=\"toolTip = Math.round(value); if (!event.shiftKey) eq.gainLevel9 = value;\"\tondragend=\"DoShiftSensitiveEQ(event,9,value);\" toolTip=\"jscript:Math.round(value)\"/>");
-                    sw.WriteLine("<slider left=\"" + eq11x + "\" top=\"" + eq11y + "\" id=\"eq10\" thumbDownImage=\"eqt1.bmp\"\tthumbImage=\"eqt2.bmp\"\tbackgroundimage=\"eqbar.bmp\"\tbordersize=\"7\" min=\"-14\" max=\"14\"\tdirection=\"vertical\" visible=\"true\"\tenabled=\"wmpprop:!eq.bypass\" value=\"wmpprop:eq.gainLevel10\" value_onchange=\"toolTip = Math.round(value); if (!event.shiftKey) eq.gainLevel10 = value;\"\tondragend=\"DoShiftSensitiveEQ(event,10,value);\" toolTip=\"jscript:Math.round(value)\"/>");
+                    sw.WriteLine("<slider left=\"" + eq1x + "\" top=\"" + eq1y + "\" id=\"eq1\" thumbDownImage=\"eqt1.bmp\"\tthumbImage=\"eqt2.bmp\"\tbackgroundimage=\"eqbar.bmp\"\tbordersize=\"7\" min=\"-14\" max=\"14\"\tdirection=\"vertical\" visible=\"true\"\tenabled=\"wmpprop:!eq.bypass\" value=\"wmpprop:eq.gainLevel1\" value_onchange=\"toolTip = Math.round(value); if (!event.shiftKey) eq.gainLevel1 = value;\"\tondragend=\"DoShiftSensitiveEQ(event,1,value);\" toolTip=\"jscript:Math.round(value)\"/>");
+                    sw.WriteLine("<slider left=\"" + eq2x + "\" top=\"" + eq2y + "\" id=\"eq2\" thumbDownImage=\"eqt1.bmp\"\tthumbImage=\"eqt2.bmp\"\tbackgroundimage=\"eqbar.bmp\"\tbordersize=\"7\" min=\"-14\" max=\"14\"\tdirection=\"vertical\" visible=\"true\"\tenabled=\"wmpprop:!eq.bypass\" value=\"wmpprop:eq.gainLevel2\" value_onchange=\"toolTip = Math.round(value); if (!event.shiftKey) eq.gainLevel2 = value;\"\tondragend=\"DoShiftSensitiveEQ(event,2,value);\" toolTip=\"jscript:Math.round(value)\"/>");
+                    sw.WriteLine("<slider left=\"" + eq3x + "\" top=\"" + eq3y + "\" id=\"eq3\" thumbDownImage=\"eqt1.bmp\"\tthumbImage=\"eqt2.bmp\"\tbackgroundimage=\"eqbar.bmp\"\tbordersize=\"7\" min=\"-14\" max=\"14\"\tdirection=\"vertical\" visible=\"true\"\tenabled=\"wmpprop:!eq.bypass\" value=\"wmpprop:eq.gainLevel3\" value_onchange=\"toolTip = Math.round(value); if (!event.shiftKey) eq.gainLevel3 = value;\"\tondragend=\"DoShiftSensitiveEQ(event,3,value);\" toolTip=\"jscript:Math.round(value)\"/>");
+                    sw.WriteLine("<slider left=\"" + eq4x + "\" top=\"" + eq4y + "\" id=\"eq4\" thumbDownImage=\"eqt1.bmp\"\tthumbImage=\"eqt2.bmp\"\tbackgroundimage=\"eqbar.bmp\"\tbordersize=\"7\" min=\"-14\" max=\"14\"\tdirection=\"vertical\" visible=\"true\"\tenabled=\"wmpprop:!eq.bypass\" value=\"wmpprop:eq.gainLevel4\" value_onchange=\"toolTip = Math.round(value); if (!event.shiftKey) eq.gainLevel4 = value;\"\tondragend=\"DoShiftSensitiveEQ(event,4,value);\" toolTip=\"jscript:Math.round(value)\"/>");
+                    sw.WriteLine("<slider left=\"" + eq5x + "\" top=\"" + eq5y + "\" id=\"eq5\" thumbDownImage=\"eqt1.bmp\"\tthumbImage=\"eqt2.bmp\"\tbackgroundimage=\"eqbar.bmp\"\tbordersize=\"7\" min=\"-14\" max=\"14\"\tdirection=\"vertical\" visible=\"true\"\tenabled=\"wmpprop:!eq.bypass\" value=\"wmpprop:eq.gainLevel5\" value_onchange=\"toolTip = Math.round(value); if (!event.shiftKey) eq.gainLevel5 = value;\"\tondragend=\"DoShiftSensitiveEQ(event,5,value);\" toolTip=\"jscript:Math.round(value)\"/>");
+                    sw.WriteLine("<slider left=\"" + eq6x + "\" top=\"" + eq6y + "\" id=\"eq6\" thumbDownImage=\"eqt1.bmp\"\tthumbImage=\"eqt2.bmp\"\tbackgroundimage=\"eqbar.bmp\"\tbordersize=\"7\" min=\"-14\" max=\"14\"\tdirection=\"vertical\" visible=\"true\"\tenabled=\"wmpprop:!eq.bypass\" value=\"wmpprop:eq.gainLevel6\" value_onchange=\"toolTip = Math.round(value); if (!event.shiftKey) eq.gainLevel6 = value;\"\tondragend=\"DoShiftSensitiveEQ(event,6,value);\" toolTip=\"jscript:Math.round(value)\"/>");
+                    sw.WriteLine("<slider left=\"" + eq7x + "\" top=\"" + eq7y + "\" id=\"eq7\" thumbDownImage=\"eqt1.bmp\"\tthumbImage=\"eqt2.bmp\"\tbackgroundimage=\"eqbar.bmp\"\tbordersize=\"7\" min=\"-14\" max=\"14\"\tdirection=\"vertical\" visible=\"true\"\tenabled=\"wmpprop:!eq.bypass\" value=\"wmpprop:eq.gainLevel7\" value_onchange=\"toolTip = Math.round(value); if (!event.shiftKey) eq.gainLevel7 = value;\"\tondragend=\"DoShiftSensitiveEQ(event,7,value);\" toolTip=\"jscript:Math.round(value)\"/>");
+                    sw.WriteLine("<slider left=\"" + eq8x + "\" top=\"" + eq8y + "\" id=\"eq8\" thumbDownImage=\"eqt1.bmp\"\tthumbImage=\"eqt2.bmp\"\tbackgroundimage=\"eqbar.bmp\"\tbordersize=\"7\" min=\"-14\" max=\"14\"\tdirection=\"vertical\" visible=\"true\"\tenabled=\"wmpprop:!eq.bypass\" value=\"wmpprop:eq.gainLevel8\" value_onchange=\"toolTip = Math.round(value); if (!event.shiftKey) eq.gainLevel8 = value;\"\tondragend=\"DoShiftSensitiveEQ(event,8,value);\" toolTip=\"jscript:Math.round(value)\"/>");
+                    sw.WriteLine("<slider left=\"" + eq9x + "\" top=\"" + eq9y + "\" id=\"eq9\" thumbDownImage=\"eqt1.bmp\"\tthumbImage=\"eqt2.bmp\"\tbackgroundimage=\"eqbar.bmp\"\tbordersize=\"7\" min=\"-14\" max=\"14\"\tdirection=\"vertical\" visible=\"true\"\tenabled=\"wmpprop:!eq.bypass\" value=\"wmpprop:eq.gainLevel9\" value_onchange=\"toolTip = Math.round(value); if (!event.shiftKey) eq.gainLevel9 = value;\"\tondragend=\"DoShiftSensitiveEQ(event,9,value);\" toolTip=\"jscript:Math.round(value)\"/>");
+                    sw.WriteLine("<slider left=\"" + eq10x + "\" top=\"" + eq10y + "\" id=\"eq10\" thumbDownImage=\"eqt1.bmp\"\tthumbImage=\"eqt2.bmp\"\tbackgroundimage=\"eqbar.bmp\"\tbordersize=\"7\" min=\"-14\" max=\"14\"\tdirection=\"vertical\" visible=\"true\"\tenabled=\"wmpprop:!eq.bypass\" value=\"wmpprop:eq.gainLevel10\" value_onchange=\"toolTip = Math.round(value); if (!event.shiftKey) eq.gainLevel10 = value;\"\tondragend=\"DoShiftSensitiveEQ(event,10,value);\" toolTip=\"jscript:Math.round(value)\"/>");
                     eqmain.Image.Save(Path.Combine(skinfolder, "eqmain.bmp"));
                     // One bar image, taken from eq1, serves as the background for all ten sliders.
                     eq1.Image.Save(Path.Combine(skinfolder, "eqbar.bmp"));

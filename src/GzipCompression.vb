@@ -96,9 +96,9 @@ Class GzipCompression
                 origin = New MemoryStream(filesize)
                 ' leaveOpen is True so origin can still be read after Close, which writes the gzip
                 ' trailer. origin.Length is final only after that Close.
-                Dim decompress As New GZipStream(origin, CompressionMode.Compress, True)
-                decompress.Write(data, 0, filesize)
-                decompress.Close()
+                Dim gzip As New GZipStream(origin, CompressionMode.Compress, True)
+                gzip.Write(data, 0, filesize)
+                gzip.Close()
 
                 ' BinaryWriter puts the name's length before it, which ReadString in Decompress
                 ' depends on.
@@ -188,7 +188,7 @@ Class GzipCompression
 
         'バッファーとなるデータよけいな情報の読み飛ばし
         bin.BaseStream.Seek(_OFFSET_, SeekOrigin.Begin)
-        Dim i, j, k As Integer
+        Dim i, j, originalSize As Integer
         Dim entryBase As String = System.IO.Path.GetFullPath(newPath & "\")
 
         ' A truncated or corrupt archive still leaves both files closed.
@@ -199,7 +199,7 @@ Class GzipCompression
                 entryName = System.IO.Path.GetFullPath(newPath & "\" & bin.ReadString)
                 ' The original size is not used; the compressed size alone sets how many bytes are
                 ' read.
-                k = bin.ReadInt32
+                originalSize = bin.ReadInt32
                 filesize = bin.ReadInt32
                 Dim data As Byte() = bin.ReadBytes(filesize)
 

@@ -192,13 +192,13 @@ Partial Public Class SkinSetting
         Dim strDigital As String     'Digital
         Dim strRandom As String      'Random
 
-        Dim strLayerID As String
+        Dim strImageID As String
         Dim hasLayer As Hashtable
         Dim hasAllObject As New Hashtable
         Dim hasAllSound As New Hashtable
         Dim flgSkin As Boolean = True
 
-        Dim re As Object
+        Dim imgKey As Object
         Dim insObject As AllObject
         Dim objImg As Bitmap
         Dim sndName As Object
@@ -222,9 +222,9 @@ Partial Public Class SkinSetting
         '元にするオブジェクトの設定
         '------------------------
         '画像ファイル書き出し
-        For Each re In SkinImg.Keys
-            If re <> "" Then
-                insObject = CType(SkinImg.Item(re), AllObject)
+        For Each imgKey In SkinImg.Keys
+            If imgKey <> "" Then
+                insObject = CType(SkinImg.Item(imgKey), AllObject)
 
                 If Not IsNothing(insObject) Then
                     objImg = CType(insObject.Obj.Clone, Bitmap)
@@ -258,11 +258,11 @@ Partial Public Class SkinSetting
         '---------
         For Each strAnime In hasAnime.Keys
             Dim insAnimation As SkinAnimation = CType(hasAnime(strAnime), SkinAnimation)
-            For Each strLayerID In insAnimation.AnimationImageID
+            For Each strImageID In insAnimation.AnimationImageID
                 ' Shared images are loaded once. The first reference wins, and later ones reuse
                 ' the same entry.
-                If Not hasAllObject.ContainsKey(strLayerID) Then
-                    hasAllObject.Add(strLayerID, InitAllObject(strLayerID))
+                If Not hasAllObject.ContainsKey(strImageID) Then
+                    hasAllObject.Add(strImageID, InitAllObject(strImageID))
                 End If
             Next
         Next
@@ -272,11 +272,11 @@ Partial Public Class SkinSetting
         '--------
         For Each strRandom In hasRandom.Keys
 
-            Dim insRAndom As SkinRandom = CType(hasRandom(strRandom), SkinRandom)
+            Dim insRandom As SkinRandom = CType(hasRandom(strRandom), SkinRandom)
 
-            For Each strLayerID In insRAndom.RandomImageID
-                If Not hasAllObject.ContainsKey(strLayerID) Then
-                    hasAllObject.Add(strLayerID, InitAllObject(strLayerID))
+            For Each strImageID In insRandom.RandomImageID
+                If Not hasAllObject.ContainsKey(strImageID) Then
+                    hasAllObject.Add(strImageID, InitAllObject(strImageID))
                 End If
             Next
         Next
@@ -358,10 +358,10 @@ Partial Public Class SkinSetting
         '-----
 
         Dim strLayer As String       'Layer
-        Dim sides As Boolean
-        Dim twoSide As Boolean
-        Dim str As String
-        Dim str2 As String
+        Dim noStart As Boolean
+        Dim noEnd As Boolean
+        Dim strLayerImageID As String
+        Dim strLayerSoundID As String
         Dim insSkin As SkinStructure
 
         '------
@@ -374,14 +374,14 @@ Partial Public Class SkinSetting
             insSkin = CType(hasSkin.Item(strLayer).Clone, SkinStructure)
 
             '片方のみに値があればおかしいためメッセージを表示する
-            sides = insSkin.LayerTimeStartMonth = -1 And insSkin.LayerTimeStartDay = -1 And _
+            noStart = insSkin.LayerTimeStartMonth = -1 And insSkin.LayerTimeStartDay = -1 And _
         insSkin.LayerTimeStartWeek = -1 And insSkin.LayerTimeStart = -1 And insSkin.LayerTimeStartMinute = -1
 
-            twoSide = insSkin.LayerTimeEndMonth = -1 And insSkin.LayerTimeEndDay = -1 And _
+            noEnd = insSkin.LayerTimeEndMonth = -1 And insSkin.LayerTimeEndDay = -1 And _
 insSkin.LayerTimeEndWeek = -1 And insSkin.LayerTimeEnd = -1 And insSkin.LayerTimeEndMinute = -1
 
             '一方が空白、一方に値が入っている
-            If sides <> twoSide Then
+            If noStart <> noEnd Then
                 MsgBox("レイヤー " & insSkin.LayerID & " の有効表示期限の入力が不正です" & vbCrLf & "処理を中止します", MsgBoxStyle.Critical)
                 flgSkin = False
             End If
@@ -390,29 +390,29 @@ insSkin.LayerTimeEndWeek = -1 And insSkin.LayerTimeEnd = -1 And insSkin.LayerTim
             ' Without a file of that name, the not-found message appears.
             If insSkin.LayerImageID = "" Then insSkin.LayerImageID = "Dummy"
 
-            str = insSkin.LayerImageID                  '各レイヤーの画像
-            str2 = insSkin.LayerSoundID                 '各レイヤーの音声
+            strLayerImageID = insSkin.LayerImageID                  '各レイヤーの画像
+            strLayerSoundID = insSkin.LayerSoundID                 '各レイヤーの音声
 
             '条件分岐のパターンをしっかりと分け、切り分ける
-            If Not str = "" Then
+            If Not strLayerImageID = "" Then
 
                 ' These four names are drawn at run time and have no image file, so nothing is
                 ' loaded for them.
-                If str = "時刻" Then
-                ElseIf str = "日付" Then
-                ElseIf str = "曜日" Then
-                ElseIf str = "テキスト" Then
+                If strLayerImageID = "時刻" Then
+                ElseIf strLayerImageID = "日付" Then
+                ElseIf strLayerImageID = "曜日" Then
+                ElseIf strLayerImageID = "テキスト" Then
                 Else
 
-                    If Not hasAllObject.ContainsKey(str) Then hasAllObject.Add(str, InitAllObject(str))
+                    If Not hasAllObject.ContainsKey(strLayerImageID) Then hasAllObject.Add(strLayerImageID, InitAllObject(strLayerImageID))
 
                 End If
 
             End If
 
-            If str2 <> "" Then
+            If strLayerSoundID <> "" Then
 
-                If Not hasAllSound.ContainsKey(str2) Then hasAllSound.Add(str2, InitSndObject(str2))
+                If Not hasAllSound.ContainsKey(strLayerSoundID) Then hasAllSound.Add(strLayerSoundID, InitSndObject(strLayerSoundID))
 
             End If
             'WindowBorder以外でこの設定は使わない
@@ -580,16 +580,16 @@ insSkin.LayerTimeEndWeek = -1 And insSkin.LayerTimeEnd = -1 And insSkin.LayerTim
             ' file, which GDI+ keeps locked while that bitmap lives. Without the copy, the
             ' Directory.Delete of WorkExport at the end of export can fail.
             bmpOrg = New Bitmap(Path.Combine("WorkExport", "Img", strFileId))
-            Dim bmpMirror As Bitmap
-            bmpMirror = New Bitmap(bmpOrg.Width, bmpOrg.Height)
+            Dim bmpCopy As Bitmap
+            bmpCopy = New Bitmap(bmpOrg.Width, bmpOrg.Height)
             Dim dibGrp As Graphics
-            dibGrp = Graphics.FromImage(bmpMirror)
+            dibGrp = Graphics.FromImage(bmpCopy)
             dibGrp.DrawImage(bmpOrg, 0, 0)
 
-            insAllObject.Obj = bmpMirror.Clone
+            insAllObject.Obj = bmpCopy.Clone
 
             bmpOrg.Dispose()
-            bmpMirror.Dispose()
+            bmpCopy.Dispose()
             dibGrp.Dispose()
 
         Else

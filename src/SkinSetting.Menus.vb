@@ -423,19 +423,19 @@ Partial Public Class SkinSetting
     End Sub
 
     Private Sub CreateLayerTimeStart()
-        Dim isSimpleStart As Boolean
+        Dim isInvalid As Boolean
         lblLayerTimeStart.Text = CreateLayerTimeString(LayerTimeStartMonth, LayerTimeStartDay, LayerTimeStartWeek, LayerTimeStart, LayerTimeStartMinute)
 
-        isSimpleStart = False
+        isInvalid = False
         ' -1 in every field means unset. The start is shown in bold red when it is fully unset
         ' while the end has some value.
         If LayerTimeStartMonth = -1 And LayerTimeStartDay = -1 And LayerTimeStartWeek = -1 And LayerTimeStart = -1 And LayerTimeStartMinute = -1 Then
             If Not (LayerTimeEndMonth = -1 And LayerTimeEndDay = -1 And LayerTimeEndWeek = -1 And LayerTimeEnd = -1 And LayerTimeEndMinute = -1) Then
-                isSimpleStart = True
+                isInvalid = True
             End If
         End If
 
-        If isSimpleStart Then
+        If isInvalid Then
             lblLayerTimeStart.Font = New System.Drawing.Font("ＭＳ Ｐゴシック", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
             lblLayerTimeStart.ForeColor = Color.Red
         Else
@@ -446,19 +446,19 @@ Partial Public Class SkinSetting
     End Sub
 
     Private Sub CreateLayerTimeEnd()
-        Dim isSimpleStart As Boolean
+        Dim isInvalid As Boolean
         lblLayerTimeEnd.Text = CreateLayerTimeString(LayerTimeEndMonth, LayerTimeEndDay, LayerTimeEndWeek, LayerTimeEnd, LayerTimeEndMinute)
 
-        isSimpleStart = False
+        isInvalid = False
         ' Same rule as for the start: the end is shown in bold red when it is fully unset while
         ' the start has some value.
         If LayerTimeEndMonth = -1 And LayerTimeEndDay = -1 And LayerTimeEndWeek = -1 And LayerTimeEnd = -1 And LayerTimeEndMinute = -1 Then
             If Not (LayerTimeStartMonth = -1 And LayerTimeStartDay = -1 And LayerTimeStartWeek = -1 And LayerTimeStart = -1 And LayerTimeStartMinute = -1) Then
-                isSimpleStart = True
+                isInvalid = True
             End If
         End If
 
-        If isSimpleStart Then
+        If isInvalid Then
             lblLayerTimeEnd.Font = New System.Drawing.Font("ＭＳ Ｐゴシック", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
             lblLayerTimeEnd.ForeColor = Color.Red
         Else

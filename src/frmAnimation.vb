@@ -379,26 +379,26 @@ Public Class frmAnimation
             ' A missing key or unreadable image only loses the thumbnail, because the text is
             ' already drawn.
             Try
-                Dim bmpOrignal As New System.Drawing.Bitmap(1, 1)
+                Dim bmpOriginal As New System.Drawing.Bitmap(1, 1)
                 ' These names and the empty string skip the lookup and keep the 1x1 blank bitmap.
                 If str <> "" And str <> "時刻" And str <> "日付" And str <> "曜日" Then
-                    bmpOrignal = SkinSetting.SkinImg(str).Obj
+                    bmpOriginal = SkinSetting.SkinImg(str).Obj
                 End If
 
                 Dim bmpNew As New System.Drawing.Bitmap(20, 20)
                 Dim grp As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(bmpNew)
                 ' Scales the image to fit 20x20 and keeps its aspect ratio, using min(20/w, 20/h).
                 ' Example: 40x10 gives min(0.5, 2) = 0.5, so it draws at 20x5.
-                Dim double_x As Double = 20 / bmpOrignal.Width
+                Dim ratio As Double = 20 / bmpOriginal.Width
 
-                If double_x > (20 / bmpOrignal.Height) Then
-                    double_x = 20 / bmpOrignal.Height
+                If ratio > (20 / bmpOriginal.Height) Then
+                    ratio = 20 / bmpOriginal.Height
                 End If
 
-                grp.DrawImage(bmpOrignal, 0, 0, CInt(bmpOrignal.Width * double_x), CInt(bmpOrignal.Height * double_x))
+                grp.DrawImage(bmpOriginal, 0, 0, CInt(bmpOriginal.Width * ratio), CInt(bmpOriginal.Height * ratio))
                 ' Centres the thumbnail in the 20-pixel column at 10 minus half the scaled width.
                 ' Example: a scaled width of 10 starts at x=5.
-                e.Graphics.DrawImageUnscaled(bmpNew, CInt(10 - bmpOrignal.Width * double_x / 2), e.Bounds.Y, 20, 20)
+                e.Graphics.DrawImageUnscaled(bmpNew, CInt(10 - bmpOriginal.Width * ratio / 2), e.Bounds.Y, 20, 20)
                 grp.Dispose()
                 bmpNew.Dispose()
 

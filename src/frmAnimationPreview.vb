@@ -35,17 +35,17 @@ Public Class frmAnimationPreview
                 movePt = New Point(0, 0)
                 sa.MovePoint(intAnimationCount) = movePt
             End If
-            Dim SkinImg As Object = frmAnimation.SkinImg.Item(frmAnimation.lstAnimationImage.Items.Item(intAnimationCount)).Obj
-            Dim RectCenterX As Integer = SkinImg.Width / 2
-            Dim RectCenterY As Integer = SkinImg.Height / 2
+            Dim imgFrame As Object = frmAnimation.SkinImg.Item(frmAnimation.lstAnimationImage.Items.Item(intAnimationCount)).Obj
+            Dim RectCenterX As Integer = imgFrame.Width / 2
+            Dim RectCenterY As Integer = imgFrame.Height / 2
             ' Centres the frame in the box, then shifts it by its offset. Example: a box 292 wide,
             ' a frame 100 wide and an X offset of 10 give 146 - 50 + 10 = 106.
             Dim RectPoint As Point = New Point(PictureBoxCenterX - RectCenterX + movePt.X, PictureBoxCenterY - RectCenterY + movePt.Y)
-            g.DrawImage(SkinImg, RectPoint)
-            g.DrawLine(System.Drawing.Pens.GreenYellow, RectPoint.X, RectPoint.Y, RectPoint.X + SkinImg.Width, RectPoint.Y)
-            g.DrawLine(System.Drawing.Pens.GreenYellow, RectPoint.X + SkinImg.Width, RectPoint.Y, RectPoint.X + SkinImg.Width, RectPoint.Y + SkinImg.Height)
-            g.DrawLine(System.Drawing.Pens.GreenYellow, RectPoint.X + SkinImg.Width, RectPoint.Y + SkinImg.Height, RectPoint.X, RectPoint.Y + SkinImg.Height)
-            g.DrawLine(System.Drawing.Pens.GreenYellow, RectPoint.X, RectPoint.Y + SkinImg.Height, RectPoint.X, RectPoint.Y)
+            g.DrawImage(imgFrame, RectPoint)
+            g.DrawLine(System.Drawing.Pens.GreenYellow, RectPoint.X, RectPoint.Y, RectPoint.X + imgFrame.Width, RectPoint.Y)
+            g.DrawLine(System.Drawing.Pens.GreenYellow, RectPoint.X + imgFrame.Width, RectPoint.Y, RectPoint.X + imgFrame.Width, RectPoint.Y + imgFrame.Height)
+            g.DrawLine(System.Drawing.Pens.GreenYellow, RectPoint.X + imgFrame.Width, RectPoint.Y + imgFrame.Height, RectPoint.X, RectPoint.Y + imgFrame.Height)
+            g.DrawLine(System.Drawing.Pens.GreenYellow, RectPoint.X, RectPoint.Y + imgFrame.Height, RectPoint.X, RectPoint.Y)
         Catch ex As Exception
             tmrAnimation.Interval = 1000
             intAnimationCount = 0
@@ -64,7 +64,7 @@ Public Class frmAnimationPreview
         intAnimationCount = intAnimationCount + 1
     End Sub
 
-    Private Sub frmPreview_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmAnimationPreview_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         tmrAnimation.Start()
     End Sub
     Private Function Byte2Bitmap(ByVal obj As Object) As Bitmap

@@ -68,18 +68,18 @@ Public Class frmConvertImage
     Private Sub lstPictDel()
         'アニメーションの有無をチェック
         Dim objLayerKey As String
-        Dim layAnime As SkinStructure
+        Dim layLayer As SkinStructure
         For Each objLayerKey In SkinSetting.hasSkin.Keys
-            layAnime = CType(SkinSetting.hasSkin(objLayerKey), SkinStructure)
-            If layAnime.LayerImageID = lstFileImage.SelectedItem Then
+            layLayer = CType(SkinSetting.hasSkin(objLayerKey), SkinStructure)
+            If layLayer.LayerImageID = lstFileImage.SelectedItem Then
                 MsgBox("レイヤー " & objLayerKey & " にて画像が使用されているため削除できませんでした", MsgBoxStyle.Information)
                 Exit Sub
             End If
         Next
         For Each objLayerKey In SkinSetting.hasAnime.Keys
-            Dim layAnimeK As SkinAnimation
-            layAnimeK = CType(SkinSetting.hasAnime(objLayerKey), SkinAnimation)
-            For Each strAnimeID As String In layAnimeK.AnimationImageID
+            Dim layAnime As SkinAnimation
+            layAnime = CType(SkinSetting.hasAnime(objLayerKey), SkinAnimation)
+            For Each strAnimeID As String In layAnime.AnimationImageID
                 If strAnimeID = lstFileImage.SelectedItem Then
                     MsgBox("アニメーション " & objLayerKey & " にて画像が使用されているため削除できませんでした", MsgBoxStyle.Information)
                     Exit Sub
@@ -88,66 +88,66 @@ Public Class frmConvertImage
         Next
         For Each objLayerKey In SkinSetting.hasDigital.Keys
             Dim blnCheck As Boolean = False
-            Dim layAnimeK As SkinDigital
-            layAnimeK = CType(SkinSetting.hasDigital(objLayerKey), SkinDigital)
-            If layAnimeK.DigitalImage_0ID = lstFileImage.SelectedItem Then
+            Dim layDigital As SkinDigital
+            layDigital = CType(SkinSetting.hasDigital(objLayerKey), SkinDigital)
+            If layDigital.DigitalImage_0ID = lstFileImage.SelectedItem Then
                 blnCheck = True
             End If
-            If layAnimeK.DigitalImage_1ID = lstFileImage.SelectedItem Then
+            If layDigital.DigitalImage_1ID = lstFileImage.SelectedItem Then
                 blnCheck = True
             End If
-            If layAnimeK.DigitalImage_2ID = lstFileImage.SelectedItem Then
+            If layDigital.DigitalImage_2ID = lstFileImage.SelectedItem Then
                 blnCheck = True
             End If
-            If layAnimeK.DigitalImage_3ID = lstFileImage.SelectedItem Then
+            If layDigital.DigitalImage_3ID = lstFileImage.SelectedItem Then
                 blnCheck = True
             End If
-            If layAnimeK.DigitalImage_4ID = lstFileImage.SelectedItem Then
+            If layDigital.DigitalImage_4ID = lstFileImage.SelectedItem Then
                 blnCheck = True
             End If
-            If layAnimeK.DigitalImage_5ID = lstFileImage.SelectedItem Then
+            If layDigital.DigitalImage_5ID = lstFileImage.SelectedItem Then
                 blnCheck = True
             End If
-            If layAnimeK.DigitalImage_6ID = lstFileImage.SelectedItem Then
+            If layDigital.DigitalImage_6ID = lstFileImage.SelectedItem Then
                 blnCheck = True
             End If
-            If layAnimeK.DigitalImage_7ID = lstFileImage.SelectedItem Then
+            If layDigital.DigitalImage_7ID = lstFileImage.SelectedItem Then
                 blnCheck = True
             End If
-            If layAnimeK.DigitalImage_8ID = lstFileImage.SelectedItem Then
+            If layDigital.DigitalImage_8ID = lstFileImage.SelectedItem Then
                 blnCheck = True
             End If
-            If layAnimeK.DigitalImage_9ID = lstFileImage.SelectedItem Then
+            If layDigital.DigitalImage_9ID = lstFileImage.SelectedItem Then
                 blnCheck = True
             End If
-            If layAnimeK.DigitalImage_ColonID = lstFileImage.SelectedItem Then
+            If layDigital.DigitalImage_ColonID = lstFileImage.SelectedItem Then
                 blnCheck = True
             End If
-            If layAnimeK.DigitalImage_DotID = lstFileImage.SelectedItem Then
+            If layDigital.DigitalImage_DotID = lstFileImage.SelectedItem Then
                 blnCheck = True
             End If
-            If layAnimeK.DigitalImage_FridayID = lstFileImage.SelectedItem Then
+            If layDigital.DigitalImage_FridayID = lstFileImage.SelectedItem Then
                 blnCheck = True
             End If
-            If layAnimeK.DigitalImage_MondayID = lstFileImage.SelectedItem Then
+            If layDigital.DigitalImage_MondayID = lstFileImage.SelectedItem Then
                 blnCheck = True
             End If
-            If layAnimeK.DigitalImage_SaturdayID = lstFileImage.SelectedItem Then
+            If layDigital.DigitalImage_SaturdayID = lstFileImage.SelectedItem Then
                 blnCheck = True
             End If
-            If layAnimeK.DigitalImage_SlashID = lstFileImage.SelectedItem Then
+            If layDigital.DigitalImage_SlashID = lstFileImage.SelectedItem Then
                 blnCheck = True
             End If
-            If layAnimeK.DigitalImage_SundayID = lstFileImage.SelectedItem Then
+            If layDigital.DigitalImage_SundayID = lstFileImage.SelectedItem Then
                 blnCheck = True
             End If
-            If layAnimeK.DigitalImage_ThursdayID = lstFileImage.SelectedItem Then
+            If layDigital.DigitalImage_ThursdayID = lstFileImage.SelectedItem Then
                 blnCheck = True
             End If
-            If layAnimeK.DigitalImage_TuesdayID = lstFileImage.SelectedItem Then
+            If layDigital.DigitalImage_TuesdayID = lstFileImage.SelectedItem Then
                 blnCheck = True
             End If
-            If layAnimeK.DigitalImage_WednesdayID = lstFileImage.SelectedItem Then
+            If layDigital.DigitalImage_WednesdayID = lstFileImage.SelectedItem Then
                 blnCheck = True
             End If
 
@@ -159,10 +159,10 @@ Public Class frmConvertImage
         Next
         'ランダムも追加
         For Each objLayerKey In SkinSetting.hasRandom.Keys
-            Dim layAnimeK As SkinRandom
-            layAnimeK = CType(SkinSetting.hasRandom(objLayerKey), SkinRandom)
-            For Each strAnimeID As String In layAnimeK.RandomImageID
-                If strAnimeID = lstFileImage.SelectedItem Then
+            Dim layRandom As SkinRandom
+            layRandom = CType(SkinSetting.hasRandom(objLayerKey), SkinRandom)
+            For Each strRandomID As String In layRandom.RandomImageID
+                If strRandomID = lstFileImage.SelectedItem Then
                     MsgBox("アニメーション " & objLayerKey & " にて画像が使用されているため削除できませんでした", MsgBoxStyle.Information)
                     Exit Sub
                 End If
@@ -198,7 +198,7 @@ Public Class frmConvertImage
         Dim fileExtSplit() As String
         Dim fileSplit() As String
         Dim fileName As String       'ファイル名
-        Dim un_type As Boolean = False
+        Dim flgExcluded As Boolean = False
 
         For Each fileName In filePath
             fileExtSplit = fileName.Split(".")
@@ -213,7 +213,7 @@ Public Class frmConvertImage
                     type = "Image"
 
                 Case Else
-                    un_type = True
+                    flgExcluded = True
                     type = ""
                     Continue For
             End Select
@@ -223,24 +223,24 @@ Public Class frmConvertImage
             ' Strips the extension and the dot from the file name, which becomes the key, Id and
             ' list text. For example "C:\img\a.b.png" gives imageName "a.b.png", fileExt "png" and
             ' key "a.b".
-            Dim FileName2 As String = imageName.Substring(0, imageName.Length - fileExt.Length - 1)         'ファイル名（拡張子を除く）
+            Dim imageKey As String = imageName.Substring(0, imageName.Length - fileExt.Length - 1)         'ファイル名（拡張子を除く）
             Select Case type
                 Case "Image"
                     ' Hashtable.Add throws on a duplicate key, so the old entry is removed from
                     ' both the list and the table before re-adding. Answering No skips only this
                     ' file.
-                    If hasObjImage.ContainsKey(FileName2) Then
+                    If hasObjImage.ContainsKey(imageKey) Then
                         If MsgBox("登録済みを上書きしてもよろしいですか？", MsgBoxStyle.YesNo + MsgBoxStyle.Information, "上書確認") <> MsgBoxResult.Yes Then
                             Continue For
                         Else
-                            lstFileImage.Items.Remove(FileName2)
-                            hasObjImage.Remove(FileName2)
+                            lstFileImage.Items.Remove(imageKey)
+                            hasObjImage.Remove(imageKey)
                         End If
                     End If
 
                     ' These reserved names are refused with a message and the file is not added.
                     ' The loop goes on with the next file.
-                    If FileName2 = "日付" Or FileName2 = "時刻" Or FileName2 = "曜日" Or FileName2 = "テキスト" Then
+                    If imageKey = "日付" Or imageKey = "時刻" Or imageKey = "曜日" Or imageKey = "テキスト" Then
                         MsgBox("ファイル " & imageName & " には、禁止ファイル名が使用されています" & vbNewLine & vbNewLine _
                             & "日付・時刻・曜日　のファイル名は使用しないで下さい。")
                     Else
@@ -256,11 +256,11 @@ Public Class frmConvertImage
                         objImage.Obj = bmpClone.Clone
                         objImage.Top = intImageTop
                         objImage.Left = intImageLeft
-                        objImage.Id = FileName2
-                        objImage.AliasName = FileName2
-                        objImage.Name = FileName2
-                        lstFileImage.Items.Add(FileName2)
-                        hasObjImage.Add(FileName2, objImage)
+                        objImage.Id = imageKey
+                        objImage.AliasName = imageKey
+                        objImage.Name = imageKey
+                        lstFileImage.Items.Add(imageKey)
+                        hasObjImage.Add(imageKey, objImage)
                         bmpPic.Dispose()
                         bmpClone.Dispose()
                         g.Dispose()
@@ -270,16 +270,16 @@ Public Class frmConvertImage
 
         ' The flag is set once for any unsupported file, so one warning is shown after the whole
         ' drop, not one per file.
-        If un_type Then
+        If flgExcluded Then
             MsgBox("一部ファイルが除外されました。")
         End If
     End Sub
 
-    Private Sub Form1_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragDrop       '全体表示中にファイルがドロップされた時処理
+    Private Sub frmConvertImage_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragDrop       '全体表示中にファイルがドロップされた時処理
         DragToDrop(sender, e, "")
     End Sub
 
-    Private Sub Form1_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragEnter
+    Private Sub frmConvertImage_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragEnter
         DragToEnter(sender, e)
     End Sub
 
@@ -296,7 +296,7 @@ Public Class frmConvertImage
         Me.Close()
     End Sub
 
-    Private Sub ConverterOthers_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmConvertImage_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Hashtable.Clone copies the table, so adding or removing keys here leaves
         ' SkinSetting.SkinImg's key set unchanged.
         hasObjImage = CType(SkinSetting.SkinImg.Clone, Hashtable)

@@ -15,7 +15,7 @@ Public Class frmDigital
     Dim bmpNum(10) As Bitmap
     Dim bmpWeek(7) As Bitmap
     Dim bmpDot As Bitmap
-    Dim bmpDot2 As Bitmap
+    Dim bmpColon As Bitmap
     Dim bmpSlash As Bitmap
 
     Dim SkinImg As New Hashtable
@@ -80,15 +80,15 @@ Public Class frmDigital
     Private Sub mnuChn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuChn.Click
         Dim frm As New frmName
         Dim objDigit As SkinDigital
-        Dim strOldNo As Object
-        Dim oOldID As Object
+        Dim strOldName As String
+        Dim intOldIndex As Integer
 
-        oOldID = lstDigitalID.SelectedIndex
-        ' oOldID is an Object holding the selected index, and -1 means nothing is selected.
-        If oOldID = -1 Then Exit Sub
-        strOldNo = lstDigitalID.Items(lstDigitalID.SelectedIndex)
+        intOldIndex = lstDigitalID.SelectedIndex
+        ' -1 means nothing is selected.
+        If intOldIndex = -1 Then Exit Sub
+        strOldName = lstDigitalID.Items(lstDigitalID.SelectedIndex)
 
-        frm.txtLayerName.Text = CStr(lstDigitalID.Items(CInt(oOldID)))
+        frm.txtLayerName.Text = CStr(lstDigitalID.Items(intOldIndex))
         frm.ShowDialog()
         If frm.DialogResult = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
 
@@ -98,10 +98,10 @@ Public Class frmDigital
             Exit Sub
         End If
 
-        objDigit = CType(hasDigital.Item(strOldNo), SkinDigital)
+        objDigit = CType(hasDigital.Item(strOldName), SkinDigital)
         ' The old key is removed before the new one is added, so only one key ever refers to the
         ' object.
-        hasDigital.Remove(strOldNo)
+        hasDigital.Remove(strOldName)
 
         objDigit.DigitalName = frm.txtLayerName.Text
         hasDigital.Add(frm.txtLayerName.Text, objDigit)
@@ -111,9 +111,9 @@ Public Class frmDigital
 
         ' Replacing the item at the same index keeps the list order. Reselecting it fires
         ' SelectedIndexChanged, which saves the controls into the renamed entry and reloads them.
-        lstDigitalID.Items.RemoveAt(CInt(oOldID))
-        lstDigitalID.Items.Insert(CInt(oOldID), frm.txtLayerName.Text)
-        lstDigitalID.SelectedIndex = CInt(oOldID)
+        lstDigitalID.Items.RemoveAt(intOldIndex)
+        lstDigitalID.Items.Insert(intOldIndex, frm.txtLayerName.Text)
+        lstDigitalID.SelectedIndex = intOldIndex
 
     End Sub
 
@@ -133,16 +133,16 @@ Public Class frmDigital
     ''' </summary>
     Private Sub lstDigiDel()
         Dim diaReturn As MsgBoxResult
-        Dim oID As Object
+        Dim intIndex As Integer
 
-        oID = lstDigitalID.SelectedIndex
-        If CInt(oID) = -1 Then Exit Sub
-        diaReturn = MsgBox(lstDigitalID.Items(CInt(oID)) & "を消してもよろしいですか", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "確認")
+        intIndex = lstDigitalID.SelectedIndex
+        If intIndex = -1 Then Exit Sub
+        diaReturn = MsgBox(lstDigitalID.Items(intIndex) & "を消してもよろしいですか", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "確認")
 
         If diaReturn = MsgBoxResult.Yes Then
             ' Removed from the table first, while the list still holds the name used as the key.
-            hasDigital.Remove(lstDigitalID.Items(CInt(oID)))
-            lstDigitalID.Items.RemoveAt(CInt(oID))
+            hasDigital.Remove(lstDigitalID.Items(intIndex))
+            lstDigitalID.Items.RemoveAt(intIndex)
             ' Cleared so a later saveSetting does not look up the key that was just removed.
             oldName = ""
         End If
@@ -547,10 +547,10 @@ Public Class frmDigital
                 intWeekHeight = bmpDot.Height
             End If
         End If
-        If Not IsNothing(bmpDot2) Then
-            intWeekWidth = intWeekWidth + bmpDot2.Width
-            If intWeekHeight < bmpDot2.Height Then
-                intWeekHeight = bmpDot2.Height
+        If Not IsNothing(bmpColon) Then
+            intWeekWidth = intWeekWidth + bmpColon.Width
+            If intWeekHeight < bmpColon.Height Then
+                intWeekHeight = bmpColon.Height
             End If
         End If
 
@@ -681,11 +681,11 @@ Public Class frmDigital
         If Not IsNothing(bmpDot) Then
             intPos = intPos + bmpDot.Width
         End If
-        If Not IsNothing(bmpDot2) Then
-            g.DrawImage(bmpDot2, intPos, intNumHeight)
+        If Not IsNothing(bmpColon) Then
+            g.DrawImage(bmpColon, intPos, intNumHeight)
         End If
-        If Not IsNothing(bmpDot2) Then
-            intPos = intPos + bmpDot2.Width
+        If Not IsNothing(bmpColon) Then
+            intPos = intPos + bmpColon.Width
         End If
 
         g.Dispose()
@@ -722,7 +722,7 @@ Public Class frmDigital
         bmpWeek(6) = Nothing
 
         bmpDot = Nothing
-        bmpDot2 = Nothing
+        bmpColon = Nothing
         bmpSlash = Nothing
 
         ' Index 0 (the blank entry) and -1 (no selection) both leave the slot empty. Lookup uses
@@ -785,9 +785,8 @@ Public Class frmDigital
         If cboImage_DotID.SelectedIndex <> 0 And cboImage_DotID.SelectedIndex <> -1 Then
             bmpDot = CType(SkinImg(cboImage_DotID.SelectedItem).Obj, Bitmap)
         End If
-        ' The colon image is held in bmpDot2.
         If cboImage_ColonID.SelectedIndex <> 0 And cboImage_ColonID.SelectedIndex <> -1 Then
-            bmpDot2 = CType(SkinImg(cboImage_ColonID.SelectedItem).Obj, Bitmap)
+            bmpColon = CType(SkinImg(cboImage_ColonID.SelectedItem).Obj, Bitmap)
         End If
         If cboImage_SlashID.SelectedIndex <> 0 And cboImage_SlashID.SelectedIndex <> -1 Then
             bmpSlash = CType(SkinImg(cboImage_SlashID.SelectedItem).Obj, Bitmap)

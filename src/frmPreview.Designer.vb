@@ -48,9 +48,9 @@ Partial Class frmPreview
         Me.chkMove = New System.Windows.Forms.CheckBox
         Me.chkLine = New System.Windows.Forms.CheckBox
         Me.chkClarity = New System.Windows.Forms.CheckBox
-        Me.cboZoomClear = New System.Windows.Forms.Button
-        Me.cboZoomOut = New System.Windows.Forms.Button
-        Me.cboZoomIn = New System.Windows.Forms.Button
+        Me.btnZoomClear = New System.Windows.Forms.Button
+        Me.btnZoomOut = New System.Windows.Forms.Button
+        Me.btnZoomIn = New System.Windows.Forms.Button
         Me.btnStopStart = New System.Windows.Forms.CheckBox
         Me.btnBackgroundColor = New System.Windows.Forms.Button
         Me.Label1 = New System.Windows.Forms.Label
@@ -364,38 +364,38 @@ Partial Class frmPreview
                 "細かい位置調整する時にご利用ください。")
         Me.chkClarity.UseVisualStyleBackColor = True
         '
-        'cboZoomClear
+        'btnZoomClear
         '
-        Me.cboZoomClear.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboZoomClear.Location = New System.Drawing.Point(78, 12)
-        Me.cboZoomClear.Name = "cboZoomClear"
-        Me.cboZoomClear.Size = New System.Drawing.Size(27, 22)
-        Me.cboZoomClear.TabIndex = 52
-        Me.cboZoomClear.Text = "＝"
-        Me.preToolTip.SetToolTip(Me.cboZoomClear, "拡大・縮小されたプレビュー画面の表示を等倍に戻します。")
-        Me.cboZoomClear.UseVisualStyleBackColor = True
+        Me.btnZoomClear.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.btnZoomClear.Location = New System.Drawing.Point(78, 12)
+        Me.btnZoomClear.Name = "btnZoomClear"
+        Me.btnZoomClear.Size = New System.Drawing.Size(27, 22)
+        Me.btnZoomClear.TabIndex = 52
+        Me.btnZoomClear.Text = "＝"
+        Me.preToolTip.SetToolTip(Me.btnZoomClear, "拡大・縮小されたプレビュー画面の表示を等倍に戻します。")
+        Me.btnZoomClear.UseVisualStyleBackColor = True
         '
-        'cboZoomOut
+        'btnZoomOut
         '
-        Me.cboZoomOut.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboZoomOut.Location = New System.Drawing.Point(45, 12)
-        Me.cboZoomOut.Name = "cboZoomOut"
-        Me.cboZoomOut.Size = New System.Drawing.Size(27, 22)
-        Me.cboZoomOut.TabIndex = 51
-        Me.cboZoomOut.Text = "－"
-        Me.preToolTip.SetToolTip(Me.cboZoomOut, "プレビュー画面の表示を縮小します。")
-        Me.cboZoomOut.UseVisualStyleBackColor = True
+        Me.btnZoomOut.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.btnZoomOut.Location = New System.Drawing.Point(45, 12)
+        Me.btnZoomOut.Name = "btnZoomOut"
+        Me.btnZoomOut.Size = New System.Drawing.Size(27, 22)
+        Me.btnZoomOut.TabIndex = 51
+        Me.btnZoomOut.Text = "－"
+        Me.preToolTip.SetToolTip(Me.btnZoomOut, "プレビュー画面の表示を縮小します。")
+        Me.btnZoomOut.UseVisualStyleBackColor = True
         '
-        'cboZoomIn
+        'btnZoomIn
         '
-        Me.cboZoomIn.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboZoomIn.Location = New System.Drawing.Point(12, 12)
-        Me.cboZoomIn.Name = "cboZoomIn"
-        Me.cboZoomIn.Size = New System.Drawing.Size(27, 22)
-        Me.cboZoomIn.TabIndex = 50
-        Me.cboZoomIn.Text = "＋"
-        Me.preToolTip.SetToolTip(Me.cboZoomIn, "プレビュー画面の表示を拡大します。")
-        Me.cboZoomIn.UseVisualStyleBackColor = True
+        Me.btnZoomIn.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.btnZoomIn.Location = New System.Drawing.Point(12, 12)
+        Me.btnZoomIn.Name = "btnZoomIn"
+        Me.btnZoomIn.Size = New System.Drawing.Size(27, 22)
+        Me.btnZoomIn.TabIndex = 50
+        Me.btnZoomIn.Text = "＋"
+        Me.preToolTip.SetToolTip(Me.btnZoomIn, "プレビュー画面の表示を拡大します。")
+        Me.btnZoomIn.UseVisualStyleBackColor = True
         '
         'btnStopStart
         '
@@ -458,9 +458,9 @@ Partial Class frmPreview
         Me.ClientSize = New System.Drawing.Size(714, 444)
         Me.Controls.Add(Me.btnBackgroundColor)
         Me.Controls.Add(Me.btnStopStart)
-        Me.Controls.Add(Me.cboZoomClear)
-        Me.Controls.Add(Me.cboZoomOut)
-        Me.Controls.Add(Me.cboZoomIn)
+        Me.Controls.Add(Me.btnZoomClear)
+        Me.Controls.Add(Me.btnZoomOut)
+        Me.Controls.Add(Me.btnZoomIn)
         Me.Controls.Add(Me.chkClarity)
         Me.Controls.Add(Me.chkLine)
         Me.Controls.Add(Me.chkMove)
@@ -538,9 +538,9 @@ Partial Class frmPreview
     Friend WithEvents chkMove As System.Windows.Forms.CheckBox
     Friend WithEvents chkLine As System.Windows.Forms.CheckBox
     Friend WithEvents chkClarity As System.Windows.Forms.CheckBox
-    Friend WithEvents cboZoomClear As System.Windows.Forms.Button
-    Friend WithEvents cboZoomOut As System.Windows.Forms.Button
-    Friend WithEvents cboZoomIn As System.Windows.Forms.Button
+    Friend WithEvents btnZoomClear As System.Windows.Forms.Button
+    Friend WithEvents btnZoomOut As System.Windows.Forms.Button
+    Friend WithEvents btnZoomIn As System.Windows.Forms.Button
     Friend WithEvents btnStopStart As System.Windows.Forms.CheckBox
     Friend WithEvents btnBackgroundColor As System.Windows.Forms.Button
 End Class

@@ -662,13 +662,13 @@ Public Class frmPreview
         ImageDrawMain(datTime)
     End Sub
 
-    Private Sub cboZoomIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboZoomIn.Click
+    Private Sub btnZoomIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnZoomIn.Click
         intZoom = intZoom + 1
         WinResize()
         ImageDrawMain(datTime)
     End Sub
 
-    Private Sub cboZoomOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboZoomOut.Click
+    Private Sub btnZoomOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnZoomOut.Click
         intZoom = intZoom - 1
         ' Zoom stays at 1 or above; at 0 the skin would be drawn at zero size.
         If intZoom <= 0 Then intZoom = 1
@@ -676,7 +676,7 @@ Public Class frmPreview
         ImageDrawMain(datTime)
     End Sub
 
-    Private Sub cboZoomClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboZoomClear.Click
+    Private Sub btnZoomClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnZoomClear.Click
         intZoom = 7
         WinResize()
         ImageDrawMain(datTime)

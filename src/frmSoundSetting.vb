@@ -223,7 +223,7 @@ Public Class frmSoundSetting
     ''' <remarks>
     ''' </remarks>
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
-        lstPictDel()
+        lstSoundDel()
     End Sub
 
     ''' <summary>
@@ -231,7 +231,7 @@ Public Class frmSoundSetting
     ''' </summary>
     ''' <remarks>
     ''' </remarks>
-    Private Sub lstPictDel()
+    Private Sub lstSoundDel()
         Dim sk As SkinStructure
         Dim key As String
         If lstFileSound.SelectedItem Is Nothing Then Exit Sub

@@ -35,15 +35,15 @@ Public Class PreviewTests
                    Assert.Equal("5時", frmPreview.lblHour.Text)
 
                    For zoom As Integer = 8 To 12
-                       frmPreview.cboZoomIn.PerformClick()
+                       frmPreview.btnZoomIn.PerformClick()
                    Next
                    Assert.Equal(50 * 12 - frmPreview.picPreview.Width, frmPreview.srcH.Maximum)
-                   frmPreview.cboZoomClear.PerformClick()
+                   frmPreview.btnZoomClear.PerformClick()
                    Assert.Equal(0, frmPreview.srcH.Maximum)
                    ' Zoom out stops at 1, where a 5 pixel drag on the 50 pixel view moves the layer 20.
                    Ui.Click(SkinSetting.chkMoveLock)
                    For zoom As Integer = 1 To 7
-                       frmPreview.cboZoomOut.PerformClick()
+                       frmPreview.btnZoomOut.PerformClick()
                    Next
                    Ui.Raise(frmPreview.picPreview, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 100, 100, 0))
                    Ui.Raise(frmPreview.picPreview, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 105, 100, 0))

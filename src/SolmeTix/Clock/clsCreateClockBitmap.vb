@@ -319,8 +319,8 @@ Public Class clsCreateClockBitmap
         ' at 52.
         Dim intCenterX As Integer = CInt(BaseXml.SkinImageSizeWidth / 2)
         Dim intCenterY As Integer = CInt(BaseXml.SkinImageSizeHeight / 2)
-        Dim bmpDist As New Bitmap(BaseXml.SkinImageSizeWidth, BaseXml.SkinImageSizeHeight)
-        Dim gDraw As Graphics = Graphics.FromImage(bmpDist)
+        Dim bmpDest As New Bitmap(BaseXml.SkinImageSizeWidth, BaseXml.SkinImageSizeHeight)
+        Dim gDraw As Graphics = Graphics.FromImage(bmpDest)
         For intSkinIndex = 0 To SkinXml.Length - 1
             Dim tmpSkinXml As SkinStructure = SkinXml(intSkinIndex)
             Dim flgDisplayImage As Boolean = True
@@ -708,7 +708,7 @@ Public Class clsCreateClockBitmap
         intOldSecond = intSecond
         intOldMilliseconds = intMilliseconds
         gDraw.Dispose()
-        Return bmpDist
+        Return bmpDest
     End Function
     ''' <summary>
     ''' Lays out the enabled year, slash, month and day pieces left to right. The width is the sum
@@ -1015,7 +1015,7 @@ Public Class clsCreateClockBitmap
     ''' rotated bitmap. The pivot (intLeft, intTop) sits at (Width/2 - intSlideX, -intSlideY) in the
     ''' bitmap's own coordinates, and the whole image turns about it by intRad degrees.
     ''' </summary>
-    Private Function destinationPoints(ByVal bmpSauce As Bitmap, ByVal intRad As Double, ByVal intLeft As Integer, ByVal intTop As Integer, ByVal intSlideX As Integer, ByVal intSlideY As Integer) As PointF()
+    Private Function destinationPoints(ByVal bmpSource As Bitmap, ByVal intRad As Double, ByVal intLeft As Integer, ByVal intTop As Integer, ByVal intSlideX As Integer, ByVal intSlideY As Integer) As PointF()
         '描画位置をポイントで戻す
         'intLeft＝反時計回りで0度の位置
         Dim douAngle As Double = intRad / 57.29577951308232
@@ -1024,18 +1024,18 @@ Public Class clsCreateClockBitmap
         Dim douLeft As Double = intLeft - intSlideY * CSng(Sin(douAngle))
         Dim douTop As Double = intTop + intSlideY * CSng(Cos(douAngle))
         Dim douRight, douLeft2, douRight2 As Double
-        douRight = douLeft + bmpSauce.Width * CDbl(CSng(Cos(douAngle)))
-        douRight2 = douTop + bmpSauce.Width * CDbl(CSng(Sin(douAngle)))
-        douLeft2 = douLeft - bmpSauce.Height * CDbl(CSng(Sin(douAngle)))
-        Dim douBottom As Double = douTop + bmpSauce.Height * CDbl(CSng(Cos(douAngle)))
+        douRight = douLeft + bmpSource.Width * CDbl(CSng(Cos(douAngle)))
+        douRight2 = douTop + bmpSource.Width * CDbl(CSng(Sin(douAngle)))
+        douLeft2 = douLeft - bmpSource.Height * CDbl(CSng(Sin(douAngle)))
+        Dim douBottom As Double = douTop + bmpSource.Height * CDbl(CSng(Cos(douAngle)))
 
         '移動量
         Dim MovX, MovY As Double
         ' This shift moves the image back along the rotated horizontal axis. Example: Width 20,
         ' Height 100, no slide, 0°: the corners are (L-10, T), (L+10, T) and (L-10, T+100), so the
         ' image hangs centred below the pivot.
-        MovX = (bmpSauce.Width / 2 - intSlideX) * CSng(Cos(douAngle))
-        MovY = (bmpSauce.Width / 2 - intSlideX) * CSng(Sin(douAngle))
+        MovX = (bmpSource.Width / 2 - intSlideX) * CSng(Cos(douAngle))
+        MovY = (bmpSource.Width / 2 - intSlideX) * CSng(Sin(douAngle))
 
         douLeft += -MovX
         douTop += -MovY
