@@ -72,8 +72,8 @@ Partial Public Class SkinSetting
                 LayerImage = DirectCast(SkinImg.Item(tmpSkin.LayerImageID).Obj, Bitmap)
             End If
 
-            Dim Image = New Bitmap(20, 20)
-            Dim i As Graphics = Graphics.FromImage(Image)
+            Dim bmpThumb = New Bitmap(20, 20)
+            Dim grpThumb As Graphics = Graphics.FromImage(bmpThumb)
 
             '倍率を計算
             Dim ratio As Double = 20 / LayerImage.Width
@@ -82,12 +82,12 @@ Partial Public Class SkinSetting
             If ratio > 20 / LayerImage.Height Then ratio = 20 / LayerImage.Height
 
             'レイヤーの描画
-            i.DrawImage(LayerImage, 0, 0, CSng(LayerImage.Width * ratio), CSng(LayerImage.Height * ratio))
+            grpThumb.DrawImage(LayerImage, 0, 0, CSng(LayerImage.Width * ratio), CSng(LayerImage.Height * ratio))
             ' The thumbnail box is centered on x = 40, right of the separator at x = 29. Example:
             ' a 100x50 image gives ratio 0.2, a 20x10 thumbnail, and x = 10 - 10 + 30 = 30.
-            e.Graphics.DrawImageUnscaled(Image, 10 - LayerImage.Width * ratio / 2 + 30, e.Bounds.Y, 20, 20)
-            i.Dispose()
-            Image.Dispose()
+            e.Graphics.DrawImageUnscaled(bmpThumb, 10 - LayerImage.Width * ratio / 2 + 30, e.Bounds.Y, 20, 20)
+            grpThumb.Dispose()
+            bmpThumb.Dispose()
         Catch ex As Exception
         End Try
         '色を破棄
@@ -123,17 +123,17 @@ Partial Public Class SkinSetting
             If Not strText = "" And Not strText = "時刻" And Not strText = "日付" And Not strText = "曜日" And Not strText = "テキスト" Then
                 LayerImage = DirectCast(SkinImg(strText).Obj, Bitmap)
             End If
-            Dim Image = New Bitmap(20, 20)
-            Dim i As Graphics = Graphics.FromImage(Image)
+            Dim bmpThumb = New Bitmap(20, 20)
+            Dim grpThumb As Graphics = Graphics.FromImage(bmpThumb)
 
             Dim ratio As Double = 20 / LayerImage.Width
             If ratio > 20 / LayerImage.Height Then ratio = 20 / LayerImage.Height
-            i.DrawImage(LayerImage, 0, 0, CSng(LayerImage.Width * ratio), CSng(LayerImage.Height * ratio))
+            grpThumb.DrawImage(LayerImage, 0, 0, CSng(LayerImage.Width * ratio), CSng(LayerImage.Height * ratio))
             ' Same scaling as the layer list but with no icon column, so the thumbnail is centered
             ' on x = 10 and the text starts at 22.
-            e.Graphics.DrawImageUnscaled(Image, 10 - LayerImage.Width * ratio / 2, e.Bounds.Y, 20, 20)
-            i.Dispose()
-            Image.Dispose()
+            e.Graphics.DrawImageUnscaled(bmpThumb, 10 - LayerImage.Width * ratio / 2, e.Bounds.Y, 20, 20)
+            grpThumb.Dispose()
+            bmpThumb.Dispose()
         Catch ex As Exception
         End Try
         '色を破棄

@@ -15,8 +15,6 @@ Public Class frmSoundSetting
 
     Dim intSoundLeft As Integer = 0
     Dim intSoundTop As Integer = 0
-    Dim strSoundOld As String
-    Dim oldName As String = ""
 #End Region
 
     ''' <summary>
@@ -56,7 +54,7 @@ Public Class frmSoundSetting
     ''' <remarks>
     ''' </remarks>
     Private Sub DragToDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs, ByVal type As String)
-        Dim s() As String = e.Data.GetData(DataFormats.FileDrop, False)
+        Dim strPaths() As String = e.Data.GetData(DataFormats.FileDrop, False)
         Dim typeErr As Boolean = False
 
         Dim strType As String
@@ -68,11 +66,10 @@ Public Class frmSoundSetting
 
         Dim ofs As FileStream
         Dim br As BinaryReader
-        Dim bs As Byte()
 
-        For Each strd As String In s
-            strExt = strd.Split(".")
-            strFile = strd.Split("\"c, "/"c)
+        For Each strPath As String In strPaths
+            strExt = strPath.Split(".")
+            strFile = strPath.Split("\"c, "/"c)
             strType = strExt(strExt.Length - 1)
             strName = strFile(strFile.Length - 1)
 
@@ -103,11 +100,10 @@ Public Class frmSoundSetting
                         End If
                     End If
                     'wavファイルの場合
-                    ofs = New FileStream(strd, FileMode.Open, FileAccess.Read)
+                    ofs = New FileStream(strPath, FileMode.Open, FileAccess.Read)
                     br = New BinaryReader(ofs)
                     ' The whole file is held in memory as the clip data.
-                    bs = br.ReadBytes(ofs.Length)
-                    obj.Obj = bs.Clone
+                    obj.Obj = br.ReadBytes(ofs.Length)
 
                     ' New clips take their position from intSoundTop and intSoundLeft, which
                     ' nothing in this class changes from 0.
@@ -248,7 +244,6 @@ Public Class frmSoundSetting
             ' Remove from the table first: removing the list item clears SelectedItem.
             hasObjSound.Remove(lstFileSound.SelectedItem)
             lstFileSound.Items.Remove(lstFileSound.SelectedItem)
-            strSoundOld = Nothing
         End If
     End Sub
 End Class
